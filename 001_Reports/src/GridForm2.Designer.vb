@@ -1,0 +1,49 @@
+Partial Class GridForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TotalLabel01 As UserControl.myLabel
+    Friend WithEvents Label10 As UserControl.myLabel
+    Friend WithEvents TotalLabel02 As UserControl.myLabel
+    Friend WithEvents SecondaryGrid As UserControl.myC1TrueDBGrid
+    Friend WithEvents Label12 As UserControl.myLabel
+    Friend WithEvents Label13 As UserControl.myLabel
+    Friend WithEvents DetailGrid4 As UserControl.myC1TrueDBGrid
+    Friend WithEvents DetailGrid5 As UserControl.myC1TrueDBGrid
+    Friend WithEvents Label15 As UserControl.myLabel
+    Friend WithEvents Label16 As UserControl.myLabel
+    Friend WithEvents TotalLabel03 As UserControl.myLabel
+    Friend WithEvents Label147 As UserControl.myLabel
+    Friend WithEvents Label29 As UserControl.myLabel
+    Friend WithEvents Label30 As UserControl.myLabel
+    Friend WithEvents Label31 As UserControl.myLabel
+    Friend WithEvents Label2 As UserControl.myLabel
+    Friend WithEvents Label5 As UserControl.myLabel
+    Friend WithEvents Label6 As UserControl.myLabel
+    Friend WithEvents Label8 As UserControl.myLabel
+    Friend WithEvents Label27 As UserControl.myLabel
+    Friend WithEvents Label28 As UserControl.myLabel
+    Friend WithEvents Label32 As UserControl.myLabel
+    Friend WithEvents Label33 As UserControl.myLabel
+    Friend WithEvents Label34 As UserControl.myLabel
+    Friend WithEvents Label35 As UserControl.myLabel
+    Friend WithEvents Label36 As UserControl.myLabel
+    Friend WithEvents Label37 As UserControl.myLabel
+    Friend WithEvents Label11 As UserControl.myLabel
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents tabTab1 As UserControl.myTabControl
+    Friend WithEvents Label7 As UserControl.myLabel
+    Friend WithEvents Label14 As UserControl.myLabel
+    Friend WithEvents Label17 As UserControl.myLabel
+    Friend WithEvents TotalLabel04 As UserControl.myLabel
+    Friend WithEvents MyLabel1 As UserControl.myLabel
+    Friend WithEvents MyLabel2 As UserControl.myLabel
+    Friend WithEvents txtNinbun As UserControl.myTextBox
+    Friend WithEvents MyLabel4 As UserControl.myLabel
+    Friend WithEvents MyLabel6 As UserControl.myLabel
+    Friend WithEvents MyLabel3 As UserControl.myLabel
+    Friend WithEvents MyLabel5 As UserControl.myLabel
+    Friend WithEvents MyLabel7 As UserControl.myLabel
+    Friend WithEvents MyLabel8 As UserControl.myLabel
+    Friend WithEvents MyLabel9 As UserControl.myLabel
+End Class

@@ -1,0 +1,56 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyLabel312 As UserControl.myLabel
+    Friend WithEvents MyLabel313 As UserControl.myLabel
+    Friend WithEvents MyLabel314 As UserControl.myLabel
+    Friend WithEvents MyLabel316 As UserControl.myLabel
+    Friend WithEvents MyLabel317 As UserControl.myLabel
+    Friend WithEvents MyLabel318 As UserControl.myLabel
+    Friend WithEvents MyLabel315 As UserControl.myLabel
+    Friend WithEvents MyLabel320 As UserControl.myLabel
+    Friend WithEvents MyLabel321 As UserControl.myLabel
+    Friend WithEvents MyLabel322 As UserControl.myLabel
+    Friend WithEvents MyLabel302 As UserControl.myLabel
+    Friend WithEvents MyLabel303 As UserControl.myLabel
+    Friend WithEvents MyLabel306 As UserControl.myLabel
+    Friend WithEvents MyLabel307 As UserControl.myLabel
+    Friend WithEvents MyLabel310 As UserControl.myLabel
+    Friend WithEvents MyLabel311 As UserControl.myLabel
+    Friend WithEvents MyLabel326 As UserControl.myLabel
+    Friend WithEvents MyLabel327 As UserControl.myLabel
+    Friend WithEvents MyLabel328 As UserControl.myLabel
+    Friend WithEvents MyLabel329 As UserControl.myLabel
+    Friend WithEvents MyLabel331 As UserControl.myLabel
+    Friend WithEvents MyLabel332 As UserControl.myLabel
+    Friend WithEvents MyLabel334 As UserControl.myLabel
+    Friend WithEvents MyLabel335 As UserControl.myLabel
+    Friend WithEvents MyLabel336 As UserControl.myLabel
+    Friend WithEvents MyLabel337 As UserControl.myLabel
+    Friend WithEvents MyLabel338 As UserControl.myLabel
+    Friend WithEvents MyLabel339 As UserControl.myLabel
+    Friend WithEvents MyLabel340 As UserControl.myLabel
+    Friend WithEvents MyLabel341 As UserControl.myLabel
+    Friend WithEvents MyLabel344 As UserControl.myLabel
+    Friend WithEvents MyLabel348 As UserControl.myLabel
+    Friend WithEvents MyLabel330 As UserControl.myLabel
+    Friend WithEvents MyLabel364 As UserControl.myLabel
+    Friend WithEvents MyLabel365 As UserControl.myLabel
+    Friend WithEvents MyLabel366 As UserControl.myLabel
+    Friend WithEvents MyLabel370 As UserControl.myLabel
+    Friend WithEvents MyLabel371 As UserControl.myLabel
+    Friend WithEvents MyLabel375 As UserControl.myLabel
+    Friend WithEvents MyLabel376 As UserControl.myLabel
+    Friend WithEvents MyLabel377 As UserControl.myLabel
+    Friend WithEvents MyLabel378 As UserControl.myLabel
+    Friend WithEvents MyLabel379 As UserControl.myLabel
+    Friend WithEvents MyLabel380 As UserControl.myLabel
+    Friend WithEvents MyLabel392 As UserControl.myLabel
+    Friend WithEvents MyLabel397 As UserControl.myLabel
+    Friend WithEvents MyLabel390 As UserControl.myLabel
+    Friend WithEvents MyLabel391 As UserControl.myLabel
+    Friend WithEvents MyLabel396 As UserControl.myLabel
+    Friend WithEvents MyLabel372 As UserControl.myLabel
+    Friend WithEvents MyLabel386 As UserControl.myLabel
+    Friend WithEvents SyncedLabelMain As UserControl.myLabel
+End Class

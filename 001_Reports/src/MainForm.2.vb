@@ -1,0 +1,10 @@
+Option Explicit On 
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows フォーム デザイナで生成されたコード "
+
+#End Region
+
+End Class

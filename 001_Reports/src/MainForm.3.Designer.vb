@@ -1,0 +1,58 @@
+Partial Class MainForm
+	Inherits System.Windows.Forms.Form
+#Region "Windows フォーム デザイナで生成されたコード "
+	Friend WithEvents Group6Label15D As UserControl.myLabel
+	Friend WithEvents Group6Label15C As UserControl.myLabel
+	Friend WithEvents Group6Label15B As UserControl.myLabel
+	Friend WithEvents Group6Label13D As UserControl.myLabel
+	Friend WithEvents Group6Label12D As UserControl.myLabel
+	Friend WithEvents Group6Label12C As UserControl.myLabel
+	Friend WithEvents Group6Label12B As UserControl.myLabel
+	Friend WithEvents Group6Label10D As UserControl.myLabel
+	Friend WithEvents Group6Label09D As UserControl.myLabel
+	Friend WithEvents Group6Label09C As UserControl.myLabel
+	Friend WithEvents Group6Label09B As UserControl.myLabel
+	Friend WithEvents Group6Label07D As UserControl.myLabel
+	Friend WithEvents Group6Label07C As UserControl.myLabel
+	Friend WithEvents Group6Label07B As UserControl.myLabel
+	Friend WithEvents Group6Label04D As UserControl.myLabel
+	Friend WithEvents Group6Label04C As UserControl.myLabel
+	Friend WithEvents Group6Label04B As UserControl.myLabel
+	Friend WithEvents Group6Label02D As UserControl.myLabel
+	Friend WithEvents Group6Label02C As UserControl.myLabel
+	Friend WithEvents Group6Label02B As UserControl.myLabel
+	Friend WithEvents Group6Label01D As UserControl.myLabel
+	Friend WithEvents Group6Label01C As UserControl.myLabel
+	Friend WithEvents Group6Label01B As UserControl.myLabel
+	Friend WithEvents Group7Label26 As UserControl.myLabel
+	Friend WithEvents Group7Label23 As UserControl.myLabel
+	Friend WithEvents Group7Label22 As UserControl.myLabel
+	Friend WithEvents Group7Label20 As UserControl.myLabel
+	Friend WithEvents Group7Label18 As UserControl.myLabel
+	Friend WithEvents Group7Label15 As UserControl.myLabel
+	Friend WithEvents Group7Label12 As UserControl.myLabel
+	Friend WithEvents Group7Label11 As UserControl.myLabel
+	Friend WithEvents Group7Label09 As UserControl.myLabel
+	Friend WithEvents Group7Label07 As UserControl.myLabel
+	Friend WithEvents Group7Label04 As UserControl.myLabel
+	Friend WithEvents Group7Label02 As UserControl.myLabel
+	Friend WithEvents Group7TextBox21 As UserControl.myTextBox
+	Friend WithEvents Group7TextBox10 As UserControl.myTextBox
+	Friend WithEvents Group7Label01 As UserControl.myLabel
+	Friend WithEvents MyLabel213 As UserControl.myLabel
+	Friend WithEvents MyLabel212 As UserControl.myLabel
+	Friend WithEvents Group1Label04N As UserControl.myLabel
+	Friend WithEvents Group1Label00N As UserControl.myLabel
+	Friend WithEvents Group1Label03N As UserControl.myLabel
+	Friend WithEvents Group1Label02N As UserControl.myLabel
+	Friend WithEvents Group1Label01N As UserControl.myLabel
+	Friend WithEvents Label2 As UserControl.myLabel
+	Friend WithEvents MyLabel6 As UserControl.myLabel
+	Friend WithEvents Label6 As UserControl.myLabel
+	Friend WithEvents Label11 As UserControl.myLabel
+	Friend WithEvents MyLabel3 As UserControl.myLabel
+	Friend WithEvents MyLabel14 As UserControl.myLabel
+	Friend WithEvents MyLabel43 As UserControl.myLabel
+	Friend WithEvents MyLabel44 As UserControl.myLabel
+#End Region
+End Class

@@ -1,0 +1,56 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblLink1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents MyLabel45 As UserControl.myLabel
+    Friend WithEvents MyLabel79 As UserControl.myLabel
+    Friend WithEvents MyLabel93 As UserControl.myLabel
+    Friend WithEvents MyLabel95 As UserControl.myLabel
+    Friend WithEvents MyLabel78 As UserControl.myLabel
+    Friend WithEvents MyLabel98 As UserControl.myLabel
+    Friend WithEvents MyLabel96 As UserControl.myLabel
+    Friend WithEvents MyLabel126 As UserControl.myLabel
+    Friend WithEvents MyLabel77 As UserControl.myLabel
+    Friend WithEvents MyLabel100 As UserControl.myLabel
+    Friend WithEvents MyLabel99 As UserControl.myLabel
+    Friend WithEvents MyLabel72 As UserControl.myLabel
+    Friend WithEvents MyLabel73 As UserControl.myLabel
+    Friend WithEvents MyLabel71 As UserControl.myLabel
+    Friend WithEvents MyLabel80 As UserControl.myLabel
+    Friend WithEvents MyLabel81 As UserControl.myLabel
+    Friend WithEvents MyLabel203 As UserControl.myLabel
+    Friend WithEvents MyLabel26 As UserControl.myLabel
+    Friend WithEvents MyLabel27 As UserControl.myLabel
+    Friend WithEvents MyLabel21 As UserControl.myLabel
+    Friend WithEvents MyLabel20 As UserControl.myLabel
+    Friend WithEvents MyLabel25 As UserControl.myLabel
+    Friend WithEvents MyLabel19 As UserControl.myLabel
+    Friend WithEvents MyLabel24 As UserControl.myLabel
+    Friend WithEvents MyLabel23 As UserControl.myLabel
+    Friend WithEvents MyLabel18 As UserControl.myLabel
+    Friend WithEvents MyLabel17 As UserControl.myLabel
+    Friend WithEvents MyLabel22 As UserControl.myLabel
+    Friend WithEvents MyLabel16 As UserControl.myLabel
+    Friend WithEvents MyLabel28 As UserControl.myLabel
+    Friend WithEvents MyLabel15 As UserControl.myLabel
+    Friend WithEvents MyLabel115 As UserControl.myLabel
+    Friend WithEvents MyLabel114 As UserControl.myLabel
+    Friend WithEvents MyLabel201 As UserControl.myLabel
+    Friend WithEvents MyLabel124 As UserControl.myLabel
+    Friend WithEvents MyLabel123 As UserControl.myLabel
+    Friend WithEvents MyLabel70 As UserControl.myLabel
+    Friend WithEvents MyLabel68 As UserControl.myLabel
+    Friend WithEvents MyLabel59 As UserControl.myLabel
+    Friend WithEvents MyLabel66 As UserControl.myLabel
+    Friend WithEvents MyLabel62 As UserControl.myLabel
+    Friend WithEvents MyLabel67 As UserControl.myLabel
+    Friend WithEvents MyLabel69 As UserControl.myLabel
+    Friend WithEvents MyLabel119 As UserControl.myLabel
+    Friend WithEvents MyLabel53 As UserControl.myLabel
+    Friend WithEvents MyLabel128 As UserControl.myLabel
+    Friend WithEvents ShortcutLabel As UserControl.myLabel
+    Friend WithEvents Section4Option13 As System.Windows.Forms.RadioButton
+    Friend WithEvents ModeLabel As UserControl.myLabel
+    Friend WithEvents ModeRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents OptionRadio As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,5 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+#Region "Windows フォーム デザイナで生成されたコード "
+#End Region
+End Class

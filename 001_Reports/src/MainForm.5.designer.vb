@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5A As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5B As System.Windows.Forms.TabPage
+    Friend WithEvents MyLabel52 As UserControl.myLabel
+    Friend WithEvents MyLabel51 As UserControl.myLabel
+    Friend WithEvents MyLabel50 As UserControl.myLabel
+    Friend WithEvents MyLabel49 As UserControl.myLabel
+    Friend WithEvents MyLabel48 As UserControl.myLabel
+    Friend WithEvents MyLabel47 As UserControl.myLabel
+    Friend WithEvents MyLabel30 As UserControl.myLabel
+    Friend WithEvents MyLabel46 As UserControl.myLabel
+    Friend WithEvents MyLabel41 As UserControl.myLabel
+    Friend WithEvents MyLabel130 As UserControl.myLabel
+    Friend WithEvents MyLabel54 As UserControl.myLabel
+    Friend WithEvents MyLabel55 As UserControl.myLabel
+    Friend WithEvents MyLabel56 As UserControl.myLabel
+    Friend WithEvents MyLabel57 As UserControl.myLabel
+    Friend WithEvents MyLabel58 As UserControl.myLabel
+    Friend WithEvents MyLabel74 As UserControl.myLabel
+    Friend WithEvents MyLabel97 As UserControl.myLabel
+    Friend WithEvents MyLabel101 As UserControl.myLabel
+    Friend WithEvents MyLabel104 As UserControl.myLabel
+    Friend WithEvents MyLabel111 As UserControl.myLabel
+    Friend WithEvents MyLabel116 As UserControl.myLabel
+    Friend WithEvents MyLabel117 As UserControl.myLabel
+    Friend WithEvents MyLabel118 As UserControl.myLabel
+    Friend WithEvents MyLabel120 As UserControl.myLabel
+    Friend WithEvents MyLabel121 As UserControl.myLabel
+    Friend WithEvents MyLabel125 As UserControl.myLabel
+    Friend WithEvents MyLabel127 As UserControl.myLabel
+    Friend WithEvents MyLabel129 As UserControl.myLabel
+    Friend WithEvents MyLabel132 As UserControl.myLabel
+    Friend WithEvents MyLabel133 As UserControl.myLabel
+    Friend WithEvents MyLabel137 As UserControl.myLabel
+    Friend WithEvents MyLabel138 As UserControl.myLabel
+    Friend WithEvents MyLabel139 As UserControl.myLabel
+    Friend WithEvents MyLabel140 As UserControl.myLabel
+    Friend WithEvents MyLabel141 As UserControl.myLabel
+    Friend WithEvents MyLabel142 As UserControl.myLabel
+    Friend WithEvents MyLabel143 As UserControl.myLabel
+    Friend WithEvents MyLabel144 As UserControl.myLabel
+    Friend WithEvents MyLabel145 As UserControl.myLabel
+    Friend WithEvents MyLabel146 As UserControl.myLabel
+    Friend WithEvents MyLabel147 As UserControl.myLabel
+    Friend WithEvents MyLabel148 As UserControl.myLabel
+    Friend WithEvents MyLabel149 As UserControl.myLabel
+    Friend WithEvents MyLabel150 As UserControl.myLabel
+    Friend WithEvents MyLabel151 As UserControl.myLabel
+End Class

@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyLabel152 As UserControl.myLabel
+    Friend WithEvents MyLabel153 As UserControl.myLabel
+    Friend WithEvents MyLabel156 As UserControl.myLabel
+    Friend WithEvents MyLabel157 As UserControl.myLabel
+    Friend WithEvents MyLabel158 As UserControl.myLabel
+    Friend WithEvents MyLabel159 As UserControl.myLabel
+    Friend WithEvents MyLabel160 As UserControl.myLabel
+    Friend WithEvents MyLabel161 As UserControl.myLabel
+    Friend WithEvents MyLabel162 As UserControl.myLabel
+    Friend WithEvents MyLabel163 As UserControl.myLabel
+    Friend WithEvents MyLabel174 As UserControl.myLabel
+    Friend WithEvents MyLabel175 As UserControl.myLabel
+    Friend WithEvents MyLabel177 As UserControl.myLabel
+    Friend WithEvents MyLabel184 As UserControl.myLabel
+    Friend WithEvents MyLabel185 As UserControl.myLabel
+    Friend WithEvents MyLabel186 As UserControl.myLabel
+    Friend WithEvents MyLabel187 As UserControl.myLabel
+    Friend WithEvents MyLabel188 As UserControl.myLabel
+    Friend WithEvents MyLabel189 As UserControl.myLabel
+    Friend WithEvents Group5Item07Primary As UserControl.myLabel
+    Friend WithEvents Group5Item04Display As UserControl.myLabel
+    Friend WithEvents Group5Item04Caption As UserControl.myLabel
+    Friend WithEvents Group5Item04Badge As UserControl.myLabel
+    Friend WithEvents Group5Item05Display As UserControl.myLabel
+    Friend WithEvents Group5Item05Caption As UserControl.myLabel
+    Friend WithEvents Group5Item05Badge As UserControl.myLabel
+    Friend WithEvents Group5Item06Display As UserControl.myLabel
+    Friend WithEvents Group5Item06Caption As UserControl.myLabel
+    Friend WithEvents Group5Item06Badge As UserControl.myLabel
+    Friend WithEvents Group5Item07Display As UserControl.myLabel
+    Friend WithEvents Group5Item07Caption As UserControl.myLabel
+    Friend WithEvents Group5Item07Badge As UserControl.myLabel
+    Friend WithEvents Group5Item09Display As UserControl.myLabel
+    Friend WithEvents Group5Item09Caption As UserControl.myLabel
+    Friend WithEvents Group5Item09Badge As UserControl.myLabel
+    Friend WithEvents Group5Item08Display As UserControl.myLabel
+    Friend WithEvents Group5Item08Caption As UserControl.myLabel
+    Friend WithEvents Group5Item08Badge As UserControl.myLabel
+    Friend WithEvents Group5Item11Display As UserControl.myLabel
+    Friend WithEvents Group5Item11Caption As UserControl.myLabel
+    Friend WithEvents Group5Item11Badge As UserControl.myLabel
+    Friend WithEvents Group5Item10Display As UserControl.myLabel
+    Friend WithEvents Group5Item10Caption As UserControl.myLabel
+    Friend WithEvents Group5Item10Badge As UserControl.myLabel
+    Friend WithEvents Group5Item08Primary As UserControl.myLabel
+    Friend WithEvents Group5Item10Primary As UserControl.myLabel
+    Friend WithEvents Group5Item09Primary As UserControl.myLabel
+    Friend WithEvents Group5Item11Primary As UserControl.myLabel
+    Friend WithEvents Group5Item20Display As UserControl.myLabel
+    Friend WithEvents Group5Item20Caption As UserControl.myLabel
+    Friend WithEvents Group5Item20Badge As UserControl.myLabel
+    Friend WithEvents Group5Item21Display As UserControl.myLabel
+End Class

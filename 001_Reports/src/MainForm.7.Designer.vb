@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StatusLabelC As UserControl.myLabel
+    Friend WithEvents StatusLabelB As UserControl.myLabel
+    Friend WithEvents DetailLabelD As UserControl.myLabel
+    Friend WithEvents DetailLabelC As UserControl.myLabel
+    Friend WithEvents DetailLabelB As UserControl.myLabel
+    Friend WithEvents MyLabel154 As UserControl.myLabel
+    Friend WithEvents MyLabel155 As UserControl.myLabel
+    Friend WithEvents MyLabel178 As UserControl.myLabel
+    Friend WithEvents MyLabel179 As UserControl.myLabel
+    Friend WithEvents MyLabel190 As UserControl.myLabel
+    Friend WithEvents MyLabel191 As UserControl.myLabel
+    Friend WithEvents MyLabel192 As UserControl.myLabel
+    Friend WithEvents MyLabel193 As UserControl.myLabel
+    Friend WithEvents MyLabel196 As UserControl.myLabel
+    Friend WithEvents MyLabel197 As UserControl.myLabel
+    Friend WithEvents MyLabel198 As UserControl.myLabel
+    Friend WithEvents MyLabel199 As UserControl.myLabel
+    Friend WithEvents MyLabel202 As UserControl.myLabel
+    Friend WithEvents MyLabel204 As UserControl.myLabel
+    Friend WithEvents MyLabel214 As UserControl.myLabel
+    Friend WithEvents tabTab2 As UserControl.myTabControl
+    Friend WithEvents MyLabel180 As UserControl.myLabel
+    Friend WithEvents MyLabel182 As UserControl.myLabel
+    Friend WithEvents ExampleLabel205P As UserControl.myLabel
+    Friend WithEvents ExampleLabel204P As UserControl.myLabel
+    Friend WithEvents ExampleLabel203P As UserControl.myLabel
+    Friend WithEvents ExampleLabel206K As UserControl.myLabel
+    Friend WithEvents ExampleLabel205K As UserControl.myLabel
+    Friend WithEvents ExampleLabel204K As UserControl.myLabel
+    Friend WithEvents ExampleLabel203K As UserControl.myLabel
+    Friend WithEvents ExampleLabel301D As UserControl.myLabel
+    Friend WithEvents ExampleLabel301E As UserControl.myLabel
+    Friend WithEvents ExampleLabel202P As UserControl.myLabel
+    Friend WithEvents ExampleLabel202K As UserControl.myLabel
+    Friend WithEvents ExampleLabel201P As UserControl.myLabel
+    Friend WithEvents ExampleLabel201K As UserControl.myLabel
+    Friend WithEvents ExampleLabel563S As UserControl.myLabel
+    Friend WithEvents ExampleLabel540S As UserControl.myLabel
+    Friend WithEvents ExampleLabel463S As UserControl.myLabel
+    Friend WithEvents ExampleLabel463K As UserControl.myLabel
+    Friend WithEvents ExampleLabel440S As UserControl.myLabel
+    Friend WithEvents ExampleLabel440K As UserControl.myLabel
+    Friend WithEvents ExampleTextBox100 As UserControl.myTextBox
+    Friend WithEvents NoteLabel01C As UserControl.myLabel
+    Friend WithEvents NoteLabel021C As UserControl.myLabel
+    Friend WithEvents NoteLabel022C As UserControl.myLabel
+    Friend WithEvents NoteLabel03C As UserControl.myLabel
+    Friend WithEvents NoteLabel00C As UserControl.myLabel
+    Friend WithEvents NoteLabel07B As UserControl.myLabel
+    Friend WithEvents NoteLabel07A As UserControl.myLabel
+    Friend WithEvents NoteLabel07D As UserControl.myLabel
+    Friend WithEvents NoteUnitLabel07D As UserControl.myLabel
+End Class

@@ -1,0 +1,56 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SyncLabelSlot01 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot02 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot03 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot04 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot05 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot06 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot07 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot08 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot09 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot10 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot11 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot12 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot13 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot14 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot15 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot16 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot17 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot18 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot19 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot20 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot21 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot22 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot23 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot24 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot25 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot26 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot27 As UserControl.myLabel
+    Friend WithEvents MyLabel181 As UserControl.myLabel
+    Friend WithEvents MyLabel183 As UserControl.myLabel
+    Friend WithEvents MyLabel194 As UserControl.myLabel
+    Friend WithEvents MyLabel195 As UserControl.myLabel
+    Friend WithEvents MyLabel200 As UserControl.myLabel
+    Friend WithEvents MyLabel205 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot34 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot35 As UserControl.myLabel
+    Friend WithEvents MyLabel215 As UserControl.myLabel
+    Friend WithEvents Section1Row06UpperLabelK As UserControl.myLabel
+    Friend WithEvents MyLabel216 As UserControl.myLabel
+    Friend WithEvents Section1Row05UpperLabelK As UserControl.myLabel
+    Friend WithEvents MyLabel217 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot41 As UserControl.myLabel
+    Friend WithEvents MyLabel218 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot43 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot44 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot45 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot46 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot47 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot48 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot49 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot50 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot51 As UserControl.myLabel
+    Friend WithEvents SyncLabelSlot52 As UserControl.myLabel
+End Class

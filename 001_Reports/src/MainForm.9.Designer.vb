@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyLabel229 As UserControl.myLabel
+    Friend WithEvents MyLabel230 As UserControl.myLabel
+    Friend WithEvents MyLabel231 As UserControl.myLabel
+    Friend WithEvents Row03TitleLabel As UserControl.myLabel
+    Friend WithEvents Page3Row12B As UserControl.myTextBox
+    Friend WithEvents MyLabel232 As UserControl.myLabel
+    Friend WithEvents MyLabel233 As UserControl.myLabel
+    Friend WithEvents MyLabel234 As UserControl.myLabel
+    Friend WithEvents MyLabel235 As UserControl.myLabel
+    Friend WithEvents MyLabel236 As UserControl.myLabel
+    Friend WithEvents MyLabel237 As UserControl.myLabel
+    Friend WithEvents Row09PriceLabel As UserControl.myLabel
+    Friend WithEvents Row09DescLabel As UserControl.myLabel
+    Friend WithEvents Page4Row09C As UserControl.myTextBox
+    Friend WithEvents Page4Row09B As UserControl.myTextBox
+    Friend WithEvents MyLabel260 As UserControl.myLabel
+    Friend WithEvents MyLabel262 As UserControl.myLabel
+    Friend WithEvents MyLabel284 As UserControl.myLabel
+    Friend WithEvents MyLabel287 As UserControl.myLabel
+    Friend WithEvents Row12PriceLabel As UserControl.myLabel
+    Friend WithEvents Row12DescLabel As UserControl.myLabel
+    Friend WithEvents Row12CodeLabel As UserControl.myLabel
+    Friend WithEvents Row12NameLabel As UserControl.myLabel
+    Friend WithEvents Ex2Row06PriceLabel As UserControl.myLabel
+    Friend WithEvents TabPageFour As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageThree As System.Windows.Forms.TabPage
+    Friend WithEvents Row19DescLabel As UserControl.myLabel
+    Friend WithEvents Row19CodeLabel As UserControl.myLabel
+    Friend WithEvents Row19NameLabel As UserControl.myLabel
+    Friend WithEvents MyLabel269 As UserControl.myLabel
+    Friend WithEvents MyLabel271 As UserControl.myLabel
+    Friend WithEvents Row18DescLabel As UserControl.myLabel
+    Friend WithEvents Row18CodeLabel As UserControl.myLabel
+    Friend WithEvents Row18NameLabel As UserControl.myLabel
+    Friend WithEvents Row17DescLabel As UserControl.myLabel
+    Friend WithEvents Row17CodeLabel As UserControl.myLabel
+    Friend WithEvents Row17NameLabel As UserControl.myLabel
+    Friend WithEvents Row16DescLabel As UserControl.myLabel
+    Friend WithEvents Row16CodeLabel As UserControl.myLabel
+    Friend WithEvents Row16NameLabel As UserControl.myLabel
+    Friend WithEvents Row15DescLabel As UserControl.myLabel
+    Friend WithEvents Row15CodeLabel As UserControl.myLabel
+    Friend WithEvents Row15NameLabel As UserControl.myLabel
+    Friend WithEvents Row14DescLabel As UserControl.myLabel
+    Friend WithEvents Row14CodeLabel As UserControl.myLabel
+    Friend WithEvents Row14NameLabel As UserControl.myLabel
+    Friend WithEvents Row13DescLabel As UserControl.myLabel
+    Friend WithEvents Row13CodeLabel As UserControl.myLabel
+    Friend WithEvents Row13NameLabel As UserControl.myLabel
+    Friend WithEvents MyLabel164 As UserControl.myLabel
+    Friend WithEvents MyLabel165 As UserControl.myLabel
+    Friend WithEvents MyLabel166 As UserControl.myLabel
+End Class

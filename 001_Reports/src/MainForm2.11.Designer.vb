@@ -1,0 +1,57 @@
+Partial Public Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyLabel54 As UserControl.myLabel
+    Friend WithEvents MyLabel55 As UserControl.myLabel
+    Friend WithEvents LabelSlot03 As UserControl.myLabel
+    Friend WithEvents LabelSlot04 As UserControl.myLabel
+    Friend WithEvents LabelSlot05 As UserControl.myLabel
+    Friend WithEvents LabelSlot06 As UserControl.myLabel
+    Friend WithEvents TextBoxSlot07 As UserControl.myTextBox
+    Friend WithEvents LabelSlot08 As UserControl.myLabel
+    Friend WithEvents LabelSlot09 As UserControl.myLabel
+    Friend WithEvents TextBoxSlot10 As UserControl.myTextBox
+    Friend WithEvents LabelSlot11 As UserControl.myLabel
+    Friend WithEvents LabelSlot122 As UserControl.myLabel
+    Friend WithEvents LabelSlot132 As UserControl.myLabel
+    Friend WithEvents LabelSlot142 As UserControl.myLabel
+    Friend WithEvents LabelSlot152 As UserControl.myLabel
+    Friend WithEvents LabelSlot162 As UserControl.myLabel
+    Friend WithEvents LabelSlot172 As UserControl.myLabel
+    Friend WithEvents LabelSlot182 As UserControl.myLabel
+    Friend WithEvents LabelSlot192 As UserControl.myLabel
+    Friend WithEvents TextBoxSlot20 As UserControl.myTextBox
+    Friend WithEvents LabelSlot212 As UserControl.myLabel
+    Friend WithEvents TextBoxSlot22 As UserControl.myTextBox
+    Friend WithEvents LabelSlot232 As UserControl.myLabel
+    Friend WithEvents LabelSlot242 As UserControl.myLabel
+    Friend WithEvents LabelSlot252 As UserControl.myLabel
+    Friend WithEvents LabelSlot262 As UserControl.myLabel
+    Friend WithEvents LabelSlot272 As UserControl.myLabel
+    Friend WithEvents LabelSlot282 As UserControl.myLabel
+    Friend WithEvents LabelSlot292 As UserControl.myLabel
+    Friend WithEvents LabelSlot302 As UserControl.myLabel
+    Friend WithEvents LabelSlot312 As UserControl.myLabel
+    Friend WithEvents LabelSlot322 As UserControl.myLabel
+    Friend WithEvents LabelSlot332 As UserControl.myLabel
+    Friend WithEvents LabelSlot342 As UserControl.myLabel
+    Friend WithEvents LabelSlot352 As UserControl.myLabel
+    Friend WithEvents LabelSlot362 As UserControl.myLabel
+    Friend WithEvents LabelSlot372 As UserControl.myLabel
+    Friend WithEvents LabelSlot382 As UserControl.myLabel
+    Friend WithEvents LabelSlot392 As UserControl.myLabel
+    Friend WithEvents LabelSlot402 As UserControl.myLabel
+    Friend WithEvents LabelSlot412 As UserControl.myLabel
+    Friend WithEvents LabelSlot422 As UserControl.myLabel
+    Friend WithEvents LabelSlot432 As UserControl.myLabel
+    Friend WithEvents LabelSlot442 As UserControl.myLabel
+    Friend WithEvents LabelSlot452 As UserControl.myLabel
+    Friend WithEvents LabelSlot462 As UserControl.myLabel
+    Friend WithEvents LabelSlot472 As UserControl.myLabel
+    Friend WithEvents LabelSlot482 As UserControl.myLabel
+    Friend WithEvents LabelSlot492 As UserControl.myLabel
+    Friend WithEvents LabelSlot503 As UserControl.myLabel
+    Friend WithEvents LabelSlot513 As UserControl.myLabel
+    Friend WithEvents LabelSlot522 As UserControl.myLabel
+    Friend WithEvents LabelSlot532 As UserControl.myLabel
+End Class

@@ -1,0 +1,57 @@
+Partial Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyLabel58 As UserControl.myLabel
+    Friend WithEvents MyLabel59 As UserControl.myLabel
+    Friend WithEvents MyLabel78 As UserControl.myLabel
+    Friend WithEvents MyLabel82 As UserControl.myLabel
+    Friend WithEvents MyLabel84 As UserControl.myLabel
+    Friend WithEvents MyLabel86 As UserControl.myLabel
+    Friend WithEvents MyLabel88 As UserControl.myLabel
+    Friend WithEvents MyLabel87 As UserControl.myLabel
+    Friend WithEvents MyLabel89 As UserControl.myLabel
+    Friend WithEvents MyLabel90 As UserControl.myLabel
+    Friend WithEvents MyLabel97 As UserControl.myLabel
+    Friend WithEvents LabelSlot12 As UserControl.myLabel
+    Friend WithEvents LabelSlot13 As UserControl.myLabel
+    Friend WithEvents LabelSlot14 As UserControl.myLabel
+    Friend WithEvents LabelSlot15 As UserControl.myLabel
+    Friend WithEvents LabelSlot16 As UserControl.myLabel
+    Friend WithEvents LabelSlot17 As UserControl.myLabel
+    Friend WithEvents LabelSlot18 As UserControl.myLabel
+    Friend WithEvents LabelSlot19 As UserControl.myLabel
+    Friend WithEvents LabelSlot20 As UserControl.myLabel
+    Friend WithEvents MyLabel62 As UserControl.myLabel
+    Friend WithEvents MyLabel69 As UserControl.myLabel
+    Friend WithEvents MyLabel73 As UserControl.myLabel
+    Friend WithEvents MyLabel75 As UserControl.myLabel
+    Friend WithEvents MyLabel77 As UserControl.myLabel
+    Friend WithEvents MyLabel80 As UserControl.myLabel
+    Friend WithEvents MyLabel83 As UserControl.myLabel
+    Friend WithEvents MyLabel91 As UserControl.myLabel
+    Friend WithEvents MyLabel104 As UserControl.myLabel
+    Friend WithEvents MyLabel118 As UserControl.myLabel
+    Friend WithEvents MyLabel121 As UserControl.myLabel
+    Friend WithEvents MyLabel132 As UserControl.myLabel
+    Friend WithEvents MyLabel199 As UserControl.myLabel
+    Friend WithEvents MyLabel215 As UserControl.myLabel
+    Friend WithEvents MyLabel217 As UserControl.myLabel
+    Friend WithEvents MyLabel219 As UserControl.myLabel
+    Friend WithEvents MyLabel221 As UserControl.myLabel
+    Friend WithEvents MyLabel223 As UserControl.myLabel
+    Friend WithEvents MyLabel225 As UserControl.myLabel
+    Friend WithEvents MyLabel227 As UserControl.myLabel
+    Friend WithEvents MyLabel260 As UserControl.myLabel
+    Friend WithEvents MyLabel287 As UserControl.myLabel
+    Friend WithEvents MyLabel289 As UserControl.myLabel
+    Friend WithEvents MyLabel229 As UserControl.myLabel
+    Friend WithEvents MyLabel230 As UserControl.myLabel
+    Friend WithEvents MyLabel231 As UserControl.myLabel
+    Friend WithEvents MyLabel233 As UserControl.myLabel
+    Friend WithEvents MyLabel235 As UserControl.myLabel
+    Friend WithEvents MyLabel237 As UserControl.myLabel
+    Friend WithEvents LabelSlot502 As UserControl.myLabel
+    Friend WithEvents LabelSlot512 As UserControl.myLabel
+    Friend WithEvents LabelSlot52 As UserControl.myLabel
+    Friend WithEvents LabelSlot53 As UserControl.myLabel
+End Class

@@ -1,0 +1,56 @@
+Partial Class MainForm2
+	Inherits System.Windows.Forms.Form
+
+	Friend WithEvents Row09LowerDLabel As UserControl.myLabel
+	Friend WithEvents Row09UpperDLabel As UserControl.myLabel
+	Friend WithEvents Row09UpperCLabel As UserControl.myLabel
+	Friend WithEvents Row09UpperBLabel As UserControl.myLabel
+	Friend WithEvents Row09LowerBTextBox As UserControl.myTextBox
+	Friend WithEvents Row09UpperALabel As UserControl.myLabel
+	Friend WithEvents Row09LowerATextBox As UserControl.myTextBox
+	Friend WithEvents Row31UpperDLabel As UserControl.myLabel
+	Friend WithEvents Row31UpperCLabel As UserControl.myLabel
+	Friend WithEvents Row31UpperBLabel As UserControl.myLabel
+	Friend WithEvents Row31UpperALabel As UserControl.myLabel
+	Friend WithEvents Row18LowerDLabel As UserControl.myLabel
+	Friend WithEvents Row18UpperDLabel As UserControl.myLabel
+	Friend WithEvents Row18UpperCLabel As UserControl.myLabel
+	Friend WithEvents Row18UpperBLabel As UserControl.myLabel
+	Friend WithEvents Row18LowerBTextBox As UserControl.myTextBox
+	Friend WithEvents Row18UpperALabel As UserControl.myLabel
+	Friend WithEvents Row18LowerATextBox As UserControl.myTextBox
+	Friend WithEvents Row30LowerDLabel As UserControl.myLabel
+	Friend WithEvents Row30UpperDLabel As UserControl.myLabel
+	Friend WithEvents Row30UpperCLabel As UserControl.myLabel
+	Friend WithEvents Row30UpperBLabel As UserControl.myLabel
+	Friend WithEvents Row30LowerBTextBox As UserControl.myTextBox
+	Friend WithEvents Row30UpperALabel As UserControl.myLabel
+	Friend WithEvents Row30LowerATextBox As UserControl.myTextBox
+	Friend WithEvents Row17LowerDLabel As UserControl.myLabel
+	Friend WithEvents Row17UpperDLabel As UserControl.myLabel
+	Friend WithEvents Row17UpperCLabel As UserControl.myLabel
+	Friend WithEvents Row17UpperBLabel As UserControl.myLabel
+	Friend WithEvents Row17LowerBTextBox As UserControl.myTextBox
+	Friend WithEvents Row17UpperALabel As UserControl.myLabel
+	Friend WithEvents Row17LowerATextBox As UserControl.myTextBox
+	Friend WithEvents Row29LowerDLabel As UserControl.myLabel
+	Friend WithEvents Row29UpperDLabel As UserControl.myLabel
+	Friend WithEvents Row29UpperCLabel As UserControl.myLabel
+	Friend WithEvents Row29UpperBLabel As UserControl.myLabel
+	Friend WithEvents Row29LowerBTextBox As UserControl.myTextBox
+	Friend WithEvents Row29UpperALabel As UserControl.myLabel
+	Friend WithEvents Row29LowerATextBox As UserControl.myTextBox
+	Friend WithEvents Row28LowerDLabel As UserControl.myLabel
+	Friend WithEvents Row28UpperDLabel As UserControl.myLabel
+	Friend WithEvents Row28UpperCLabel As UserControl.myLabel
+	Friend WithEvents Row28UpperBLabel As UserControl.myLabel
+	Friend WithEvents Row28LowerBTextBox As UserControl.myTextBox
+	Friend WithEvents Row28UpperALabel As UserControl.myLabel
+	Friend WithEvents Row28LowerATextBox As UserControl.myTextBox
+	Friend WithEvents Row27LowerDLabel As UserControl.myLabel
+	Friend WithEvents Row27UpperDLabel As UserControl.myLabel
+	Friend WithEvents Row27UpperCLabel As UserControl.myLabel
+	Friend WithEvents Row27UpperBLabel As UserControl.myLabel
+	Friend WithEvents Row27LowerBTextBox As UserControl.myTextBox
+	Friend WithEvents Row27UpperALabel As UserControl.myLabel
+End Class

@@ -1,0 +1,56 @@
+Partial Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents InputBox27LowerA As UserControl.myTextBox
+    Friend WithEvents Caption26LowerD As UserControl.myLabel
+    Friend WithEvents Caption26UpperD As UserControl.myLabel
+    Friend WithEvents Caption26UpperC As UserControl.myLabel
+    Friend WithEvents Caption26UpperB As UserControl.myLabel
+    Friend WithEvents InputBox26LowerB As UserControl.myTextBox
+    Friend WithEvents Caption26UpperA As UserControl.myLabel
+    Friend WithEvents InputBox26LowerA As UserControl.myTextBox
+    Friend WithEvents Caption25LowerD As UserControl.myLabel
+    Friend WithEvents Caption25UpperD As UserControl.myLabel
+    Friend WithEvents Caption25UpperC As UserControl.myLabel
+    Friend WithEvents Caption25UpperB As UserControl.myLabel
+    Friend WithEvents InputBox25LowerB As UserControl.myTextBox
+    Friend WithEvents Caption25UpperA As UserControl.myLabel
+    Friend WithEvents InputBox25LowerA As UserControl.myTextBox
+    Friend WithEvents Caption24LowerD As UserControl.myLabel
+    Friend WithEvents Caption24UpperD As UserControl.myLabel
+    Friend WithEvents Caption24UpperC As UserControl.myLabel
+    Friend WithEvents Caption24UpperB As UserControl.myLabel
+    Friend WithEvents InputBox24LowerB As UserControl.myTextBox
+    Friend WithEvents Caption24UpperA As UserControl.myLabel
+    Friend WithEvents InputBox24LowerA As UserControl.myTextBox
+    Friend WithEvents Caption22LowerD As UserControl.myLabel
+    Friend WithEvents Caption22UpperD As UserControl.myLabel
+    Friend WithEvents Caption22UpperC As UserControl.myLabel
+    Friend WithEvents Caption22UpperB As UserControl.myLabel
+    Friend WithEvents InputBox22LowerB As UserControl.myTextBox
+    Friend WithEvents Caption22UpperA As UserControl.myLabel
+    Friend WithEvents InputBox22LowerA As UserControl.myTextBox
+    Friend WithEvents Caption21LowerD As UserControl.myLabel
+    Friend WithEvents Caption21UpperD As UserControl.myLabel
+    Friend WithEvents Caption21UpperC As UserControl.myLabel
+    Friend WithEvents Caption21UpperB As UserControl.myLabel
+    Friend WithEvents InputBox21LowerB As UserControl.myTextBox
+    Friend WithEvents Caption21UpperA As UserControl.myLabel
+    Friend WithEvents InputBox21LowerA As UserControl.myTextBox
+    Friend WithEvents Caption19LowerD As UserControl.myLabel
+    Friend WithEvents Caption19UpperD As UserControl.myLabel
+    Friend WithEvents Caption19UpperC As UserControl.myLabel
+    Friend WithEvents Caption19UpperB As UserControl.myLabel
+    Friend WithEvents InputBox19LowerB As UserControl.myTextBox
+    Friend WithEvents Caption19UpperA As UserControl.myLabel
+    Friend WithEvents InputBox19LowerA As UserControl.myTextBox
+    Friend WithEvents Caption31LowerD As UserControl.myLabel
+    Friend WithEvents Caption31LowerC As UserControl.myLabel
+    Friend WithEvents Caption31LowerB As UserControl.myLabel
+    Friend WithEvents Caption31LowerA As UserControl.myLabel
+    Friend WithEvents MyLabel102 As UserControl.myLabel
+    Friend WithEvents MyLabel103 As UserControl.myLabel
+    Friend WithEvents MyLabel105 As UserControl.myLabel
+    Friend WithEvents MyLabel106 As UserControl.myLabel
+    Friend WithEvents MyLabel107 As UserControl.myLabel
+End Class

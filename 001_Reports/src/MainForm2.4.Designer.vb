@@ -1,0 +1,56 @@
+Partial Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyLabel108 As UserControl.myLabel
+    Friend WithEvents MyLabel109 As UserControl.myLabel
+    Friend WithEvents MyLabel110 As UserControl.myLabel
+    Friend WithEvents MyLabel112 As UserControl.myLabel
+    Friend WithEvents MyLabel113 As UserControl.myLabel
+    Friend WithEvents Cell01K As UserControl.myLabel
+    Friend WithEvents Cell04LD As UserControl.myLabel
+    Friend WithEvents Cell04UD As UserControl.myLabel
+    Friend WithEvents Cell04UC As UserControl.myLabel
+    Friend WithEvents Cell04UB As UserControl.myLabel
+    Friend WithEvents Cell04UA As UserControl.myLabel
+    Friend WithEvents Cell04K As UserControl.myLabel
+    Friend WithEvents Cell00LD As UserControl.myLabel
+    Friend WithEvents Cell00UD As UserControl.myLabel
+    Friend WithEvents Cell00UC As UserControl.myLabel
+    Friend WithEvents Cell00UB As UserControl.myLabel
+    Friend WithEvents Input00LB As UserControl.myTextBox
+    Friend WithEvents Cell00UA As UserControl.myLabel
+    Friend WithEvents Input00LA As UserControl.myTextBox
+    Friend WithEvents Cell00K As UserControl.myLabel
+    Friend WithEvents Cell03LD As UserControl.myLabel
+    Friend WithEvents Cell03UD As UserControl.myLabel
+    Friend WithEvents Cell03UC As UserControl.myLabel
+    Friend WithEvents Cell03UB As UserControl.myLabel
+    Friend WithEvents Input03LB As UserControl.myTextBox
+    Friend WithEvents Cell03UA As UserControl.myLabel
+    Friend WithEvents Input03LA As UserControl.myTextBox
+    Friend WithEvents Cell022LD As UserControl.myLabel
+    Friend WithEvents Cell022UD As UserControl.myLabel
+    Friend WithEvents Cell022UC As UserControl.myLabel
+    Friend WithEvents Cell022UB As UserControl.myLabel
+    Friend WithEvents Input022LB As UserControl.myTextBox
+    Friend WithEvents Cell022UA As UserControl.myLabel
+    Friend WithEvents Input022LA As UserControl.myTextBox
+    Friend WithEvents Cell021LD As UserControl.myLabel
+    Friend WithEvents Cell021UD As UserControl.myLabel
+    Friend WithEvents Cell021UC As UserControl.myLabel
+    Friend WithEvents Cell021UB As UserControl.myLabel
+    Friend WithEvents Input021LB As UserControl.myTextBox
+    Friend WithEvents Cell021UA As UserControl.myLabel
+    Friend WithEvents Input021LA As UserControl.myTextBox
+    Friend WithEvents Cell01LD As UserControl.myLabel
+    Friend WithEvents Cell01UD As UserControl.myLabel
+    Friend WithEvents Cell01UC As UserControl.myLabel
+    Friend WithEvents Cell01UB As UserControl.myLabel
+    Friend WithEvents Input01LB As UserControl.myTextBox
+    Friend WithEvents Cell01UA As UserControl.myLabel
+    Friend WithEvents Input01LA As UserControl.myTextBox
+    Friend WithEvents Cell03K As UserControl.myLabel
+    Friend WithEvents Cell022K As UserControl.myLabel
+    Friend WithEvents Cell021K As UserControl.myLabel
+    Friend WithEvents Cell04LC As UserControl.myLabel
+End Class

@@ -1,0 +1,56 @@
+Partial Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyLabel248 As UserControl.myLabel
+    Friend WithEvents MyLabel249 As UserControl.myLabel
+    Friend WithEvents MyLabel252 As UserControl.myLabel
+    Friend WithEvents MyLabel253 As UserControl.myLabel
+    Friend WithEvents MyLabel254 As UserControl.myLabel
+    Friend WithEvents MyLabel255 As UserControl.myLabel
+    Friend WithEvents MyLabel256 As UserControl.myLabel
+    Friend WithEvents MyLabel257 As UserControl.myLabel
+    Friend WithEvents MyLabel261 As UserControl.myLabel
+    Friend WithEvents MyLabel264 As UserControl.myLabel
+    Friend WithEvents MyLabel265 As UserControl.myLabel
+    Friend WithEvents MyLabel266 As UserControl.myLabel
+    Friend WithEvents MyLabel267 As UserControl.myLabel
+    Friend WithEvents MyLabel268 As UserControl.myLabel
+    Friend WithEvents MyLabel269 As UserControl.myLabel
+    Friend WithEvents MyLabel270 As UserControl.myLabel
+    Friend WithEvents MyLabel271 As UserControl.myLabel
+    Friend WithEvents MyLabel272 As UserControl.myLabel
+    Friend WithEvents MyLabel273 As UserControl.myLabel
+    Friend WithEvents MyLabel263 As UserControl.myLabel
+    Friend WithEvents MyLabel274 As UserControl.myLabel
+    Friend WithEvents MyLabel239 As UserControl.myLabel
+    Friend WithEvents MyLabel240 As UserControl.myLabel
+    Friend WithEvents MyLabel275 As UserControl.myLabel
+    Friend WithEvents MyLabel276 As UserControl.myLabel
+    Friend WithEvents MyLabel277 As UserControl.myLabel
+    Friend WithEvents MyLabel278 As UserControl.myLabel
+    Friend WithEvents MyLabel279 As UserControl.myLabel
+    Friend WithEvents MyLabel280 As UserControl.myLabel
+    Friend WithEvents MyLabel281 As UserControl.myLabel
+    Friend WithEvents MyLabel282 As UserControl.myLabel
+    Friend WithEvents MyLabel283 As UserControl.myLabel
+    Friend WithEvents MyLabel284 As UserControl.myLabel
+    Friend WithEvents MyLabel285 As UserControl.myLabel
+    Friend WithEvents MyLabel286 As UserControl.myLabel
+    Friend WithEvents MyLabel250 As UserControl.myLabel
+    Friend WithEvents MyLabel258 As UserControl.myLabel
+    Friend WithEvents MyLabel291 As UserControl.myLabel
+    Friend WithEvents MyLabel301 As UserControl.myLabel
+    Friend WithEvents MyLabel305 As UserControl.myLabel
+    Friend WithEvents MyLabel312 As UserControl.myLabel
+    Friend WithEvents MyLabel313 As UserControl.myLabel
+    Friend WithEvents MyLabel314 As UserControl.myLabel
+    Friend WithEvents MyLabel316 As UserControl.myLabel
+    Friend WithEvents MyLabel317 As UserControl.myLabel
+    Friend WithEvents MyLabel318 As UserControl.myLabel
+    Friend WithEvents MyLabel319 As UserControl.myLabel
+    Friend WithEvents MyLabel315 As UserControl.myLabel
+    Friend WithEvents MyLabel320 As UserControl.myLabel
+    Friend WithEvents MyLabel321 As UserControl.myLabel
+    Friend WithEvents MyLabel322 As UserControl.myLabel
+    Friend WithEvents MyLabel323 As UserControl.myLabel
+End Class

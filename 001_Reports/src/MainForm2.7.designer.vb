@@ -1,0 +1,57 @@
+Partial Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyLabel324 As UserControl.myLabel
+    Friend WithEvents MyLabel325 As UserControl.myLabel
+    Friend WithEvents MyLabel302 As UserControl.myLabel
+    Friend WithEvents MyLabel303 As UserControl.myLabel
+    Friend WithEvents MyLabel304 As UserControl.myLabel
+    Friend WithEvents MyLabel306 As UserControl.myLabel
+    Friend WithEvents MyLabel307 As UserControl.myLabel
+    Friend WithEvents MyLabel308 As UserControl.myLabel
+    Friend WithEvents MyLabel310 As UserControl.myLabel
+    Friend WithEvents MyLabel311 As UserControl.myLabel
+    Friend WithEvents MyLabel326 As UserControl.myLabel
+    Friend WithEvents MyLabel327 As UserControl.myLabel
+    Friend WithEvents MyLabel328 As UserControl.myLabel
+    Friend WithEvents MyLabel329 As UserControl.myLabel
+    Friend WithEvents MyLabel331 As UserControl.myLabel
+    Friend WithEvents MyLabel332 As UserControl.myLabel
+    Friend WithEvents MyLabel333 As UserControl.myLabel
+    Friend WithEvents MyLabel334 As UserControl.myLabel
+    Friend WithEvents MyLabel335 As UserControl.myLabel
+    Friend WithEvents MyLabel336 As UserControl.myLabel
+    Friend WithEvents MyLabel337 As UserControl.myLabel
+    Friend WithEvents MyLabel338 As UserControl.myLabel
+    Friend WithEvents MyLabel339 As UserControl.myLabel
+    Friend WithEvents MyLabel340 As UserControl.myLabel
+    Friend WithEvents MyLabel341 As UserControl.myLabel
+    Friend WithEvents MyLabel342 As UserControl.myLabel
+    Friend WithEvents MyLabel344 As UserControl.myLabel
+    Friend WithEvents MyLabel345 As UserControl.myLabel
+    Friend WithEvents MyLabel347 As UserControl.myLabel
+    Friend WithEvents MyLabel348 As UserControl.myLabel
+    Friend WithEvents MyLabel330 As UserControl.myLabel
+    Friend WithEvents MyLabel362 As UserControl.myLabel
+    Friend WithEvents MyLabel364 As UserControl.myLabel
+    Friend WithEvents MyLabel365 As UserControl.myLabel
+    Friend WithEvents MyLabel366 As UserControl.myLabel
+    Friend WithEvents MyLabel367 As UserControl.myLabel
+    Friend WithEvents MyLabel368 As UserControl.myLabel
+    Friend WithEvents MyLabel369 As UserControl.myLabel
+    Friend WithEvents MyLabel370 As UserControl.myLabel
+    Friend WithEvents MyLabel371 As UserControl.myLabel
+    Friend WithEvents MyLabel373 As UserControl.myLabel
+    Friend WithEvents MyLabel374 As UserControl.myLabel
+    Friend WithEvents MyLabel375 As UserControl.myLabel
+    Friend WithEvents MyLabel376 As UserControl.myLabel
+    Friend WithEvents MyLabel377 As UserControl.myLabel
+    Friend WithEvents MyLabel378 As UserControl.myLabel
+    Friend WithEvents MyLabel389 As UserControl.myLabel
+    Friend WithEvents MyLabel393 As UserControl.myLabel
+    Friend WithEvents MyLabel394 As UserControl.myLabel
+    Friend WithEvents MyLabel395 As UserControl.myLabel
+    Friend WithEvents MyLabel379 As UserControl.myLabel
+    Friend WithEvents MyLabel380 As UserControl.myLabel
+    Friend WithEvents MyLabel392 As UserControl.myLabel
+End Class

@@ -1,0 +1,55 @@
+Partial Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MyLabel397 As UserControl.myLabel
+    Friend WithEvents MyLabel390 As UserControl.myLabel
+    Friend WithEvents MyLabel391 As UserControl.myLabel
+    Friend WithEvents MyLabel396 As UserControl.myLabel
+    Friend WithEvents MyLabel372 As UserControl.myLabel
+    Friend WithEvents MyLabel386 As UserControl.myLabel
+    Friend WithEvents Cell3_12C As UserControl.myTextBox
+    Friend WithEvents Cell3_03C As UserControl.myLabel
+    Friend WithEvents Cell3_13C As UserControl.myLabel
+    Friend WithEvents Cell3_13B As UserControl.myLabel
+    Friend WithEvents Cell3_03B As UserControl.myLabel
+    Friend WithEvents Cell3_16A As UserControl.myLabel
+    Friend WithEvents Cell3_15A As UserControl.myLabel
+    Friend WithEvents Cell3_14A As UserControl.myLabel
+    Friend WithEvents Cell3_13A As UserControl.myLabel
+    Friend WithEvents Cell3_12A As UserControl.myLabel
+    Friend WithEvents Cell3_03A As UserControl.myLabel
+    Friend WithEvents Cell3_12B As UserControl.myTextBox
+    Friend WithEvents Cell4_12C As UserControl.myTextBox
+    Friend WithEvents Cell4_03C As UserControl.myLabel
+    Friend WithEvents Cell4_13C As UserControl.myLabel
+    Friend WithEvents Cell4_13B As UserControl.myLabel
+    Friend WithEvents Cell4_03B As UserControl.myLabel
+    Friend WithEvents Cell4_16A As UserControl.myLabel
+    Friend WithEvents Cell4_15A As UserControl.myLabel
+    Friend WithEvents Cell4_14A As UserControl.myLabel
+    Friend WithEvents Cell4_13A As UserControl.myLabel
+    Friend WithEvents Cell4_12A As UserControl.myLabel
+    Friend WithEvents Cell4_03A As UserControl.myLabel
+    Friend WithEvents Cell4_12B As UserControl.myTextBox
+    Friend WithEvents Cell5_10D As UserControl.myLabel
+    Friend WithEvents Cell5_11D As UserControl.myLabel
+    Friend WithEvents Cell5_21D As UserControl.myLabel
+    Friend WithEvents Cell5_21C As UserControl.myLabel
+    Friend WithEvents Cell5_21B As UserControl.myLabel
+    Friend WithEvents Cell5_20D As UserControl.myLabel
+    Friend WithEvents Cell5_20C As UserControl.myLabel
+    Friend WithEvents Cell5_20B As UserControl.myLabel
+    Friend WithEvents Cell5_13D As UserControl.myLabel
+    Friend WithEvents Cell5_13C As UserControl.myLabel
+    Friend WithEvents Cell5_13B As UserControl.myLabel
+    Friend WithEvents Cell5_12D As UserControl.myLabel
+    Friend WithEvents Cell5_12C As UserControl.myLabel
+    Friend WithEvents Cell5_12B As UserControl.myLabel
+    Friend WithEvents Cell5_11C As UserControl.myTextBox
+    Friend WithEvents Cell5_11B As UserControl.myTextBox
+    Friend WithEvents Cell5_10C As UserControl.myTextBox
+    Friend WithEvents Cell5_09D As UserControl.myLabel
+    Friend WithEvents Cell5_09C As UserControl.myLabel
+    Friend WithEvents Cell5_09B As UserControl.myLabel
+    Friend WithEvents Cell5_08D As UserControl.myLabel
+End Class

@@ -1,0 +1,57 @@
+Partial Public Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Section5Label08C As UserControl.myLabel
+    Friend WithEvents Section5Label08B As UserControl.myLabel
+    Friend WithEvents Section5Label00D As UserControl.myLabel
+    Friend WithEvents Section5Label07D As UserControl.myLabel
+    Friend WithEvents Section5Label05D As UserControl.myLabel
+    Friend WithEvents Section5Label04D As UserControl.myLabel
+    Friend WithEvents Section5Entry06D As UserControl.myTextBox
+    Friend WithEvents Section5Entry03D As UserControl.myTextBox
+    Friend WithEvents Section5Label01D As UserControl.myLabel
+    Friend WithEvents Section5Label01C As UserControl.myLabel
+    Friend WithEvents Section5Label01B As UserControl.myLabel
+    Friend WithEvents Section5Entry10B As UserControl.myTextBox
+    Friend WithEvents Section6Label16D As UserControl.myLabel
+    Friend WithEvents Section6Label15D As UserControl.myLabel
+    Friend WithEvents Section6Label15C As UserControl.myLabel
+    Friend WithEvents Section6Label15B As UserControl.myLabel
+    Friend WithEvents Section6Label14D As UserControl.myLabel
+    Friend WithEvents Section6Label14C As UserControl.myLabel
+    Friend WithEvents Section6Label14B As UserControl.myLabel
+    Friend WithEvents Section6Label13D As UserControl.myLabel
+    Friend WithEvents Section6Label12D As UserControl.myLabel
+    Friend WithEvents Section6Label12C As UserControl.myLabel
+    Friend WithEvents Section6Label12B As UserControl.myLabel
+    Friend WithEvents Section6Label11D As UserControl.myLabel
+    Friend WithEvents Section6Label11C As UserControl.myLabel
+    Friend WithEvents Section6Label11B As UserControl.myLabel
+    Friend WithEvents Section6Label10D As UserControl.myLabel
+    Friend WithEvents Section6Label09D As UserControl.myLabel
+    Friend WithEvents Section6Label09C As UserControl.myLabel
+    Friend WithEvents Section6Label09B As UserControl.myLabel
+    Friend WithEvents Section6Label08D As UserControl.myLabel
+    Friend WithEvents Section6Label08C As UserControl.myLabel
+    Friend WithEvents Section6Label08B As UserControl.myLabel
+    Friend WithEvents Section6Label07D As UserControl.myLabel
+    Friend WithEvents Section6Label07C As UserControl.myLabel
+    Friend WithEvents Section6Label07B As UserControl.myLabel
+    Friend WithEvents Section6Label04D As UserControl.myLabel
+    Friend WithEvents Section6Label04C As UserControl.myLabel
+    Friend WithEvents Section6Label04B As UserControl.myLabel
+    Friend WithEvents Section6Label03D As UserControl.myLabel
+    Friend WithEvents Section6Label03C As UserControl.myLabel
+    Friend WithEvents Section6Label03B As UserControl.myLabel
+    Friend WithEvents Section6Label02D As UserControl.myLabel
+    Friend WithEvents Section6Label02C As UserControl.myLabel
+    Friend WithEvents Section6Label02B As UserControl.myLabel
+    Friend WithEvents Section6Label01D As UserControl.myLabel
+    Friend WithEvents Section6Label01C As UserControl.myLabel
+    Friend WithEvents Section6Label01B As UserControl.myLabel
+    Friend WithEvents Section7Label26 As UserControl.myLabel
+    Friend WithEvents Section7Label23 As UserControl.myLabel
+    Friend WithEvents Section7Label22 As UserControl.myLabel
+    Friend WithEvents Section7Label20 As UserControl.myLabel
+    Friend WithEvents Section7Label19 As UserControl.myLabel
+End Class

@@ -1,0 +1,216 @@
+Partial Public Class PageReport2
+    Inherits DataDynamics.ActiveReports.ActiveReport
+
+    Public Sub New(ByVal owner As MainForm)
+        MyBase.New()
+        BindControls()
+        ownerForm = owner
+    End Sub
+
+    Private WithEvents PageHeader As DataDynamics.ActiveReports.PageHeader
+    Private WithEvents GroupHeader As DataDynamics.ActiveReports.GroupHeader
+    Private WithEvents Detail As DataDynamics.ActiveReports.Detail
+    Private WithEvents GroupFooter1 As DataDynamics.ActiveReports.GroupFooter
+    Private WithEvents PageFooter As DataDynamics.ActiveReports.PageFooter
+    Private ownerForm As MainForm
+    Private F11_Cell As DataDynamics.ActiveReports.Label
+    Private F12_Cell As DataDynamics.ActiveReports.Label
+    Private F13_Cell As DataDynamics.ActiveReports.Label
+    Private F14_Cell As DataDynamics.ActiveReports.Label
+    Private F15_Cell As DataDynamics.ActiveReports.Label
+    Private F16_Cell As DataDynamics.ActiveReports.Label
+    Private F17_Cell As DataDynamics.ActiveReports.Label
+    Private F18_Cell As DataDynamics.ActiveReports.Label
+    Private F19_Cell As DataDynamics.ActiveReports.Label
+    Private Line20 As DataDynamics.ActiveReports.Line
+    Private F21_Cell As DataDynamics.ActiveReports.Label
+    Private F22_Cell As DataDynamics.ActiveReports.Label
+    Private F23_Cell As DataDynamics.ActiveReports.Label
+    Private F24_Cell As DataDynamics.ActiveReports.Label
+    Private F25_Cell As DataDynamics.ActiveReports.Label
+    Private F26_Cell As DataDynamics.ActiveReports.Label
+    Private F27_Cell As DataDynamics.ActiveReports.Label
+    Private F28_Cell As DataDynamics.ActiveReports.Label
+    Private F29_Cell As DataDynamics.ActiveReports.Label
+    Private F30_Cell As DataDynamics.ActiveReports.Label
+    Private F31_Cell As DataDynamics.ActiveReports.Label
+    Private F32_Cell As DataDynamics.ActiveReports.Label
+    Private F33_Cell As DataDynamics.ActiveReports.Label
+    Private F34_Cell As DataDynamics.ActiveReports.Label
+    Private F35_Cell As DataDynamics.ActiveReports.Label
+    Private Line36 As DataDynamics.ActiveReports.Line
+    Private Line37 As DataDynamics.ActiveReports.Line
+    Private Line38 As DataDynamics.ActiveReports.Line
+    Private Line39 As DataDynamics.ActiveReports.Line
+    Private F40_Cell As DataDynamics.ActiveReports.Label
+    Private F41_Cell As DataDynamics.ActiveReports.Label
+    Private F42_Cell As DataDynamics.ActiveReports.Label
+    Private F43_Cell As DataDynamics.ActiveReports.Label
+    Private Line44 As DataDynamics.ActiveReports.Line
+    Private Line45 As DataDynamics.ActiveReports.Line
+    Private F46_Cell As DataDynamics.ActiveReports.Label
+    Private F47_Cell As DataDynamics.ActiveReports.Label
+    Private F48_Cell As DataDynamics.ActiveReports.Label
+    Private F49_Cell As DataDynamics.ActiveReports.Label
+    Private F50_Cell As DataDynamics.ActiveReports.Label
+    Private F51_Cell As DataDynamics.ActiveReports.Label
+    Private Line52 As DataDynamics.ActiveReports.Line
+    Private Line53 As DataDynamics.ActiveReports.Line
+    Private Line54 As DataDynamics.ActiveReports.Line
+    Private Line55 As DataDynamics.ActiveReports.Line
+    Private Line56 As DataDynamics.ActiveReports.Line
+    Private Line57 As DataDynamics.ActiveReports.Line
+    Private F58_Cell As DataDynamics.ActiveReports.Label
+    Private F59_Cell As DataDynamics.ActiveReports.Label
+    Private F60_Cell As DataDynamics.ActiveReports.Label
+    Private F61_Cell As DataDynamics.ActiveReports.Label
+    Private F62_Cell As DataDynamics.ActiveReports.Label
+    Private F63_Cell As DataDynamics.ActiveReports.Label
+    Private F64_Cell As DataDynamics.ActiveReports.Label
+    Private Line65 As DataDynamics.ActiveReports.Line
+    Private Line66 As DataDynamics.ActiveReports.Line
+    Private Line67 As DataDynamics.ActiveReports.Line
+    Private Line68 As DataDynamics.ActiveReports.Line
+    Private Line69 As DataDynamics.ActiveReports.Line
+    Private Line70 As DataDynamics.ActiveReports.Line
+    Private Line71 As DataDynamics.ActiveReports.Line
+    Private Line72 As DataDynamics.ActiveReports.Line
+    Private F73_Cell As DataDynamics.ActiveReports.Label
+    Private F74_Cell As DataDynamics.ActiveReports.Label
+    Private F75_Cell As DataDynamics.ActiveReports.Label
+    Private F76_Cell As DataDynamics.ActiveReports.Label
+    Private F77_Cell As DataDynamics.ActiveReports.Label
+    Private F78_Cell As DataDynamics.ActiveReports.Label
+    Private F79_Cell As DataDynamics.ActiveReports.Label
+    Private F80_Cell As DataDynamics.ActiveReports.Label
+    Private F81_Cell As DataDynamics.ActiveReports.Label
+    Private Line82 As DataDynamics.ActiveReports.Line
+    Private Line83 As DataDynamics.ActiveReports.Line
+    Private Line84 As DataDynamics.ActiveReports.Line
+    Private F85_Cell As DataDynamics.ActiveReports.Label
+    Private F86_Cell As DataDynamics.ActiveReports.Label
+    Private F87_Cell As DataDynamics.ActiveReports.Label
+    Private F88_Cell As DataDynamics.ActiveReports.Label
+    Private F89_Cell As DataDynamics.ActiveReports.Label
+    Private F90_Cell As DataDynamics.ActiveReports.Label
+    Private Line91 As DataDynamics.ActiveReports.Line
+    Private F92_Cell As DataDynamics.ActiveReports.Label
+    Private F93_Cell As DataDynamics.ActiveReports.Label
+    Private F94_Cell As DataDynamics.ActiveReports.Label
+    Private Line95 As DataDynamics.ActiveReports.Line
+    Private Line96 As DataDynamics.ActiveReports.Line
+    Private Line97 As DataDynamics.ActiveReports.Line
+    Private Line98 As DataDynamics.ActiveReports.Line
+    Private Line99 As DataDynamics.ActiveReports.Line
+    Private Line100 As DataDynamics.ActiveReports.Line
+    Private F101_Cell As DataDynamics.ActiveReports.Label
+    Private F102_Cell As DataDynamics.ActiveReports.Label
+    Private Line103 As DataDynamics.ActiveReports.Line
+    Private F104_Cell As DataDynamics.ActiveReports.Label
+    Private F105_Cell As DataDynamics.ActiveReports.Label
+
+    Public Sub BindControls()
+        Me.LoadLayout(Me.GetType(), TextTransformer.TransformAndIntern(""))
+        Me.PageHeader = CType(Me.Sections(TextTransformer.TransformAndIntern("")), DataDynamics.ActiveReports.PageHeader)
+        Me.GroupHeader = CType(Me.Sections(TextTransformer.TransformAndIntern("")), DataDynamics.ActiveReports.GroupHeader)
+        Me.Detail = CType(Me.Sections(TextTransformer.TransformAndIntern("")), DataDynamics.ActiveReports.Detail)
+        Me.GroupFooter1 = CType(Me.Sections(TextTransformer.TransformAndIntern("")), DataDynamics.ActiveReports.GroupFooter)
+        Me.PageFooter = CType(Me.Sections(TextTransformer.TransformAndIntern("")), DataDynamics.ActiveReports.PageFooter)
+        Me.F11_Cell = CType(Me.GroupHeader.Controls(0), DataDynamics.ActiveReports.Label)
+        Me.F12_Cell = CType(Me.GroupHeader.Controls(1), DataDynamics.ActiveReports.Label)
+        Me.F13_Cell = CType(Me.GroupHeader.Controls(2), DataDynamics.ActiveReports.Label)
+        Me.F14_Cell = CType(Me.GroupHeader.Controls(3), DataDynamics.ActiveReports.Label)
+        Me.F15_Cell = CType(Me.GroupHeader.Controls(4), DataDynamics.ActiveReports.Label)
+        Me.F16_Cell = CType(Me.GroupHeader.Controls(5), DataDynamics.ActiveReports.Label)
+        Me.F17_Cell = CType(Me.GroupHeader.Controls(6), DataDynamics.ActiveReports.Label)
+        Me.F18_Cell = CType(Me.GroupHeader.Controls(7), DataDynamics.ActiveReports.Label)
+        Me.F19_Cell = CType(Me.GroupHeader.Controls(8), DataDynamics.ActiveReports.Label)
+        Me.Line20 = CType(Me.GroupHeader.Controls(9), DataDynamics.ActiveReports.Line)
+        Me.F21_Cell = CType(Me.GroupHeader.Controls(10), DataDynamics.ActiveReports.Label)
+        Me.F22_Cell = CType(Me.GroupHeader.Controls(11), DataDynamics.ActiveReports.Label)
+        Me.F23_Cell = CType(Me.GroupHeader.Controls(12), DataDynamics.ActiveReports.Label)
+        Me.F24_Cell = CType(Me.GroupHeader.Controls(13), DataDynamics.ActiveReports.Label)
+        Me.F25_Cell = CType(Me.GroupHeader.Controls(14), DataDynamics.ActiveReports.Label)
+        Me.F26_Cell = CType(Me.GroupHeader.Controls(15), DataDynamics.ActiveReports.Label)
+        Me.F27_Cell = CType(Me.GroupHeader.Controls(16), DataDynamics.ActiveReports.Label)
+        Me.F28_Cell = CType(Me.GroupHeader.Controls(17), DataDynamics.ActiveReports.Label)
+        Me.F29_Cell = CType(Me.GroupHeader.Controls(18), DataDynamics.ActiveReports.Label)
+        Me.F30_Cell = CType(Me.GroupHeader.Controls(19), DataDynamics.ActiveReports.Label)
+        Me.F31_Cell = CType(Me.GroupHeader.Controls(20), DataDynamics.ActiveReports.Label)
+        Me.F32_Cell = CType(Me.GroupHeader.Controls(21), DataDynamics.ActiveReports.Label)
+        Me.F33_Cell = CType(Me.GroupHeader.Controls(22), DataDynamics.ActiveReports.Label)
+        Me.F34_Cell = CType(Me.GroupHeader.Controls(23), DataDynamics.ActiveReports.Label)
+        Me.F35_Cell = CType(Me.GroupHeader.Controls(24), DataDynamics.ActiveReports.Label)
+        Me.Line36 = CType(Me.GroupHeader.Controls(25), DataDynamics.ActiveReports.Line)
+        Me.Line37 = CType(Me.GroupHeader.Controls(26), DataDynamics.ActiveReports.Line)
+        Me.Line38 = CType(Me.GroupHeader.Controls(27), DataDynamics.ActiveReports.Line)
+        Me.Line39 = CType(Me.GroupHeader.Controls(28), DataDynamics.ActiveReports.Line)
+        Me.F40_Cell = CType(Me.GroupHeader.Controls(29), DataDynamics.ActiveReports.Label)
+        Me.F41_Cell = CType(Me.GroupHeader.Controls(30), DataDynamics.ActiveReports.Label)
+        Me.F42_Cell = CType(Me.GroupHeader.Controls(31), DataDynamics.ActiveReports.Label)
+        Me.F43_Cell = CType(Me.GroupHeader.Controls(32), DataDynamics.ActiveReports.Label)
+        Me.Line44 = CType(Me.GroupHeader.Controls(33), DataDynamics.ActiveReports.Line)
+        Me.Line45 = CType(Me.GroupHeader.Controls(34), DataDynamics.ActiveReports.Line)
+        Me.F46_Cell = CType(Me.GroupHeader.Controls(35), DataDynamics.ActiveReports.Label)
+        Me.F47_Cell = CType(Me.GroupHeader.Controls(36), DataDynamics.ActiveReports.Label)
+        Me.F48_Cell = CType(Me.GroupHeader.Controls(37), DataDynamics.ActiveReports.Label)
+        Me.F49_Cell = CType(Me.GroupHeader.Controls(38), DataDynamics.ActiveReports.Label)
+        Me.F50_Cell = CType(Me.GroupHeader.Controls(39), DataDynamics.ActiveReports.Label)
+        Me.F51_Cell = CType(Me.GroupHeader.Controls(40), DataDynamics.ActiveReports.Label)
+        Me.Line52 = CType(Me.GroupHeader.Controls(41), DataDynamics.ActiveReports.Line)
+        Me.Line53 = CType(Me.GroupHeader.Controls(42), DataDynamics.ActiveReports.Line)
+        Me.Line54 = CType(Me.GroupHeader.Controls(43), DataDynamics.ActiveReports.Line)
+        Me.Line55 = CType(Me.GroupHeader.Controls(44), DataDynamics.ActiveReports.Line)
+        Me.Line56 = CType(Me.GroupHeader.Controls(45), DataDynamics.ActiveReports.Line)
+        Me.Line57 = CType(Me.GroupHeader.Controls(46), DataDynamics.ActiveReports.Line)
+        Me.F58_Cell = CType(Me.GroupHeader.Controls(47), DataDynamics.ActiveReports.Label)
+        Me.F59_Cell = CType(Me.GroupHeader.Controls(48), DataDynamics.ActiveReports.Label)
+        Me.F60_Cell = CType(Me.GroupHeader.Controls(49), DataDynamics.ActiveReports.Label)
+        Me.F61_Cell = CType(Me.GroupHeader.Controls(50), DataDynamics.ActiveReports.Label)
+        Me.F62_Cell = CType(Me.GroupHeader.Controls(51), DataDynamics.ActiveReports.Label)
+        Me.F63_Cell = CType(Me.GroupHeader.Controls(52), DataDynamics.ActiveReports.Label)
+        Me.F64_Cell = CType(Me.GroupHeader.Controls(53), DataDynamics.ActiveReports.Label)
+        Me.Line65 = CType(Me.GroupHeader.Controls(54), DataDynamics.ActiveReports.Line)
+        Me.Line66 = CType(Me.GroupHeader.Controls(55), DataDynamics.ActiveReports.Line)
+        Me.Line67 = CType(Me.GroupHeader.Controls(56), DataDynamics.ActiveReports.Line)
+        Me.Line68 = CType(Me.GroupHeader.Controls(57), DataDynamics.ActiveReports.Line)
+        Me.Line69 = CType(Me.GroupHeader.Controls(58), DataDynamics.ActiveReports.Line)
+        Me.Line70 = CType(Me.GroupHeader.Controls(59), DataDynamics.ActiveReports.Line)
+        Me.Line71 = CType(Me.GroupHeader.Controls(60), DataDynamics.ActiveReports.Line)
+        Me.Line72 = CType(Me.GroupHeader.Controls(61), DataDynamics.ActiveReports.Line)
+        Me.F73_Cell = CType(Me.GroupHeader.Controls(62), DataDynamics.ActiveReports.Label)
+        Me.F74_Cell = CType(Me.GroupHeader.Controls(63), DataDynamics.ActiveReports.Label)
+        Me.F75_Cell = CType(Me.GroupHeader.Controls(64), DataDynamics.ActiveReports.Label)
+        Me.F76_Cell = CType(Me.GroupHeader.Controls(65), DataDynamics.ActiveReports.Label)
+        Me.F77_Cell = CType(Me.GroupHeader.Controls(66), DataDynamics.ActiveReports.Label)
+        Me.F78_Cell = CType(Me.GroupHeader.Controls(67), DataDynamics.ActiveReports.Label)
+        Me.F79_Cell = CType(Me.GroupHeader.Controls(68), DataDynamics.ActiveReports.Label)
+        Me.F80_Cell = CType(Me.GroupHeader.Controls(69), DataDynamics.ActiveReports.Label)
+        Me.F81_Cell = CType(Me.GroupHeader.Controls(70), DataDynamics.ActiveReports.Label)
+        Me.Line82 = CType(Me.GroupHeader.Controls(71), DataDynamics.ActiveReports.Line)
+        Me.Line83 = CType(Me.GroupHeader.Controls(72), DataDynamics.ActiveReports.Line)
+        Me.Line84 = CType(Me.GroupHeader.Controls(73), DataDynamics.ActiveReports.Line)
+        Me.F85_Cell = CType(Me.GroupHeader.Controls(74), DataDynamics.ActiveReports.Label)
+        Me.F86_Cell = CType(Me.GroupHeader.Controls(75), DataDynamics.ActiveReports.Label)
+        Me.F87_Cell = CType(Me.GroupHeader.Controls(76), DataDynamics.ActiveReports.Label)
+        Me.F88_Cell = CType(Me.GroupHeader.Controls(77), DataDynamics.ActiveReports.Label)
+        Me.F89_Cell = CType(Me.GroupHeader.Controls(78), DataDynamics.ActiveReports.Label)
+        Me.F90_Cell = CType(Me.GroupHeader.Controls(79), DataDynamics.ActiveReports.Label)
+        Me.Line91 = CType(Me.GroupHeader.Controls(80), DataDynamics.ActiveReports.Line)
+        Me.F92_Cell = CType(Me.GroupHeader.Controls(81), DataDynamics.ActiveReports.Label)
+        Me.F93_Cell = CType(Me.GroupHeader.Controls(82), DataDynamics.ActiveReports.Label)
+        Me.F94_Cell = CType(Me.GroupHeader.Controls(83), DataDynamics.ActiveReports.Label)
+        Me.Line95 = CType(Me.GroupHeader.Controls(84), DataDynamics.ActiveReports.Line)
+        Me.Line96 = CType(Me.GroupHeader.Controls(85), DataDynamics.ActiveReports.Line)
+        Me.Line97 = CType(Me.GroupHeader.Controls(86), DataDynamics.ActiveReports.Line)
+        Me.Line98 = CType(Me.GroupHeader.Controls(87), DataDynamics.ActiveReports.Line)
+        Me.Line99 = CType(Me.GroupHeader.Controls(88), DataDynamics.ActiveReports.Line)
+        Me.Line100 = CType(Me.GroupHeader.Controls(89), DataDynamics.ActiveReports.Line)
+        Me.F101_Cell = CType(Me.GroupHeader.Controls(90), DataDynamics.ActiveReports.Label)
+        Me.F102_Cell = CType(Me.GroupHeader.Controls(91), DataDynamics.ActiveReports.Label)
+        Me.Line103 = CType(Me.GroupHeader.Controls(92), DataDynamics.ActiveReports.Line)
+        Me.F104_Cell = CType(Me.GroupHeader.Controls(93), DataDynamics.ActiveReports.Label)
+        Me.F105_Cell = CType(Me.GroupHeader.Controls(94), DataDynamics.ActiveReports.Label)
+    End Sub
+
+End Class

@@ -1,0 +1,90 @@
+Imports Interop
+
+Namespace UserControl
+#Region "myComboBox"
+Partial Public Class myComboBox
+
+#Region " Variable "
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+        AddHandler Me.KeyUp, AddressOf myComboBox_KeyUp
+    End Sub
+
+    Protected AutoDropDownState As Boolean = False
+    Public Property myAutoDropDown() As Boolean
+        Get
+            Return AutoDropDownState
+        End Get
+        Set(ByVal Value As Boolean)
+            AutoDropDownState = Value
+        End Set
+    End Property
+
+    Protected AutoCompleteState As Boolean = False
+    Public Property myAutoComplete() As Boolean
+        Get
+            Return AutoCompleteState
+        End Get
+        Set(ByVal Value As Boolean)
+            AutoCompleteState = Value
+        End Set
+    End Property
+
+    Protected CurrentValue As String
+    Public Property myValue() As String
+        Get
+            Return CurrentValue
+        End Get
+        Set(ByVal Value As String)
+            CurrentValue = Value
+        End Set
+    End Property
+
+#End Region
+
+#Region " Event "
+
+    Private Sub myComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Enter, Keys.Down, Keys.Up
+                If Me.DroppedDown = False Then
+                    Dim LeftInput As Control = Me.Parent
+                    While Not TypeOf LeftInput Is Form
+                        LeftInput = LeftInput.Parent
+                    End While
+                    TryCast(LeftInput, Form).SelectNextControl(CType(LeftInput, Form).ActiveControl, (e.KeyCode <> Keys.Up), True, True, False)
+                    e.Handled = True
+                End If
+        End Select
+    End Sub
+
+    Private Sub myComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
+        Me.SelectAll()
+
+        If Not Me.DesignMode Then
+            Me.BackColor = GraphicsConstants.GC_BackColorFucus
+        End If
+        CurrentValue = Me.Text
+    End Sub
+
+    Private Sub myComboBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+        Me.BackColor = System.Drawing.Color.Empty
+    End Sub
+
+    Private Sub myComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SelectionChangeCommitted
+        If Me.Text = String.Empty Then Exit Sub
+        CurrentValue = Me.Text
+    End Sub
+
+    Private Sub myComboBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
+        CurrentValue = Me.Text
+    End Sub
+#End Region
+End Class
+#End Region
+End Namespace

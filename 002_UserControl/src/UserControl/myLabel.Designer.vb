@@ -1,0 +1,20 @@
+Namespace UserControl
+Partial Class myLabel
+    Private components As System.ComponentModel.IContainer
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'デザイナーで必要です。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        components = New System.ComponentModel.Container
+    End Sub
+End Class
+End Namespace

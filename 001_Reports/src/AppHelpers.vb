@@ -10,6 +10,48 @@ Imports Microsoft.Win32
 
 Friend Module AppHelpers
 
+    ' レジストリ・ミューテックス名（値は隠されている：NOTES decision 3）
+    Private Const cInsPath As String = ""
+    Private Const cInsDivCap As String = ""
+    Private Const cInsDirectory As String = ""
+    Private Const cInsDataNau As String = ""
+    Private Const cOfficeCheck As String = ""
+    Private Const cAppInsName As String = ""
+
+    ' 和暦（年号名は隠されている）
+    Private Const cDateDot As String = "/"
+    Private Const cFmtGengo As String = "gg"
+    Private Const cFmtGengoY As String = "yy"
+    Private Const cErrGengo As String = ""
+    Private Const cErrGengoR As String = ""
+    Private Const cGengoSL As String = ""
+    Private Const cGengoSW As String = ""
+    Private Const cGengoHW As String = ""
+    Private Const cGengoTL As String = ""
+
+    ' SQL特殊文字と全角の置換文字（隠されている）
+    Private Const cSqlReplase1 As String = ""
+    Private Const cSqlReplase2 As String = ""
+    Private Const cSqlReplase3 As String = ""
+    Private Const cSqlReplase4 As String = ""
+    Private Const cSqlReplase5 As String = ""
+    Private Const cSqlReplase6 As String = ""
+    Private Const cSqlReplase7 As String = ""
+    Private Const cSqlReplase8 As String = ""
+    Private Const cSqlReplase9 As String = ""
+    Private Const cxFontSqlReplase2 As String = ""
+    Private Const cxFontSqlReplase3 As String = ""
+    Private Const cxFontSqlReplase4 As String = ""
+    Private Const cxFontSqlReplase5 As String = ""
+    Private Const cxFontSqlReplase6 As String = ""
+    Private Const cxFontSqlReplase7 As String = ""
+    Private Const cxFontSqlReplase8 As String = ""
+    Private Const cxFontSqlReplase9 As String = ""
+
+    ' 登録時のエラーメッセージ（隠されている）
+    Public Const ErrorMsg_変換エラー As String = ""
+    Public Const ErrorMsg_通信エラー As String = ""
+
     ''' <summary>
     ''' 選択メッセージボックス表示
     ''' </summary>

@@ -2,6 +2,50 @@
 Public NotInheritable Class AppSettings
 
 #Region "foundation (issue 2)"
+    ' 画面の解像度倍率（ScaleFormForDpi が初回に求める）
+    Public Shared DpiScaleX As Single = 0.0!
+    Public Shared DpiScaleY As Single = 0.0!
+    Public Shared ReadOnly BaseDpiX As Single = 96.0!
+    Public Shared ReadOnly BaseDpiY As Single = 96.0!
+
+    ' グリッドの行・列の倍率：一つの値を各画面が別の名前で読む
+    Public Const RowScale As Single = 1.0!
+    Public Const ColumnScale As Single = 1.0!
+    Public Const AutoScaleRow As Single = RowScale
+    Public Const AutoScaleCol As Single = ColumnScale
+    Public Const ColScale As Single = ColumnScale
+    Public Const GridRowScale As Single = RowScale
+    Public Const GridColScale As Single = ColumnScale
+    Public Const GridColumnScale As Single = ColumnScale
+    Public Const RATE_ROW As Single = RowScale
+    Public Const RATE_COL As Single = ColumnScale
+    Public Const ScaleRatioX As Single = ColumnScale
+    Public Const ScaleRatioY As Single = RowScale
+    Public Const ScaleX As Single = ColumnScale
+    Public Const ScaleY As Single = RowScale
+    Public Const gScaleX As Single = ColumnScale
+    Public Const gScaleY As Single = RowScale
+    Public Const gintMagnificationControl_X As Single = ColumnScale
+    Public Const gintMagnificationControl_Y As Single = RowScale
+    Public Const gintScaleColumn As Single = ColumnScale
+    Public Const gintScaleRow As Single = RowScale
+    Public Const gqj As Single = RowScale
+    Public Const gqk As Single = ColumnScale
+    Public Const iAdjMonW As Single = ColumnScale
+    Public Const iAdjMonH As Single = RowScale
+
+    ' データベースファイル名（隠されている）
+    Public Const MainDbFileName As String = ""
+    Public Const LinkDbFileName As String = ""
+    Public Const TempDbFileName As String = ""
+
+    ' 設定ファイル名（隠されている）
+    Public Const grz As String = ""
+
+    ' 行数の上限（試用時）と対象の区分
+    Public Const gqm As Integer = 0
+    Public Const gqn As Integer = 0
+    Public Const gsb As Integer = 0
 #End Region
 
 #Region "reports (issue 3)"

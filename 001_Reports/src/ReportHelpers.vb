@@ -461,16 +461,16 @@ Friend Module ReportHelpers
 
 
         ''出力可否
-        If at.gpg(at.gpe()) = True Then
+        If ActivationChecker.IsActivated(ActivationChecker.GetActivationKey()) = True Then
             Return True
         End If
 
         Dim asencnt As Integer
         Select Case かんすう
             Case "仑謰䴟穩"
-                asencnt = au.gqm
+                asencnt = AppSettings.gqm
             Case ""
-                asencnt = au.gqn
+                asencnt = AppSettings.gqn
             Case Else
                 Throw New Exception("")
         End Select
@@ -484,7 +484,7 @@ Friend Module ReportHelpers
         End If
 
         If irowshift_over <> 0 Then
-            If irowshift_over <> au.gsb Then
+            If irowshift_over <> AppSettings.gsb Then
                 cString = cString & "0ŮɠͩЬԣ嘕抰燙翩㪵㯹㳍ണ฿༡" & irowshift_over & "$Ŭɰ̡"
                 cString = cString & "0įȮ̭Ьԫ課抰燙翩㪵㯹㳍ണ฿༡" & irowshift_over & "("
             Else
@@ -512,11 +512,11 @@ Friend Module ReportHelpers
 
         Select Case かんすう
             Case "仑謰䴟穩"
-                cnt = au.gqm
+                cnt = AppSettings.gqm
                 msg = ""
 
             Case ""
-                cnt = au.gqn
+                cnt = AppSettings.gqn
                 msg = ""
 
             Case Else
@@ -563,7 +563,7 @@ Friend Module ReportHelpers
 
         For i As Integer = 0 To myEscKeys.Length - 1
 
-            If ay.gsw(myEscKeys(i)) Then
+            If KeyboardHelper.gsw(myEscKeys(i)) Then
 
                 matchKey = myEscKeys(i)
                 Exit For
@@ -578,13 +578,13 @@ Friend Module ReportHelpers
 
         Dim padKeys As Keys = matchKey Or Control.ModifierKeys
 
-        ay.gst(padKeys)
+        KeyboardHelper.gst(padKeys)
 
     End Sub
 
     Public Function ConfigFileExists() As Boolean
 
-        Dim str As String = System.Windows.Forms.Application.StartupPath + "]" + au.grz
+        Dim str As String = System.Windows.Forms.Application.StartupPath + "]" + AppSettings.grz
 
         If System.IO.File.Exists(str) Then
 

@@ -169,7 +169,11 @@ Public Class CalculatorForm
     ''' <param name="sender">呼出し元</param>
     ''' <param name="e">EventArgs</param>
     ''' <remarks></remarks>
-    Private Sub my_buttonClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub my_buttonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+            btn0.Click, btn1.Click, btn2.Click, btn3.Click, btn4.Click, btn5.Click, btn6.Click, btn7.Click, btn8.Click, btn9.Click, _
+            btnDot.Click, btnAdd.Click, btnSub.Click, btnMul.Click, btnDiv.Click, btnEqu.Click, btnPer.Click, btnSgn.Click, _
+            btnAC.Click, btnC.Click, btnBS.Click, btnMC.Click, btnMR.Click, btnMS.Click, btnMA.Click, _
+            btnTI.Click, btnTO.Click, btnEnd.Click, btnCancel.Click
         Dim strName As String
 
         strName = DirectCast(sender, UserControl.myButton).Name.Remove(0, 3)
@@ -372,6 +376,16 @@ Public Class CalculatorForm
         ToolTip.SetToolTip(Me.lblDispMem, msGetString(1816) & me_CutCammaComa((mobjCalc.Memory)))
     End Sub
 
+
+    ''' <summary>
+    ''' 文字列テーブルから文字列を取得します（テーブルの文字列は隠されているため、既定値を返します）。
+    ''' </summary>
+    ''' <param name="id">文字列ID</param>
+    ''' <param name="defaultText">既定値</param>
+    ''' <param name="index">項目番号</param>
+    Private Shared Function msGetString(ByVal id As Integer, Optional ByVal defaultText As String = "", Optional ByVal index As Integer = 0) As String
+        Return defaultText
+    End Function
 
     ''' <summary>
     ''' カンマ、コンマのカット処理

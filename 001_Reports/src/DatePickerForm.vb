@@ -4,6 +4,16 @@ Public Class DatePickerForm
     Private _initMonth As DateTime
     Private m_SelectedDay As DateTime
 
+    '-------------------------------------------------------------------------------
+    '   name:       Sub New
+    '   objective:  set the date to show. Date.MinValue (no date) shows today.
+    '-------------------------------------------------------------------------------
+    Public Sub New(ByVal dispDate As DateTime)
+        InitializeComponent()
+        If dispDate = Date.MinValue Then dispDate = DateSerial(2016, Today.Month, Today.Day)
+        _DispDate = dispDate
+    End Sub
+
     ReadOnly Property DateInit() As DateTime
         Get
             Return _DispDate
@@ -38,7 +48,9 @@ Public Class DatePickerForm
     '               e As System.EventArgs   - An object that contains the event data. 
     '   result: no return
     '-------------------------------------------------------------------------------
-    Private Sub SelectedMonth(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectedMonth(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            btnM01.Click, btnM02.Click, btnM03.Click, btnM04.Click, btnM05.Click, btnM06.Click, _
+            btnM07.Click, btnM08.Click, btnM09.Click, btnM10.Click, btnM11.Click, btnM12.Click
         Dim ctlMonth As System.Windows.Forms.Control
 
         For Each ctlMonth In Me.grpMonth.Controls
@@ -67,7 +79,13 @@ Public Class DatePickerForm
     '               e As System.EventArgs   - An object that contains the event data. 
     '   result: no return
     '-------------------------------------------------------------------------------
-    Private Sub dates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            btnD00.Click, btnD01.Click, btnD02.Click, btnD03.Click, btnD04.Click, btnD05.Click, btnD06.Click, btnD07.Click, _
+            btnD08.Click, btnD09.Click, btnD10.Click, btnD11.Click, btnD12.Click, btnD13.Click, btnD14.Click, btnD15.Click, _
+            btnD16.Click, btnD17.Click, btnD18.Click, btnD19.Click, btnD20.Click, btnD21.Click, btnD22.Click, btnD23.Click, _
+            btnD24.Click, btnD25.Click, btnD26.Click, btnD27.Click, btnD28.Click, btnD29.Click, btnD30.Click, btnD31.Click, _
+            btnD32.Click, btnD33.Click, btnD34.Click, btnD35.Click, btnD36.Click, btnD37.Click, btnD38.Click, btnD39.Click, _
+            btnD40.Click, btnD41.Click
 
         Dim dateSelected As DateTime
         Dim selDays As Integer

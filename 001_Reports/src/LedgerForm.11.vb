@@ -356,4 +356,46 @@ Partial Public Class LedgerForm
         Return Ret
     End Function
 
+    '==============================================================================
+    '   名称    ：SaveMonthlyCarryover
+    '   機能    ：画面の明細をトランザクション内で登録する
+    '   戻り値　：True 成功 / False 失敗
+    '==============================================================================
+    Private Function SaveMonthlyCarryover() As Boolean
+        Dim BeginTra As OleDbTransaction = Nothing
+
+        Try
+            'トランザクション開始
+            Database2.OpenConnection()
+            BeginTra = Database2.SharedConnection.BeginTransaction()
+            Database2.SharedCommand.Transaction = BeginTra
+
+            Call InsertLedgerRows(Database2.SharedCommand)
+
+            'コミット
+            BeginTra.Commit()
+            Return True
+
+        Catch ex As Exception
+            'ロールバック
+            If IsNothing(BeginTra) = False Then
+                BeginTra.Rollback()
+            End If
+            Call AppHelpers.LogException(ex)
+        Finally
+            Database2.CloseConnection()
+        End Try
+        Return False
+    End Function
+
+    '==============================================================================
+    '   名称    ：GetBalanceDate
+    '   機能    ：表示月の月初時点の科目残高（繰越残高）を返す。全月は期首の残高
+    '==============================================================================
+    Private Function GetBalanceDate() As Decimal
+        Dim month As Integer = AppHelpers.ToIntegerOrDefault(MonthComboBox.SelectedValue, 0)
+        If month < 1 OrElse month > 12 Then month = 1
+        Return ReportHelpers.CalculateBalance(DateSerial(2016, month, 1), KamokuCD)
+    End Function
+
 End Class

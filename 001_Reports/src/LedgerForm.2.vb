@@ -107,7 +107,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnKamoku.Click
         Try
             Database2.OpenConnection()
             Call InsertLedgerRows(Database2.SharedCommand)
@@ -168,7 +168,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleEditClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleEditClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTekiyou.Click
         Try
             Database2.OpenConnection()
             Call InsertLedgerRows(Database2.SharedCommand)
@@ -214,7 +214,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
         If AppHelpers.IsOfficeInstalled() = False Then
             Call AppHelpers.ShowMessage("", MessageBoxIcon.Information)
             Exit Sub
@@ -276,7 +276,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleOpenKamokuDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleOpenKamokuDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Dim result As Boolean = True
         If _isDirty Then
             Dim res As DialogResult = AppHelpers.ShowYesNoMessage("", MessageBoxIcon.Question)
@@ -308,7 +308,7 @@ Partial Public Class LedgerForm
         End If
 
         If result Then
-            Dim frm As New MonthlyReportForm2()
+            Dim frm As New MonthlyReportForm()
             frm.KamokuCD = KamokuCD
             frm.ShowDialog(Me)
             frm.Dispose()
@@ -324,7 +324,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs     イベント情報
     '   戻り値  ：なし
     '==============================================================================
-    Private Sub HandleUpdateClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleUpdateClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         DataGrid.UpdateData()
 
         ' 項目チェック
@@ -382,7 +382,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' 画面を閉じる
         Call Me.Close()
 
@@ -395,7 +395,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleAddRowClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleAddRowClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSort.Click
 
         ' 確認
         Dim res As DialogResult = AppHelpers.ShowYesNoMessage(TextTransformer.TransformAndIntern("旮俒騏㍯喊恲吒㝓㡽㥛㨃"), MessageBoxIcon.Question)
@@ -422,7 +422,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleDeleteRowClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleDeleteRowClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLineDelete.Click
         ' テーブルの該当行を削除する
         DataGrid.DeleteWithEvent()
 
@@ -439,7 +439,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleInsertRowClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleInsertRowClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLineCopy.Click
         If IsMonthValid() = False Then
             Call ClearAccountSelection()
             Exit Sub
@@ -493,7 +493,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleCopyRowClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleCopyRowClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLineInsert.Click
         If IsMonthValid() = False Then
             Call ClearAccountSelection()
             Exit Sub
@@ -555,7 +555,7 @@ Partial Public Class LedgerForm
     '             ByVal e As System.EventArgs
     '   戻り値　：なし
     '==============================================================================
-    Private Sub HandleSwapRowsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSwapRowsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLineUp.Click
         Dim tbl As DataTable
         ' テーブル取得
         tbl = _dataSet.Tables(0)

@@ -5,12 +5,12 @@ Partial Public Class LedgerForm
 
     ' 現在行が更新された行かどうかを表す
 
-    Private Sub MoveRowUp(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MoveRowUp(ByVal sender As Object, ByVal e As EventArgs) Handles btnLineDown.Click
         Dim dr As DataRow
         Dim dt As DataTable = _dataSet.Tables(0)
         dr = dt.DefaultView(DataGrid.Row).Row
 
-        Dim currentSeq As Integer = AppHelpers.ToIntegerOrDefault(dr("行番号"), 0)
+        Dim currentSeq As Integer = AppHelpers.ToIntegerOrDefault(dr(TextTransformer.TransformAndIntern("逡瑫")), 0)
         Dim prevSeq As Integer = GetRowNumberForDate(False)
         If prevSeq = 0 Then
             DataGrid.Select()
@@ -18,33 +18,33 @@ Partial Public Class LedgerForm
         End If
 
         If currentSeq + 1 = prevSeq Then
-            Dim cdr As DataRow = dt.Select("行番号=" & prevSeq)(0)
-            Dim v As Object = dr("行番号")
-            dr("行番号") = cdr("行番号")
-            cdr("行番号") = v
-            v = dr("管理項目ID")
-            dr("管理項目ID") = cdr("管理項目ID")
-            cdr("管理項目ID") = v
+            Dim cdr As DataRow = dt.Select(TextTransformer.TransformAndIntern("逡瑫") & "=" & prevSeq)(0)
+            Dim v As Object = dr(TextTransformer.TransformAndIntern("逡瑫"))
+            dr(TextTransformer.TransformAndIntern("逡瑫")) = cdr(TextTransformer.TransformAndIntern("逡瑫"))
+            cdr(TextTransformer.TransformAndIntern("逡瑫")) = v
+            v = dr(TextTransformer.TransformAndIntern("严ㅱ騇"))
+            dr(TextTransformer.TransformAndIntern("严ㅱ騇")) = cdr(TextTransformer.TransformAndIntern("严ㅱ騇"))
+            cdr(TextTransformer.TransformAndIntern("严ㅱ騇")) = v
         Else
-            Dim filter As String = "行番号>=" & currentSeq & " AND 行番号<" & prevSeq
+            Dim filter As String = TextTransformer.TransformAndIntern("逡瑫") & ">=" & currentSeq & " AND " & TextTransformer.TransformAndIntern("逡瑫") & "<" & prevSeq
             Dim drs() As DataRow = dt.Select(filter)
             For i As Integer = 0 To drs.Length - 1
-                drs(i)("行番号") = AppHelpers.ToIntegerOrDefault(drs(i)("行番号"), 0) - 1
+                drs(i)(TextTransformer.TransformAndIntern("逡瑫")) = AppHelpers.ToIntegerOrDefault(drs(i)(TextTransformer.TransformAndIntern("逡瑫")), 0) - 1
             Next
 
-            dr("行番号") = prevSeq - 1
+            dr(TextTransformer.TransformAndIntern("逡瑫")) = prevSeq - 1
         End If
 
         _isDirty = True
 
         DataGrid.Select()
-        DataGrid.Row = AppHelpers.ToIntegerOrDefault(dr("行番号"), 0) - 1
+        DataGrid.Row = AppHelpers.ToIntegerOrDefault(dr(TextTransformer.TransformAndIntern("逡瑫")), 0) - 1
         DataGrid.RaiseRowColChange()
 
         Call ReloadGrid(sender, e)
     End Sub
 
-    Private Sub ConfirmHeaderReset(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ConfirmHeaderReset(ByVal sender As Object, ByVal e As EventArgs) Handles btnResetCol.Click
         Dim ret As DialogResult = AppHelpers.ShowYesNoMessage(TextTransformer.TransformAndIntern("吔匘㉠嵈㒞㔊吗怖窾桌㩭椾㱓㵽㹛㼃"), MessageBoxIcon.Question)
         If ret <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
@@ -55,12 +55,12 @@ Partial Public Class LedgerForm
         ReportHelpers.SetLabelStatus(HDR_MSG, "", False)
     End Sub
 
-    Private Sub SelectCarryOverMonth(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectCarryOverMonth(ByVal sender As Object, ByVal e As EventArgs) Handles btnAllManth.Click
         MonthComboBox.SelectedValue = 13
         Call ReloadMonthData(MonthComboBox, New EventArgs())
     End Sub
 
-    Private Sub SelectNextMonth(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectNextMonth(ByVal sender As Object, ByVal e As EventArgs) Handles btnNextMonth.Click
         Dim curVal As Integer = CInt(MonthComboBox.SelectedValue)
 
         If curVal = 13 Then
@@ -71,7 +71,7 @@ Partial Public Class LedgerForm
         Call ReloadMonthData(MonthComboBox, New EventArgs())
     End Sub
 
-    Private Sub SelectPreviousMonth(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectPreviousMonth(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrevMonth.Click
         Dim curVal As Integer = CInt(MonthComboBox.SelectedValue)
 
         If curVal = 13 Then
@@ -82,12 +82,12 @@ Partial Public Class LedgerForm
         Call ReloadMonthData(MonthComboBox, New EventArgs())
     End Sub
 
-    Private Sub SelectCurrentMonth(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectCurrentMonth(ByVal sender As Object, ByVal e As EventArgs) Handles btnCurMonth.Click
         MonthComboBox.SelectedValue = DateTime.Today.Month
         Call ReloadMonthData(MonthComboBox, New EventArgs())
     End Sub
 
-    Private Sub ReloadMonthData(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ReloadMonthData(ByVal sender As Object, ByVal e As EventArgs) Handles MonthComboBox.SelectionChangeCommitted
         If (_isDirty) Then
             Dim Answer As DialogResult = AppHelpers.ShowYesNoCancelMessage("変更されています。保存しますか?", MessageBoxIcon.Question)
             Select Case Answer
@@ -156,7 +156,7 @@ Partial Public Class LedgerForm
         ReportHelpers.SetLabelStatus(HDR_MSG, "", False)
     End Sub
 
-    Private Sub ClickAccountUntilConfirmed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClickAccountUntilConfirmed(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblKurikosiZandaka.Click, lblZandakaTitle.Click
         Dim dtClose As String = String.Empty
         dtClose &= "" & 2016 & "年"
         dtClose &= TextTransformer.TransformAndIntern("〙磅瓽㏩澚鿈灴鐼㠀簷鵩㭭蘤嚒㹠㽋⁻⅝∁ጏᐋ")

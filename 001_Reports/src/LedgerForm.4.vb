@@ -7,7 +7,7 @@ Partial Public Class LedgerForm
 
 #End Region
 
-    Private Sub OnGridColumnChanged(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.ColEventArgs)
+    Private Sub OnGridColumnChanged(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.ColEventArgs) Handles DataGrid.AfterColUpdate
         Dim dt1, btn売上日付 As Date
 
         _isDirty = True
@@ -167,7 +167,7 @@ Partial Public Class LedgerForm
         End If
     End Sub
 
-    Private Sub RenumberRows(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RenumberRows(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGrid.AfterDelete
         _isDirty = True
         Dim dtjc As New DataView(DataGrid.SourceTable, "", TextTransformer.TransformAndIntern("逡瑫"), DataViewRowState.CurrentRows)
         Dim i As Integer

@@ -10,7 +10,7 @@ Partial Public Class LedgerForm
         UpdateFooterTotals(DataGrid)
     End Sub
 
-    Private Sub OnBeforeColUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColUpdateEventArgs)
+    Private Sub OnBeforeColUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColUpdateEventArgs) Handles DataGrid.BeforeColUpdate
         Dim grid As UserControl.myC1TrueDBGrid = CType(sender, UserControl.myC1TrueDBGrid)
         Dim dropdown As UserControl.myC1TrueDBDropdown
         Dim foundIndex As Integer
@@ -65,7 +65,7 @@ Partial Public Class LedgerForm
         End Select
     End Sub
 
-    Private Sub OnGridValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub OnGridValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles DataGrid.BeforeDelete
         Dim skip As Boolean = ShouldSkipRow(AppHelpers.ToIntegerOrDefault(DataGrid.Columns("伙硫睨僶").Value, 0))
         If skip Then
             AppHelpers.ShowMessage("", MessageBoxIcon.Exclamation)
@@ -91,24 +91,24 @@ Partial Public Class LedgerForm
         End If
     End Sub
 
-    Private Sub OnBeforeGridChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub OnBeforeGridChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs) Handles DataGrid.BeforeInsert
         If Not IsMonthValid() Then
             ClearAccountSelection()
             e.Cancel = True
         End If
     End Sub
 
-    Private Sub OnColumnEnter(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs)
+    Private Sub OnColumnEnter(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles DataGrid.ButtonClick
         EditCell(e.ColIndex)
     End Sub
 
-    Private Sub OnGridKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub OnGridKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles DataGrid.KeyDown
         If Not e.Alt And Not e.Control And Not e.Shift And e.KeyCode = Keys.F1 Then
             EditCell(DataGrid.Col)
         End If
     End Sub
 
-    Private Sub OnRowColChanged(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.RowColChangeEventArgs)
+    Private Sub OnRowColChanged(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.RowColChangeEventArgs) Handles DataGrid.RowColChange
         With DataGrid
             Select Case .Columns(.Col).DataField
                 Case "內郐"
@@ -170,23 +170,23 @@ Partial Public Class LedgerForm
         End With
     End Sub
 
-    Private Sub OnAfterColEdit(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs)
+    Private Sub OnAfterColEdit(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles DataGrid.AfterColEdit
         _isDirty2 = False
     End Sub
 
-    Private Sub OnBeforeColEdit(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.BeforeColEditEventArgs)
+    Private Sub OnBeforeColEdit(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.BeforeColEditEventArgs) Handles DataGrid.BeforeColEdit
         _isDirty2 = True
     End Sub
 
-    Private Sub OnFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
+    Private Sub OnFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles DataGrid.FetchCellStyle
         ApplyCellStyle(DataGrid, e)
     End Sub
 
-    Private Sub OnColumnResized(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.ColResizeEventArgs)
+    Private Sub OnColumnResized(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.ColResizeEventArgs) Handles DataGrid.ColResize
         SaveColumnWidth(e.Column.DataColumn.DataField)
     End Sub
 
-    Private Sub OnGridSelectionChanged(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub OnGridSelectionChanged(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs) Handles DataGrid.SelChange
         Dim message As String
         Dim total As Decimal
         Dim column As C1.Win.C1TrueDBGrid.C1DataColumn
@@ -218,15 +218,15 @@ Partial Public Class LedgerForm
         End With
     End Sub
 
-    Private Sub OnReloadClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnReloadClick(ByVal sender As Object, ByVal e As EventArgs) Handles DataGrid.Enter
         UpdateHeaderMessage(DataGrid)
     End Sub
 
-    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As EventArgs) Handles DataGrid.Leave
         UpdateHeaderMessage(DataGrid)
     End Sub
 
-    Private Sub OnConditionFilter(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FilterEventArgs)
+    Private Sub OnConditionFilter(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FilterEventArgs) Handles DescriptionDropdown.AfterSort
         Dim condition As String = e.Condition
         Select Case condition
             Case "摝袅儹億倌"
@@ -241,7 +241,7 @@ Partial Public Class LedgerForm
         ApplyTekiyouFilter(condition)
     End Sub
 
-    Private Sub OnConditionFilterAlt(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FilterEventArgs)
+    Private Sub OnConditionFilterAlt(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FilterEventArgs) Handles drpKamoku.AfterSort
         Dim condition As String = e.Condition
         Select Case condition
             Case "秔矪儹億倌"

@@ -7,7 +7,7 @@ Partial Public Class LedgerForm
     ''' <summary>
     ''' ドロップダウン表示時、入力中の値を一覧から選択
     ''' </summary>
-    Private Sub OnDropdownEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDropdownEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DescriptionDropdown.DropDownOpen, drpKamoku.DropDownOpen
 
         _isDropdownLoaded = True
 
@@ -65,7 +65,7 @@ Partial Public Class LedgerForm
     ''' <summary>
     ''' ドロップダウン終了時、選択した値を表示
     ''' </summary>
-    Private Sub OnDropdownLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDropdownLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DescriptionDropdown.DropDownClose, drpKamoku.DropDownClose
 
         _isDropdownLoaded = False
 

@@ -9,7 +9,7 @@ Partial Public Class MonthlyLedgerForm
     ''' </summary>
     Private Sub OnGridKeyDown(
             ByVal sender As System.Object,
-            ByVal e As System.Windows.Forms.KeyEventArgs)
+            ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGrid.KeyDown
         With DirectCast(sender, C1.Win.C1TrueDBGrid.C1TrueDBGrid)
             If (e.KeyData = Keys.Right OrElse e.KeyData = Keys.Enter OrElse e.KeyData = Keys.Tab) AndAlso
                     .Columns(.Col).DataField = "MEM_TORI_DEN_NO" AndAlso
@@ -30,7 +30,7 @@ Partial Public Class MonthlyLedgerForm
 
     Private Sub OnRowColChange(
             ByVal sender As System.Object,
-            ByVal e As UserControl.myC1TrueDBGrid.RowColChangeEventArgs)
+            ByVal e As UserControl.myC1TrueDBGrid.RowColChangeEventArgs) Handles DataGrid.RowColChange
         With DirectCast(sender, C1.Win.C1TrueDBGrid.C1TrueDBGrid)
             If _enterCellNull Then
                 ' The move must go from the slip column to the expected next column. Otherwise
@@ -57,7 +57,7 @@ Partial Public Class MonthlyLedgerForm
     ''' <summary>
     ''' A click clears both flags, so a move made with the mouse never opens a dropdown.
     ''' </summary>
-    Private Sub OnGridMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnGridMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGrid.MouseDown
         _enterCellNull = False
         _isPrinting = False
     End Sub

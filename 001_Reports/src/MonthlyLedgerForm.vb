@@ -104,7 +104,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnEditClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnEditClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnKamoku.Click
 
         Dim [dlg] As MainForm4
         Dim Exc As Exception
@@ -143,7 +143,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnSaveClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnSaveClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnExport.Click
 
         Dim [Result] As DialogResult
         Dim isUpdated As Boolean
@@ -211,7 +211,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnAddClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnAddClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnPrint.Click
 
         Dim [Result] As DialogResult
         Dim [dlg] As PrintOptionsForm2
@@ -266,7 +266,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnApplyClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnApplyClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnOK.Click
 
         Dim isUpdated As Boolean
         Dim msg As String
@@ -312,7 +312,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnCancelClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnCancelClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnCancel.Click
 
         Me.Close()   '終了
     End Sub
@@ -344,7 +344,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnDeleteClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnDeleteClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnLineDelete.Click
 
         DataGrid.DeleteWithEvent()
         DataGrid.Select()
@@ -355,7 +355,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnAddRowClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnAddRowClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnLineCopy.Click
 
         Dim amountValue As Decimal
         Dim firstText As String
@@ -416,7 +416,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnInsertRowClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnInsertRowClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnLineInsert.Click
 
         Dim currentRow As DataRow
         Dim table As DataTable
@@ -466,7 +466,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnMoveUpClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnMoveUpClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnLineUp.Click
 
         Dim currentNo As Integer
         Dim targetNo As Integer
@@ -515,7 +515,7 @@ Partial Public Class MonthlyLedgerForm
     '     引数：イベント発生オブジェクト, イベント
     '     戻値：
     '-----------------------------------------------------------------------------
-    Private Sub OnMoveDownClick(ByVal [sender] As Object, ByVal e As EventArgs)
+    Private Sub OnMoveDownClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnLineDown.Click
 
         Dim currentNo As Integer
         Dim targetNo As Integer

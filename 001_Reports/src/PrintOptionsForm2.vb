@@ -1,5 +1,24 @@
 Public Class PrintOptionsForm2
 
+#Region "定数"
+    ' 繰越集計テーブルと列の名前（隠されている）
+    Private Const c_TBL_KURI As String = ""
+    Private Const c_KURI_DATE As String = ""
+    Private Const c_KURI_NO As String = ""
+    Private Const c_KURI_SYU As String = ""
+    Private Const c_KURI_KNO As String = ""
+    Private Const c_KURI_KNAME As String = ""
+    Private Const c_KURI_INO As String = ""
+    Private Const c_KURI_INAME As String = ""
+    Private Const c_KURI_NHASU As String = ""
+    Private Const c_KURI_ARARIKIN As String = ""
+    Private Const c_KURI_SEGAKIN As String = ""
+    Private Const c_KURI_NEBIKIKIN As String = ""
+    Private Const c_KURI_NIAGE As String = ""
+    Private Const c_UTI_NO As String = ""
+    Private Const c_KETSUGO As String = ""
+#End Region
+
     Public Sub New()
         InitializeComponent()
         AppHelpers.ScaleFormForDpi(Me)
@@ -32,7 +51,8 @@ Public Class PrintOptionsForm2
     '*** 印刷　クリック ***
     Private Sub btnPrint_Click( _
             ByVal sender As System.Object, _
-            ByVal e As System.EventArgs)
+            ByVal e As System.EventArgs) _
+            Handles btnPrint.Click
 
         Dim db As New DialogLauncher
         Try
@@ -41,7 +61,7 @@ Public Class PrintOptionsForm2
 
             SP1_Exec()
 
-            Dim prd As New SalesReport2
+            Dim prd As New PageReport
             prd.Kaipage = Me.chkKaipage.Checked
             prd.Run()
 
@@ -77,7 +97,8 @@ Public Class PrintOptionsForm2
     '*** クローズ　クリック ***
     Private Sub btnCancel_Click( _
             ByVal sender As System.Object, _
-            ByVal e As System.EventArgs)
+            ByVal e As System.EventArgs) _
+            Handles btnCancel.Click
 
         Me.Close() '閉じる
 

@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Partial Public Class MonthlyLedgerForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub ConfirmDeleteRow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ConfirmDeleteRow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles DataGrid.BeforeDelete
 
         '大口又は小片採用済　事業所は削除不可
         If CanSelectRow(AppHelpers.ToIntegerOrDefault(DataGrid.Columns(StringDecoder.Decode("伙硫睨僶")).Value, 0)) Then
@@ -44,7 +44,7 @@ Partial Public Class MonthlyLedgerForm
             dv(i)(StringDecoder.Decode("严ㅱ騇")) = AppHelpers.ToIntegerOrDefault(dv(i)(StringDecoder.Decode("严ㅱ騇")), 0) - 1
         Next i
     End Sub
-    Private Sub GuardGridExit(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub GuardGridExit(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs) Handles DataGrid.BeforeInsert
 
         If Not ValidateMonthSelection() Then
             ResetMessage()
@@ -54,11 +54,11 @@ Partial Public Class MonthlyLedgerForm
             KeyboardHelper.SendKey(Keys.Escape)
         End If
     End Sub
-    Private Sub OnColumnSelected(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs)
+    Private Sub OnColumnSelected(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles DataGrid.ButtonClick
 
         EditCell(e.ColIndex)
     End Sub
-    Private Sub OnHelpKeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnHelpKeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGrid.KeyDown
 
         If e.Alt = False And e.Control = False And e.Shift = False And e.KeyCode = Keys.F1 Then
 
@@ -67,7 +67,7 @@ Partial Public Class MonthlyLedgerForm
 
     End Sub
 
-    Private Sub OnRowColChanged(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.RowColChangeEventArgs)
+    Private Sub OnRowColChanged(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.RowColChangeEventArgs) Handles DataGrid.RowColChange
 
         With DataGrid
 
@@ -113,23 +113,23 @@ Partial Public Class MonthlyLedgerForm
 
         End With
     End Sub
-    Private Sub OnColumnEditEnded(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs)
+    Private Sub OnColumnEditEnded(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles DataGrid.AfterColEdit
 
         _isColumnEditing = False
     End Sub
-    Private Sub OnBeforeColEdit(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.BeforeColEditEventArgs)
+    Private Sub OnBeforeColEdit(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.BeforeColEditEventArgs) Handles DataGrid.BeforeColEdit
 
         _isColumnEditing = True
     End Sub
-    Private Sub OnFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
+    Private Sub OnFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles DataGrid.FetchCellStyle
 
         ApplyDayCellStyle(DataGrid, e)
     End Sub
-    Private Sub OnColumnResized(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.ColResizeEventArgs)
+    Private Sub OnColumnResized(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.ColResizeEventArgs) Handles DataGrid.ColResize
 
         SaveColumnSettings(e.Column.DataColumn.DataField)
     End Sub
-    Private Sub UpdateSelectionStatus(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub UpdateSelectionStatus(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs) Handles DataGrid.SelChange
 
         Dim strMsg As String = Nothing
         With DataGrid
@@ -158,16 +158,16 @@ Next_col:
         SttsBarPanel1.Text = strMsg
 
     End Sub
-    Private Sub OnGridRefresh(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnGridRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid.Enter
 
         UpdateHeaderMessage(DataGrid)
     End Sub
 
-    Private Sub OnGridRefreshRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnGridRefreshRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid.Leave
 
         UpdateHeaderMessage(DataGrid)
     End Sub
-    Private Sub OnFilterChanged(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FilterEventArgs)
+    Private Sub OnFilterChanged(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FilterEventArgs) Handles drpKamoku.AfterSort
 
         'ワイルドカード検索を使用するようにします。
         Dim s As String = e.Condition
@@ -180,7 +180,7 @@ Next_col:
         RefreshAccountList(s)
     End Sub
 
-    Private Sub OnDropdownOpening(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDropdownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpKamoku.DropDownOpen
 
         'Ｃ１Ｗｉｎのデフォルトのインクリメンタルサーチは先頭からの検索ではないの
         'でそれを行うためのイベント追加
@@ -228,7 +228,7 @@ Next_col:
         End With
 
     End Sub
-    Private Sub OnDropdownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDropdownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpKamoku.DropDownClose
 
         _dropdownLoaded = False
 

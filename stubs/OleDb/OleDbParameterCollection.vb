@@ -1,0 +1,108 @@
+' Stand-in for System.Data.OleDb.OleDbParameterCollection: the command's parameters, in order.
+Imports System.Data.Common
+
+Namespace Global.System.Data.OleDb
+
+    Public NotInheritable Class OleDbParameterCollection
+        Inherits DbParameterCollection
+
+        Private ReadOnly _items As New List(Of OleDbParameter)
+
+        Friend Sub New()
+        End Sub
+
+        Public Overloads Function Add(ByVal value As OleDbParameter) As OleDbParameter
+            _items.Add(value)
+            Return value
+        End Function
+
+        Public Overloads Function Add(ByVal parameterName As String, ByVal value As Object) As OleDbParameter
+            Return Add(New OleDbParameter(parameterName, value))
+        End Function
+
+        Public Overloads Overrides Function Add(ByVal value As Object) As Integer
+            _items.Add(DirectCast(value, OleDbParameter))
+            Return _items.Count - 1
+        End Function
+
+        Public Overrides Sub AddRange(ByVal values As Array)
+            For Each value As Object In values
+                Add(value)
+            Next
+        End Sub
+
+        Public Overrides Sub Clear()
+            _items.Clear()
+        End Sub
+
+        Public Overrides ReadOnly Property Count As Integer
+            Get
+                Return _items.Count
+            End Get
+        End Property
+
+        Public Overloads Overrides Function Contains(ByVal value As Object) As Boolean
+            Return IndexOf(value) >= 0
+        End Function
+
+        Public Overloads Overrides Function Contains(ByVal value As String) As Boolean
+            Return IndexOf(value) >= 0
+        End Function
+
+        Public Overrides Sub CopyTo(ByVal array As Array, ByVal index As Integer)
+            DirectCast(_items, ICollection).CopyTo(array, index)
+        End Sub
+
+        Public Overrides Function GetEnumerator() As IEnumerator
+            Return _items.GetEnumerator()
+        End Function
+
+        Public Overloads Overrides Function IndexOf(ByVal value As Object) As Integer
+            Return _items.IndexOf(TryCast(value, OleDbParameter))
+        End Function
+
+        Public Overloads Overrides Function IndexOf(ByVal parameterName As String) As Integer
+            Return _items.FindIndex(Function(p) String.Equals(p.ParameterName, parameterName, StringComparison.OrdinalIgnoreCase))
+        End Function
+
+        Public Overrides Sub Insert(ByVal index As Integer, ByVal value As Object)
+            _items.Insert(index, DirectCast(value, OleDbParameter))
+        End Sub
+
+        Public Overrides Sub Remove(ByVal value As Object)
+            _items.Remove(DirectCast(value, OleDbParameter))
+        End Sub
+
+        Public Overloads Overrides Sub RemoveAt(ByVal index As Integer)
+            _items.RemoveAt(index)
+        End Sub
+
+        Public Overloads Overrides Sub RemoveAt(ByVal parameterName As String)
+            RemoveAt(IndexOf(parameterName))
+        End Sub
+
+        Public Overrides ReadOnly Property SyncRoot As Object
+            Get
+                Return _items
+            End Get
+        End Property
+
+        Protected Overloads Overrides Function GetParameter(ByVal index As Integer) As DbParameter
+            Return _items(index)
+        End Function
+
+        Protected Overloads Overrides Function GetParameter(ByVal parameterName As String) As DbParameter
+            Return _items(IndexOf(parameterName))
+        End Function
+
+        Protected Overloads Overrides Sub SetParameter(ByVal index As Integer, ByVal value As DbParameter)
+            _items(index) = DirectCast(value, OleDbParameter)
+        End Sub
+
+        Protected Overloads Overrides Sub SetParameter(ByVal parameterName As String, ByVal value As DbParameter)
+            SetParameter(IndexOf(parameterName), value)
+        End Sub
+
+    End Class
+
+End Namespace

@@ -65,6 +65,10 @@ Namespace Global.System.Data.OleDb
             Throw NotOpen("GetOleDbSchemaTable")
         End Function
 
+        Public Shadows Function BeginTransaction() As OleDbTransaction
+            Return DirectCast(BeginDbTransaction(IsolationLevel.Unspecified), OleDbTransaction)
+        End Function
+
         Protected Overrides Function BeginDbTransaction(ByVal isolationLevel As IsolationLevel) As DbTransaction
             Throw NotOpen("BeginTransaction")
         End Function

@@ -29,15 +29,10 @@ Namespace DAO
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal Index As Object) As TableDef
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As TableDef
             Get
-                If TypeOf Index Is String Then
-                    Dim found As TableDef = Items.Find(Function(t) String.Equals(t.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If found IsNot Nothing Then Return found
-                ElseIf CInt(Index) >= 0 AndAlso CInt(Index) < Items.Count Then
-                    Return Items(CInt(Index))
-                End If
-                Throw New COMException("Item not found in this collection.")
+                If Index < 0 OrElse Index >= Items.Count Then Throw New COMException("Item not found in this collection.")
+                Return Items(Index)
             End Get
         End Property
 

@@ -10,14 +10,6 @@ Namespace Global.System.Data.OleDb
 
         Private ReadOnly _parameters As New OleDbParameterCollection()
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal commandText As String, ByVal connection As OleDbConnection)
-            Me.CommandText = commandText
-            Me.Connection = connection
-        End Sub
-
         Public Overrides Property CommandText As String = ""
         Public Overrides Property CommandTimeout As Integer = 30
         Public Overrides Property CommandType As CommandType = CommandType.Text

@@ -9,9 +9,6 @@ Namespace Global.System.Data.OleDb
     Public NotInheritable Class OleDbConnection
         Inherits DbConnection
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal connectionString As String)
             Me.ConnectionString = connectionString
         End Sub

@@ -13,6 +13,16 @@ Public NotInheritable Class AppConstants
 #End Region
 
 #Region "ledgers (issue 4)"
+    ' 伝票番号を採番する取引種類（隠されている）
+    Public Const DefaultFieldKind As Integer = 0
+    Public Const DefaultTaxCategory As Integer = 0
+    ' ドロップダウンの倍率（AppSettings と同じ値）
+    Public Const MSG_031 As Single = AppSettings.ColumnScale
+    Public Const MSG_032 As Single = AppSettings.RowScale
+    ' 振替伝票の行数制限の対象（隠されている）
+    Public Const MSG_025 As Integer = 0
+    ' 科目一覧のテーブル名（隠されている）
+    Public Const G_JET_SOUMU As String = ""
 #End Region
 
 #Region "data entry (issue 5)"

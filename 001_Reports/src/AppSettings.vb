@@ -52,6 +52,14 @@ Public NotInheritable Class AppSettings
 #End Region
 
 #Region "ledgers (issue 4)"
+    ' SQL文の改行
+    Public Const SqlLineBreak As String = vbCrLf
+    ' 振替伝票画面の表示月を記録するID（隠されている）
+    Public Const ReportId As Integer = 0
+    ' 振替伝票の伝票番号を採番する取引種類（隠されている）
+    Public Const SequenceKey As Integer = 0
+    ' 帳簿のExcel出力ひな形（隠されている）
+    Public Const LedgerTemplateFileName As String = ""
 #End Region
 
 #Region "data entry (issue 5)"

@@ -398,4 +398,72 @@ Partial Public Class LedgerForm
         Return ReportHelpers.CalculateBalance(DateSerial(2016, month, 1), KamokuCD)
     End Function
 
+    '==============================================================================
+    '   名称    ：ExportBalanceToExcel
+    '   機能    ：表示中の明細をExcelへ出力する
+    '   引数    ：ByVal aFileName As String    出力ファイル名
+    '             ByVal aTitle As String       見出し
+    '   戻り値　：String.Empty 成功 / エラーメッセージ
+    '==============================================================================
+    Private Function ExportBalanceToExcel(ByVal aFileName As String, ByVal aTitle As String) As String
+        Return ExportGridToExcel(DataGrid, aFileName, aTitle)
+    End Function
+
+    '==============================================================================
+    '   名称    ：ExportGridToExcel
+    '   機能    ：グリッドの表示列（見出しと各行の値）を帳簿のExcelひな形に書き出して保存する
+    '   戻り値　：String.Empty 成功 / エラーメッセージ
+    '==============================================================================
+    Friend Shared Function ExportGridToExcel(ByVal grid As UserControl.myC1TrueDBGrid, ByVal aFileName As String, ByVal aTitle As String) As String
+        Dim app As Excel.Application = Nothing
+        Dim book As Excel.Workbook = Nothing
+        Dim books As Excel.Workbooks = Nothing
+        Dim worksheets As Excel.Sheets = Nothing
+        Dim worksheet As Excel.Worksheet = Nothing
+        Dim objRange As Excel.Range = Nothing
+        Try
+            app = New Excel.Application
+            app.DisplayAlerts = False
+            app.ScreenUpdating = False
+            app.Visible = False
+
+            books = app.Workbooks
+            book = books.Open(System.IO.Path.Combine(AppHelpers.GetOfficeInstallFolder(2016), AppSettings.LedgerTemplateFileName))
+            worksheets = book.Worksheets
+            worksheet = DirectCast(worksheets.Item(1), Excel.Worksheet)
+
+            '表示列
+            Dim cols As New List(Of Integer)
+            For c As Integer = 0 To grid.Splits(0).DisplayColumns.Count - 1
+                If grid.Splits(0).DisplayColumns(c).Visible Then cols.Add(c)
+            Next
+
+            '1行目に見出し、2行目に列名、3行目から明細
+            Dim data(grid.RowCount + 1, Math.Max(cols.Count, 1) - 1) As Object
+            data(0, 0) = aTitle
+            For c As Integer = 0 To cols.Count - 1
+                data(1, c) = grid.Columns(cols(c)).Caption
+                For r As Integer = 0 To grid.RowCount - 1
+                    data(r + 2, c) = grid.Columns(cols(c)).CellValue(r)
+                Next
+            Next
+            objRange = worksheet.Range("A1").Resize(data.GetLength(0), data.GetLength(1))
+            objRange.Value = data
+
+            worksheet.SaveAs(aFileName, 56)
+        Catch ex As Exception
+            Return ex.Message
+        Finally
+            If Not book Is Nothing Then book.Close(False)
+            If Not app Is Nothing Then app.Quit()
+            AppHelpers.ReleaseComObject(objRange)
+            AppHelpers.ReleaseComObject(worksheet)
+            AppHelpers.ReleaseComObject(worksheets)
+            AppHelpers.ReleaseComObject(book)
+            AppHelpers.ReleaseComObject(books)
+            AppHelpers.ReleaseComObject(app)
+        End Try
+        Return String.Empty
+    End Function
+
 End Class

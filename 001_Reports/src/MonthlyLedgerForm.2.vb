@@ -269,4 +269,125 @@ Partial Public Class MonthlyLedgerForm
 
 #End Region
 
+#Region "更新処理"
+
+    ''' <summary>
+    ''' 明細の各行を登録する（削除行を除く）
+    ''' </summary>
+    Private Sub AddRowParameters(ByRef command As OleDbCommand)
+        Dim prm As OleDbParameterCollection = command.Parameters
+
+        '作業テーブルの初期化と明細の登録（SQLは隠されている）
+        Database2.ExecuteSql(command, "")
+        command.CommandText = ""
+
+        For Each dr As DataRow In _dataSet.Tables(0).Rows
+            If dr.RowState <> DataRowState.Deleted Then
+                prm.Clear()
+                For Each col As String In New String() {"W彷攊曤", "严ㅱ騇", "伙硫睨僶", "兣厞眬嵷挊惤", "幷昊柤", "倘撿篔痪㒰㗾㛈", "倚撽篒痬倌", "貿撿篔痪㒰㗾㛈", "貽撽篒痬倌", "摝袅㊰㏾㓈", "摜袂㋣㏣", "釓饌", "挩柺䴙穫圸圇"}
+                    prm.Add("", AppHelpers.ValueOrDbNull(dr(TextTransformer.TransformAndIntern(col))))
+                Next
+                command.ExecuteNonQuery()
+            End If
+        Next
+
+        prm.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' 明細を登録する（トランザクション）
+    ''' </summary>
+    Private Function ReloadAllData() As Boolean
+        Dim dbTrans As OleDbTransaction = Nothing
+        Try
+            Database2.OpenConnection()
+            dbTrans = Database2.SharedConnection.BeginTransaction
+            Database2.SharedCommand.Transaction = dbTrans
+
+            Call AddRowParameters(Database2.SharedCommand)
+
+            dbTrans.Commit()
+            Return True
+        Catch ex As Exception
+            If IsNothing(dbTrans) = False Then dbTrans.Rollback()
+            AppHelpers.LogException(ex)
+        Finally
+            Database2.CloseConnection()
+        End Try
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' 対象月（全ては1～12月）の明細を作業テーブルに作り直す（SQLは隠されている）
+    ''' </summary>
+    Private Function RebuildMonthData() As Boolean
+        Dim startMonth As Integer
+        Dim endMonth As Integer
+        Dim dbTrans As OleDbTransaction = Nothing
+
+        Select Case CInt(MonthComboBox.SelectedValue)
+            Case Is < 1, Is > 12
+                startMonth = 1
+                endMonth = 12
+            Case Else
+                startMonth = CInt(MonthComboBox.SelectedValue)
+                endMonth = startMonth
+        End Select
+
+        Try
+            Database2.OpenConnection()
+            dbTrans = Database2.SharedConnection.BeginTransaction
+            Database2.SharedCommand.Transaction = dbTrans
+
+            With Database2.SharedCommand.Parameters
+                .Add("", AppHelpers.ValueOrDbNull(DateSerial(2016, startMonth, 1)))
+                .Add("", AppHelpers.ValueOrDbNull(DateSerial(2016, endMonth + 1, 0)))
+            End With
+            Database2.SharedCommand.CommandText = ""
+            Database2.SharedCommand.ExecuteNonQuery()
+
+            dbTrans.Commit()
+            Return True
+        Catch ex As Exception
+            If IsNothing(dbTrans) = False Then dbTrans.Rollback()
+            AppHelpers.LogException(ex)
+        Finally
+            Database2.CloseConnection()
+        End Try
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' 作業テーブルを初期化する（SQLは隠されている）
+    ''' </summary>
+    Private Function ExecuteClearCommand() As Boolean
+        Dim dbTrans As OleDbTransaction = Nothing
+        Try
+            Database2.OpenConnection()
+            dbTrans = Database2.SharedConnection.BeginTransaction
+            Database2.SharedCommand.Transaction = dbTrans
+
+            Database2.SharedCommand.CommandText = ""
+            Database2.SharedCommand.ExecuteNonQuery()
+
+            dbTrans.Commit()
+            Return True
+        Catch ex As Exception
+            If IsNothing(dbTrans) = False Then dbTrans.Rollback()
+            AppHelpers.LogException(ex)
+        Finally
+            Database2.CloseConnection()
+        End Try
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' 明細をExcelへ出力する。String.Empty 成功 / エラーメッセージ
+    ''' </summary>
+    Private Function ExportToExcel(ByVal fileName As String) As String
+        Return LedgerForm.ExportGridToExcel(DataGrid, fileName, StringDecoder.Decode("挫柼䴟穩"))
+    End Function
+
+#End Region
+
 End Class

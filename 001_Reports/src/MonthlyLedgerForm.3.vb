@@ -2,7 +2,15 @@ Partial Public Class MonthlyLedgerForm
     Inherits System.Windows.Forms.Form
 
 #Region " ローカル変数 "
-
+    ' 入力チェックのメッセージ（隠されている）
+    Private Const ERR_001 As String = ""
+    ' 明細テーブルの採番に使う集計式と抽出条件
+    Private Const TOOL_000 As String = "Max(連番)"
+    Private Const TOOL_010 As String = " and 連番<"
+    Private Shared ReadOnly TOOL_011 As String = TextTransformer.TransformAndIntern("W彷攊曤") & "=#"
+    Private Const TOOL_012 As String = "Max(連番)"
+    ' 抽出条件の日付書式（隠されている）
+    Private Const DATE_FORMAT_SQLSERVER As String = ""
 #End Region
 
 #Region " 各コントロールの初期化 "

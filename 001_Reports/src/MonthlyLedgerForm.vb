@@ -558,6 +558,109 @@ Partial Public Class MonthlyLedgerForm
         DataGrid.Row = AppHelpers.ToIntegerOrDefault(currentRow(StringDecoder.TransformAndIntern("逡瑫")), 0) - 1
         DataGrid.RaiseRowColChange()
     End Sub
+
+    '-----------------------------------------------------------------------------
+    '       機能：対象月変更のイベント処理（更新確認後、対象月の明細を読み直す）
+    '     引数：イベント発生オブジェクト, イベント
+    '     戻値：
+    '-----------------------------------------------------------------------------
+    Private Sub RefreshMonth(ByVal [sender] As Object, ByVal e As EventArgs) Handles MonthComboBox.SelectionChangeCommitted
+
+        If _changePending = True Then
+            Select Case AppHelpers.ShowYesNoCancelMessage("変更されています。保存しますか?", MessageBoxIcon.Question)
+                Case DialogResult.Cancel
+                    MonthComboBox.SelectedIndex = _lastSelectedIndex
+                    Exit Sub
+                Case DialogResult.No
+                    _changePending = False
+                Case DialogResult.Yes
+                    If ValidateEntries() = False Then
+                        MonthComboBox.SelectedIndex = _lastSelectedIndex
+                        Exit Sub
+                    End If
+
+                    ReportHelpers.SetLabelStatus(HDR_MSG, StringDecoder.TransformAndIntern("百鈶䰮㍥㑘"), True)
+                    Dim isSaved As Boolean = ReloadAllData()
+                    ReportHelpers.SetLabelStatus(HDR_MSG, "", False)
+                    If isSaved = False Then
+                        AppHelpers.ShowMessage(StringDecoder.TransformAndIntern("挾柯䴒穦擈崽㙥煱鬻㥣匶湑㱒㵺㹔㽝" & ChrW(&H2003)), MessageBoxIcon.Error)
+                        MonthComboBox.SelectedIndex = _lastSelectedIndex
+                        Exit Sub
+                    End If
+                    _changePending = False
+            End Select
+        End If
+
+        ReportHelpers.SetLabelStatus(HDR_MSG, " ＤＢから読込中です。", True)
+
+        _lastSelectedIndex = MonthComboBox.SelectedIndex
+
+        If CInt(MonthComboBox.SelectedValue) = 13 Then
+            _monthStart = DateSerial(2016, Today.Month, Today.Day)
+        ElseIf CInt(MonthComboBox.SelectedValue) <> _monthStart.Month Then
+            _monthStart = DateSerial(2016, CInt(MonthComboBox.SelectedValue), 1)
+        End If
+
+        '前月・翌月ボタンの使用可否
+        btnPrevMonth.Enabled = (CInt(MonthComboBox.SelectedValue) <> 1)
+        btnNextMonth.Enabled = (CInt(MonthComboBox.SelectedValue) <> 12)
+
+        Call RebuildMonthData()
+        Call InitializeData()
+
+        '初期行選択
+        DataGrid.Select()
+        '描画更新イベント発生後に行・列指定
+        DataGrid.Row = DataGrid.NewRowNo
+        DataGrid.Col = 3
+        DataGrid.RaiseRowColChange()
+
+        ReportHelpers.SetLabelStatus(HDR_MSG, "", False)
+    End Sub
+
+    '-----------------------------------------------------------------------------
+    '       機能：全て・翌月・前月・今月のイベント処理
+    '-----------------------------------------------------------------------------
+    Private Sub OnAllMonthClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnAllManth.Click
+        MonthComboBox.SelectedValue = 13
+        Call RefreshMonth(MonthComboBox, New EventArgs())
+    End Sub
+
+    Private Sub OnNextMonthClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnNextMonth.Click
+        If CInt(MonthComboBox.SelectedValue) = 13 Then
+            MonthComboBox.SelectedValue = 12
+        Else
+            MonthComboBox.SelectedValue = CInt(MonthComboBox.SelectedValue) + 1
+        End If
+        Call RefreshMonth(MonthComboBox, New EventArgs())
+    End Sub
+
+    Private Sub OnPrevMonthClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnPrevMonth.Click
+        If CInt(MonthComboBox.SelectedValue) = 13 Then
+            MonthComboBox.SelectedValue = 1
+        Else
+            MonthComboBox.SelectedValue = CInt(MonthComboBox.SelectedValue) - 1
+        End If
+        Call RefreshMonth(MonthComboBox, New EventArgs())
+    End Sub
+
+    Private Sub OnCurrentMonthClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnCurMonth.Click
+        MonthComboBox.SelectedValue = DateTime.Today.Month
+        Call RefreshMonth(MonthComboBox, New EventArgs())
+    End Sub
+
+    '-----------------------------------------------------------------------------
+    '       機能：列幅を元に戻すのイベント処理
+    '-----------------------------------------------------------------------------
+    Private Sub OnResetColumnsClick(ByVal [sender] As Object, ByVal e As EventArgs) Handles btnResetCol.Click
+        If AppHelpers.ShowYesNoMessage(StringDecoder.TransformAndIntern("吔匘㉠嵈㒞㔊吗怖窾桌㩭椾㱓㵽㹛㼃"), MessageBoxIcon.Question) <> DialogResult.Yes Then
+            Exit Sub
+        End If
+
+        ReportHelpers.SetLabelStatus(HDR_MSG, StringDecoder.TransformAndIntern("刞彍㊕儛挚嘒䠮㝥㡘"), True)
+        Call ApplyColumnLayout(True)
+        ReportHelpers.SetLabelStatus(HDR_MSG, "", False)
+    End Sub
 #End Region
 
     Private Sub GRD_UpdateData()

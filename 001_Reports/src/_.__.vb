@@ -311,7 +311,7 @@ Next_col:
         _fiscalStart = DateSerial(2017, 1, 1)    '新しい行が追加された時既定値にセット
         _monthStart = DateSerial(2016, Today.Month, Today.Day)   '"実行対象月"
 
-        MonthComboBox.SelectedIndex = ReportHelpers.GetRecordCount(AppSettings.CurrentMonth) - 1   '今月をセット
+        MonthComboBox.SelectedIndex = ReportHelpers.GetRecordCount(AppSettings.ReportId) - 1   '今月をセット
         RefreshMonth(MonthComboBox, New EventArgs)
 
         DataGrid.Visible = True  'チラツキ軽減

@@ -1,0 +1,7 @@
+' 科目別の帳簿（LedgerForm の印刷）から開くときの科目コード（ledgers, issue 4）
+Partial Public Class MonthlyReportForm
+    Inherits System.Windows.Forms.Form
+
+    Public Property KamokuCD As Integer
+
+End Class

@@ -10,6 +10,8 @@ Public NotInheritable Class AppConstants
 #End Region
 
 #Region "reports (issue 3)"
+    ' SalesReport が空行を補う 1 ページの行数（コードに値がないため、補う行が生じない 1）
+    Public Const RowsPerPage As Integer = 1
 #End Region
 
 #Region "ledgers (issue 4)"

@@ -3,6 +3,13 @@ Partial Class ReportViewerForm
 
 #Region " Windows フォーム デザイナで生成されたコード "
 
+    Public Sub New()
+        MyBase.New()
+
+        'この呼び出しは Windows フォーム デザイナで必要です。
+        InitializeComponent()
+    End Sub
+
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
             If Not (components Is Nothing) Then

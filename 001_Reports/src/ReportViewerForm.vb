@@ -33,7 +33,7 @@ Public Class ReportViewerForm
 
 #Region "  Form Method  "
 
-    Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Icon = ReportHelpers.GetAppIcon(False)
 
@@ -59,7 +59,7 @@ Public Class ReportViewerForm
     End Sub
 
 #Region "  プレビュー用ボタン押下時イベント処理   "
-    Private Sub ToolClick(ByVal sender As System.Object, ByVal e As DataDynamics.ActiveReports.Toolbar.ToolClickEventArgs)
+    Private Sub ToolClick(ByVal sender As System.Object, ByVal e As DataDynamics.ActiveReports.Toolbar.ToolClickEventArgs) Handles rptViewer.ToolClick
         Select Case e.Tool.Id
             Case 333    '印刷設定ボタン押下イベント処理
 

@@ -309,7 +309,7 @@ Public Class AccountSummaryReport
 
        End Sub
 
-       Private Sub GroupHeader1_BeforePrint(ByVal sender As System.Object, ByVal e As System.EventArgs)
+       Private Sub GroupHeader1_BeforePrint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupHeader1.BeforePrint
 
            Dim nendo As Integer = 2016
            Me.tbIDOYM.Text = TextTransformer.TransformAndIntern(",") & nendo.ToString() & TextTransformer.TransformAndIntern("幷匄Ȭ")
@@ -323,7 +323,7 @@ Public Class AccountSummaryReport
 
        End Sub
 
-       Private Sub ReportFooter_BeforePrint(ByVal sender As Object, ByVal e As System.EventArgs)
+       Private Sub ReportFooter_BeforePrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportFooter.BeforePrint
 
            Me.tbKKKGKS.Value = Me.Fields(TextTransformer.TransformAndIntern("紩謍创暺闓鵌")).Value
            Me.tbGSSUM.Value = Me.Fields(TextTransformer.TransformAndIntern("紩謍躼暺闓鵌")).Value

@@ -98,7 +98,7 @@ Public Class AlignedReport
 
     End Sub
 
-    Private Sub Detail_Format(ByVal sender As Object, ByVal eArgs As System.EventArgs)
+    Private Sub Detail_Format(ByVal sender As Object, ByVal eArgs As System.EventArgs) Handles Detail.Format
         If Me.blnFirst = True Then
             Me.Label18.Visible = True
             Me.txt生徒名.VerticalAlignment = da.VerticalTextAlignment.Bottom

@@ -27,7 +27,7 @@ Public Class DataReport2
 
 	End Sub
 
-	Private Sub YRrx_FetchData(ByVal sender As Object, ByVal eArguments As System.EventArgs)
+	Private Sub YRrx_FetchData(ByVal sender As Object, ByVal eArguments As System.EventArgs) Handles MyBase.FetchData
 		Dim ROW数 As Integer
 		Dim 集計 As System.Drawing.Color
 		集計 = System.Drawing.Color.FromArgb(31, 102, 172)

@@ -220,7 +220,7 @@ Public Class InvoiceReport
 
     End Sub
 
-    Private Sub ActiveReport_PageStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ActiveReport_PageStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PageStart
 
         Select Case TextBox10.SummaryType
 

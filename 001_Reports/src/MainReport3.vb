@@ -40,7 +40,7 @@ Public Class MainReport3
         srp2.Report = New DataReport2(ShowSubReports)
     End Sub
 
-    Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
         Dim nendo As Integer
         Dim i As Integer
         i = 1

@@ -17,7 +17,7 @@ Partial Public Class DataReport
         DataSource = pDs.Tables(0)
     End Sub
 
-    Private Sub FormatDetail(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FormatDetail(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
         Dim pDs As DataSet
         Dim pDt As DataTable
         Dim strJyoken As String
@@ -262,7 +262,7 @@ Public Class MainReport
         subDetail.Report = New DetailReport()
     End Sub
 
-    Private Sub SetHeaderText(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetHeaderText(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader.Format
         lblHyoujimei.Text = TextTransformer.TransformAndIntern(",") & 2016.ToString & TextTransformer.TransformAndIntern("幷匄Ȭ")
         lblNengappi.Text = ReportHelpers.LoadCompanyInfo().CompanyName.ToString
     End Sub

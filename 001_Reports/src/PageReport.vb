@@ -204,7 +204,7 @@ Public Class PageReport
 
     End Sub
 
-    Private Sub SetHeaderText(ByVal sender As Object, ByVal eArgs As System.EventArgs)
+    Private Sub SetHeaderText(ByVal sender As Object, ByVal eArgs As System.EventArgs) Handles PageHeader.Format
         Dim pFlg As Integer = 1
         If pFlg <> 0 Then
             Dim pYear As Integer

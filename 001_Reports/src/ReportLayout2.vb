@@ -529,7 +529,7 @@ Public Class ReportLayout2
             Me.Detail_SubReport_2.Report = New MonthlyReport(2000, 2299)
         End Sub
 
-        Private Sub Detail_BeforePrint(ByVal sender As Object, ByVal eArgs As System.EventArgs)
+        Private Sub Detail_BeforePrint(ByVal sender As Object, ByVal eArgs As System.EventArgs) Handles Detail.BeforePrint
             Dim _dt As DataTable
             Dim sql As String = String.Empty
             Dim is_output_maintenance As Integer = 1

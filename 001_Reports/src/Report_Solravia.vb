@@ -181,7 +181,7 @@ Public Class LedgerReport
         End Try
     End Sub
 
-    Private Sub lbl1_Format(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lbl1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupHeader1.Format
         Dim i As Integer = 1
         Dim intNen As Integer
 

@@ -304,7 +304,7 @@ Public Class SalesReport
         End If
     End Sub
 
-    Private Sub PageHeader_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs)
+    Private Sub PageHeader_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs) Handles PageHeader.Format
 
         If True Then
             Me.txtTitle.Text = TextTransformer.TransformAndIntern(",") & (2016).ToString() & TextTransformer.TransformAndIntern("幷匄Ȭ")
@@ -317,7 +317,7 @@ Public Class SalesReport
         Me.lblPageNumber.Value = Me.PageNumber
     End Sub
 
-    Private Sub PageFooter_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs)
+    Private Sub PageFooter_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs) Handles PageFooter.Format
 
         Dim kingaku_hk As Integer = CInt(txtPageFlag.Value)
         If kingaku_hk = 1 Then
@@ -343,7 +343,7 @@ Public Class SalesReport
         Me._rowCount += 1
     End Sub
 
-    Private Sub Detail_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs)
+    Private Sub Detail_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs) Handles Detail.Format
 
         ' 契約年月日
         If Not IsDBNull(Me.txtContractDate.Value) Then
@@ -395,7 +395,7 @@ Public Class SalesReport
 
     End Sub
 
-    Private Sub GroupFooter1_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs)
+    Private Sub GroupFooter1_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs) Handles GroupFooter1.Format
 
         Dim isvisible As Boolean
         If IsFirstPage Then

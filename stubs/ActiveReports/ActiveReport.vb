@@ -80,7 +80,7 @@ Namespace DataDynamics.ActiveReports
             Next
             Dim keys(headers.Count - 1) As Object
 
-            StartPage(FindSection(SectionType.ReportHeader))
+            StartPage(Sections(SectionType.ReportHeader))
             Dim first As Boolean = True
             Do
                 ' 非連結のレポートは既定で明細を 1 回印刷する
@@ -113,10 +113,10 @@ Namespace DataDynamics.ActiveReports
                 first = False
 
                 Accumulate()
-                PrintSection(FindSection(SectionType.Detail))
+                PrintSection(Sections(SectionType.Detail))
             Loop
             If Not first Then PrintFooters(footers, 0)
-            PrintSection(FindSection(SectionType.ReportFooter))
+            PrintSection(Sections(SectionType.ReportFooter))
             EndPage()
             RaiseEvent ReportEnd(Me, EventArgs.Empty)
         End Sub
@@ -141,13 +141,6 @@ Namespace DataDynamics.ActiveReports
                 PrintSection(footers(i))
             Next
         End Sub
-
-        Private Function FindSection(ByVal type As SectionType) As Section
-            For Each s As Section In Sections
-                If s.Type = type Then Return s
-            Next
-            Return Nothing
-        End Function
 
         Private Function FieldValue(ByVal name As String) As Object
             Dim f As Field = If(String.IsNullOrEmpty(name), Nothing, Fields(name))
@@ -239,11 +232,11 @@ Namespace DataDynamics.ActiveReports
             Next
             RaiseEvent PageStart(Me, EventArgs.Empty)
             PrintSection(reportHeader)
-            PrintBand(FindSection(SectionType.PageHeader))
+            PrintBand(Sections(SectionType.PageHeader))
         End Sub
 
         Private Sub EndPage()
-            PrintBand(FindSection(SectionType.PageFooter))
+            PrintBand(Sections(SectionType.PageFooter))
             RaiseEvent PageEnd(Me, EventArgs.Empty)
         End Sub
 

@@ -123,6 +123,16 @@ Namespace DataDynamics.ActiveReports
                 Return Nothing
             End Get
         End Property
+
+        ' 種類で引く（その種類の最初のセクション）
+        Default Public Overloads ReadOnly Property Item(ByVal type As SectionType) As Section
+            Get
+                For Each s As Section In Me
+                    If s.Type = type Then Return s
+                Next
+                Return Nothing
+            End Get
+        End Property
     End Class
 
 End Namespace

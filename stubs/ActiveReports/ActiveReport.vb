@@ -1,14 +1,14 @@
 ' Stand-in for the ActiveReports report engine (DataDynamics.ActiveReports.ActiveReport).
 ' Written from the callers in 001_Reports/src, not from the maker's library. Run raises ReportStart,
-' DataInitialize, then FetchData for each record of the DataSource (DataTable, DataView, DataSet,
-' IDataReader) and once more with EOF, or until a handler of an unbound report leaves EOF set; it
+' DataInitialize, then FetchData for each record of the DataSource (a DataTable or DataView) and once
+' more with EOF set (a handler may clear EOF to print one more record; a report without a DataSource
+' prints its Detail once unless its FetchData handler says otherwise); it
 ' prints the sections in order (ReportHeader, PageHeader, GroupHeader on a change of its DataField,
 ' Detail per record, GroupFooter, PageFooter, ReportFooter), raising Format and BeforePrint, binds
 ' the DataField of each text control to Fields, runs subreports, honours NewPage, PageBreak and the
 ' page height, then raises ReportEnd. Each printed control text is recorded on the pages of Document.
 ' LoadLayout reads the layout resource of the given name from the report's assembly (see Layout.vb).
 Imports System.Data
-Imports System.IO
 
 Namespace DataDynamics.ActiveReports
 
@@ -26,14 +26,12 @@ Namespace DataDynamics.ActiveReports
         Public Event DataInitialize As EventHandler
         Public Event FetchData As FetchEventHandler
         Public Event PageStart As EventHandler
-        Public Event PageEnd As EventHandler
         Public Event ReportEnd As EventHandler
 
         Public ReadOnly Property Sections As New SectionCollection
         Public ReadOnly Property Fields As New FieldCollection
         Public Property Document As New Global.DataDynamics.ActiveReports.Document.Document
         Public Property DataSource As Object
-        Public Property DataMember As String = ""
         Public Property PageSettings As New PageSettings
         Public Property PrintWidth As Single
         Public Property ParentReport As ActiveReport
@@ -150,10 +148,6 @@ Namespace DataDynamics.ActiveReports
         ' DataSource の列名を返し、行を rows に渡す（非連結なら空）
         Private Function OpenData(ByRef rows As IEnumerator(Of Object())) As String()
             Dim src As Object = DataSource
-            If TypeOf src Is DataSet Then
-                Dim ds As DataSet = DirectCast(src, DataSet)
-                src = If(DataMember <> "", ds.Tables(DataMember), ds.Tables(0))
-            End If
             If TypeOf src Is DataTable Then src = DirectCast(src, DataTable).DefaultView
             Dim list As New List(Of Object())
             Dim names As New List(Of String)
@@ -165,16 +159,6 @@ Namespace DataDynamics.ActiveReports
                 For Each rv As DataRowView In dv
                     list.Add(rv.Row.ItemArray)
                 Next
-            ElseIf TypeOf src Is IDataReader Then
-                Dim dr As IDataReader = DirectCast(src, IDataReader)
-                For i As Integer = 0 To dr.FieldCount - 1
-                    names.Add(dr.GetName(i))
-                Next
-                While dr.Read()
-                    Dim values(dr.FieldCount - 1) As Object
-                    dr.GetValues(values)
-                    list.Add(values)
-                End While
             Else
                 Return New String() {}
             End If
@@ -237,7 +221,6 @@ Namespace DataDynamics.ActiveReports
 
         Private Sub EndPage()
             PrintBand(Sections(SectionType.PageFooter))
-            RaiseEvent PageEnd(Me, EventArgs.Empty)
         End Sub
 
         Private Sub BreakPage()
@@ -253,7 +236,6 @@ Namespace DataDynamics.ActiveReports
             If Not s.Visible Then Return
             s.OnBeforePrint()
             Record(s)
-            s.OnAfterPrint()
         End Sub
 
         Private Sub PrintSection(ByVal s As Section)
@@ -261,21 +243,14 @@ Namespace DataDynamics.ActiveReports
             BindControls(s)
             s.OnFormat()
             If Not s.Visible Then Return
-            If _bodyOnPage AndAlso (_breakPending OrElse s.NewPage = NewPage.Before OrElse s.NewPage = NewPage.BeforeAfter OrElse _pageUsed + s.Height > UsableHeight()) Then
+            If _bodyOnPage AndAlso (_breakPending OrElse s.NewPage = NewPage.Before OrElse _pageUsed + s.Height > UsableHeight()) Then
                 BreakPage()
             End If
             s.OnBeforePrint()
             Record(s)
             _bodyOnPage = True
             _pageUsed += s.Height
-            s.OnAfterPrint()
-            If s.NewPage = NewPage.After OrElse s.NewPage = NewPage.BeforeAfter Then _breakPending = True
-            If s.Type = SectionType.GroupFooter Then
-                For Each c As ARControl In s.Controls
-                    Dim t As TextBox = TryCast(c, TextBox)
-                    If t IsNot Nothing AndAlso t.SummaryType = SummaryType.SubTotal Then t.Total = 0D
-                Next
-            End If
+            If s.NewPage = NewPage.After Then _breakPending = True
         End Sub
 
         ' セクションの表示中のコントロールの文字をページに書き込み、サブレポートを実行する

@@ -14,9 +14,7 @@ Namespace DataDynamics.ActiveReports
 
     Public Enum SummaryType
         None = 0
-        GrandTotal = 1
-        PageTotal = 2
-        SubTotal = 3
+        PageTotal = 1
     End Enum
 
     ' 全コントロールの基底
@@ -24,45 +22,7 @@ Namespace DataDynamics.ActiveReports
         Public Property Name As String = ""
         Public Property Visible As Boolean = True
         Public Property Location As PointF
-        Public Property Size As SizeF
-        Public Property Tag As Object
         Public Property DataField As String = ""
-
-        Public Property Left As Single
-            Get
-                Return Location.X
-            End Get
-            Set(ByVal value As Single)
-                Location = New PointF(value, Location.Y)
-            End Set
-        End Property
-
-        Public Property Top As Single
-            Get
-                Return Location.Y
-            End Get
-            Set(ByVal value As Single)
-                Location = New PointF(Location.X, value)
-            End Set
-        End Property
-
-        Public Property Width As Single
-            Get
-                Return Size.Width
-            End Get
-            Set(ByVal value As Single)
-                Size = New SizeF(value, Size.Height)
-            End Set
-        End Property
-
-        Public Property Height As Single
-            Get
-                Return Size.Height
-            End Get
-            Set(ByVal value As Single)
-                Size = New SizeF(Size.Width, value)
-            End Set
-        End Property
 
         ' 印刷時に記録する文字列（文字を持たないコントロールは Nothing）
         Friend Overridable Function PrintedText() As String
@@ -81,7 +41,6 @@ Namespace DataDynamics.ActiveReports
         Public Property ForeColor As Color = Color.Black
         Public Property BackColor As Color = Color.Transparent
         Public Property VerticalAlignment As VerticalTextAlignment
-        Public Property OutputFormat As String = ""
 
         Public Property Text As String
             Get
@@ -101,8 +60,6 @@ Namespace DataDynamics.ActiveReports
                 _value = v
                 If v Is Nothing OrElse IsDBNull(v) Then
                     _text = ""
-                ElseIf OutputFormat <> "" AndAlso TypeOf v Is IFormattable Then
-                    _text = DirectCast(v, IFormattable).ToString(OutputFormat, Nothing)
                 Else
                     _text = v.ToString()
                 End If

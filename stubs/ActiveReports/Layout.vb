@@ -4,7 +4,7 @@
 '     <Section Type="PageHeader|ReportHeader|GroupHeader|Detail|GroupFooter|ReportFooter|PageFooter"
 '              Name="..." Height="0.25" [DataField="..."] [NewPage="Before|After"]>
 '       <TextBox|Label|Shape|Line|Picture|SubReport|PageBreak Name="..." [DataField="..."] [Text="..."]
-'                [SummaryType="PageTotal|..."] [OutputFormat="..."] />
+'                [SummaryType="PageTotal|..."] />
 '     </Section>
 '   </Layout>
 ' The controls of a section come in document order, so that Controls(i) gives the i-th one.
@@ -80,7 +80,6 @@ Namespace DataDynamics.ActiveReports
             c.DataField = e.GetAttribute("DataField")
             Dim t As TextControl = TryCast(c, TextControl)
             If t IsNot Nothing Then
-                t.OutputFormat = e.GetAttribute("OutputFormat")
                 t.Text = e.GetAttribute("Text")
             End If
             If TypeOf c Is TextBox AndAlso e.HasAttribute("SummaryType") Then

@@ -8,7 +8,6 @@ Namespace DataDynamics.ActiveReports
         None = 0
         Before = 1
         After = 2
-        BeforeAfter = 3
     End Enum
 
     Public Enum SectionType
@@ -30,7 +29,6 @@ Namespace DataDynamics.ActiveReports
 
         Public Event Format As EventHandler
         Public Event BeforePrint As EventHandler
-        Public Event AfterPrint As EventHandler
 
         Public MustOverride ReadOnly Property Type As SectionType
 
@@ -40,10 +38,6 @@ Namespace DataDynamics.ActiveReports
 
         Friend Sub OnBeforePrint()
             RaiseEvent BeforePrint(Me, EventArgs.Empty)
-        End Sub
-
-        Friend Sub OnAfterPrint()
-            RaiseEvent AfterPrint(Me, EventArgs.Empty)
         End Sub
     End Class
 

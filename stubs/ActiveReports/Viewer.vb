@@ -5,9 +5,8 @@
 Namespace DataDynamics.ActiveReports.Toolbar
 
     Public Enum ButtonStyle
-        Text = 0
-        ImageOnly = 1
-        TextAndImage = 2
+        ImageOnly = 0
+        TextAndImage = 1
     End Enum
 
     Partial Public Class Tool

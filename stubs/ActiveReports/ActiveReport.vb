@@ -13,7 +13,6 @@ Imports System.Data
 Namespace DataDynamics.ActiveReports
 
     Partial Public Class ActiveReport
-        Implements IDisposable
 
         Public Class FetchEventArgs
             Inherits EventArgs
@@ -124,14 +123,6 @@ Namespace DataDynamics.ActiveReports
             Document.Pages.Clear()
             _pageNumber = 0
             _page = Nothing
-            For Each s As Section In Sections
-                For Each c As ARControl In s.Controls
-                    If TypeOf c Is TextBox Then DirectCast(c, TextBox).Total = 0D
-                Next
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
         Private Sub PrintFooters(ByVal footers As List(Of GroupFooter), ByVal downTo As Integer)
@@ -183,10 +174,11 @@ Namespace DataDynamics.ActiveReports
                 Dim t As TextControl = TryCast(c, TextControl)
                 If t Is Nothing OrElse t.DataField = "" Then Continue For
                 Dim box As TextBox = TryCast(t, TextBox)
+                Dim f As Field = Fields(t.DataField)
                 If box IsNot Nothing AndAlso box.SummaryType <> SummaryType.None Then
                     t.Value = box.Total
-                ElseIf Fields(t.DataField) IsNot Nothing Then
-                    t.Value = Fields(t.DataField).Value
+                ElseIf f IsNot Nothing Then
+                    t.Value = f.Value
                 End If
             Next
         End Sub

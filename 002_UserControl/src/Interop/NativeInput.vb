@@ -154,6 +154,32 @@ Partial Module NativeInput
     End Sub
 
     '--------------------------------------------------------------------
+    ' Send one key press or release through SendInput.
+    '    키 값:System.Windows.Forms.Keys
+    '--------------------------------------------------------------------
+    Private Sub SendKeyInput(ByVal key_code As System.Windows.Forms.Keys, ByVal flags As KeyEventFlags)
+        Dim input_record As New InputRecord
+        input_record.type = InputType.INPUT_KEYBOARD
+        With input_record._keyInput
+            .wVk = CShort(key_code)
+            .wScan = CShort(MapVirtualKey(CInt(key_code), 0))
+            .dwFlags = flags Or GF_IsExtendedKey(key_code)
+            .time = 0
+            .dwExtraInfo = GetMessageExtraInfo().ToInt32()
+        End With
+        SendInput(1, input_record, Marshal.SizeOf(input_record))
+    End Sub
+
+    '--------------------------------------------------------------------
+    ' Return True if the key is held down now.
+    '    키 값:System.Windows.Forms.Keys
+    '--------------------------------------------------------------------
+    Private Function GF_IsKeyPress(ByVal key_code As System.Windows.Forms.Keys) As Boolean
+        ' The high bit of GetAsyncKeyState is set while the key is down.
+        Return (GetAsyncKeyState(key_code) And &H8000) <> 0
+    End Function
+
+    '--------------------------------------------------------------------
     ' Return KEYEVENTF_EXTENDEDKEY if this is an extended keyboard VK code.
     '    키 값:System.Windows.Forms.Keys
     '--------------------------------------------------------------------

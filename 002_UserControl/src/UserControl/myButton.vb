@@ -31,6 +31,35 @@ Public Class myButton
 		BlueBorder = 3      '파랑 테두리
 		RedBack = 4         '빨강 배경
         BlueBack = 5        '파랑 배경
+        ctDefault = 6       '기본
+        CB_UPDATE = 7       '갱신
+        CO = 8
+        CA = 9
+        Execute = 10        '실행
+        red = 11            '빨강 글자
+        DARK = 12           '어두운 배경
+        Insert = 13         '삽입
+        Fond2 = 14
+        Setting = 15        '설정
+        EIGYO_BTNSTYLE_8COLOR = 16
+        BLUE = 17           '파랑 글자
+        NEW_UI = 18
+        BackColor = 19
+        Cancel = 20         '취소
+        Color2 = 21
+        Color4 = 22
+        ColorType1 = 23
+        Delete = 24         '삭제
+        DoEvents基準 = 25
+        EnterButton = 26
+        FromBmp = 27
+        OC = 28
+        OK = 29
+        OrangeColor = 30    '주황 배경
+        Trial = 31
+        btnNomal = 32
+        pnkC2 = 33          '분홍 배경
+        tColor = 34
 	End Enum
 
 
@@ -130,15 +159,31 @@ Public Class myButton
         Dim myBColor, myFColor As System.Drawing.Color
 
         Select Case mbtnType
-            Case GEnm_btnColorType.Normal
+            Case GEnm_btnColorType.Normal, GEnm_btnColorType.ctDefault, GEnm_btnColorType.btnNomal, _
+                 GEnm_btnColorType.CB_UPDATE, GEnm_btnColorType.CO, GEnm_btnColorType.CA, _
+                 GEnm_btnColorType.Execute, GEnm_btnColorType.Insert, GEnm_btnColorType.Fond2, _
+                 GEnm_btnColorType.Setting, GEnm_btnColorType.EIGYO_BTNSTYLE_8COLOR, GEnm_btnColorType.NEW_UI, _
+                 GEnm_btnColorType.BackColor, GEnm_btnColorType.Cancel, GEnm_btnColorType.Color2, _
+                 GEnm_btnColorType.Color4, GEnm_btnColorType.ColorType1, GEnm_btnColorType.Delete, _
+                 GEnm_btnColorType.DoEvents基準, GEnm_btnColorType.EnterButton, GEnm_btnColorType.FromBmp, _
+                 GEnm_btnColorType.OC, GEnm_btnColorType.OK, GEnm_btnColorType.Trial, GEnm_btnColorType.tColor
                 myFColor = Color.Empty
                 myBColor = Color.Empty
-            Case GEnm_btnColorType.RedBorder
+            Case GEnm_btnColorType.RedBorder, GEnm_btnColorType.red
                 myFColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(0, Byte), CType(0, Byte))
                 myBColor = Color.Empty
-            Case GEnm_btnColorType.BlueBorder
+            Case GEnm_btnColorType.BlueBorder, GEnm_btnColorType.BLUE
                 myFColor = System.Drawing.Color.FromArgb(CType(0, Byte), CType(0, Byte), CType(255, Byte))
                 myBColor = Color.Empty
+            Case GEnm_btnColorType.DARK
+                myFColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(255, Byte))
+                myBColor = System.Drawing.Color.FromArgb(CType(64, Byte), CType(64, Byte), CType(64, Byte))
+            Case GEnm_btnColorType.OrangeColor
+                myFColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(255, Byte))
+                myBColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(128, Byte), CType(0, Byte))
+            Case GEnm_btnColorType.pnkC2
+                myFColor = Color.Empty
+                myBColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(192, Byte), CType(192, Byte))
             Case GEnm_btnColorType.RedBack
                 myFColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(255, Byte))
                 myBColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(64, Byte), CType(64, Byte))
@@ -177,6 +222,14 @@ Public Class myButton
 #End Region
 
 #Region "메소드 선언"
+
+    '--Click 때 발생하는 이벤트
+    Public Event ClickEvent(ByVal sender As Object, ByVal e As System.EventArgs)
+
+    Protected Overrides Sub OnClick(ByVal e As System.EventArgs)
+        MyBase.OnClick(e)
+        RaiseEvent ClickEvent(Me, e)
+    End Sub
 
     ''' <summary>
     ''' Click is raised only when the button accepted focus, so a disabled or hidden button does

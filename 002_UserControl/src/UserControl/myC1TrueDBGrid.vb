@@ -314,12 +314,12 @@ Public Class myC1TrueDBGrid
         Dim sp As C1.Win.C1TrueDBGrid.Split
         Dim clm As C1.Win.C1TrueDBGrid.C1DisplayColumn
 
-        ScaleY(CaptionHeight, scaley)
-        ScaleY(RowHeight, scaley)
+        Me.ScaleY(CaptionHeight, scaley)
+        Me.ScaleY(RowHeight, scaley)
 
         For Each sp In Splits
-            ScaleY(sp.ColumnCaptionHeight, scaley)
-            ScaleY(sp.ColumnFooterHeight, scaley)
+            Me.ScaleY(sp.ColumnCaptionHeight, scaley)
+            Me.ScaleY(sp.ColumnFooterHeight, scaley)
 
             Dim Left1 As Integer
             Dim Top1 As Integer
@@ -339,7 +339,7 @@ Public Class myC1TrueDBGrid
                 If clm.Visible = False Then
                     Continue For
                 End If
-                ScaleX(clm.Width, Left1, Top1, scalex)
+                Me.ScaleX(clm.Width, Left1, Top1, scalex)
             Next
         Next
     End Sub

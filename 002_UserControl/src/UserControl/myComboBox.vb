@@ -81,6 +81,26 @@ Partial Public Class myComboBox
         CurrentValue = Me.Text
     End Sub
 
+    Private Sub myComboBox_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.Alt OrElse e.Control Then Exit Sub
+        If Not Char.IsLetterOrDigit(ChrW(e.KeyCode)) Then Exit Sub
+
+        If AutoDropDownState AndAlso Me.DroppedDown = False Then
+            Me.DroppedDown = True
+        End If
+
+        If AutoCompleteState Then
+            '入力済みの文字で始まる項目を選び、残りを選択状態にする
+            Dim Typed As String = Me.Text.Substring(0, Me.SelectionStart)
+            Dim Index As Integer = Me.FindString(Typed)
+            If Index >= 0 Then
+                Me.SelectedIndex = Index
+                Me.SelectionStart = Typed.Length
+                Me.SelectionLength = Me.Text.Length - Typed.Length
+            End If
+        End If
+    End Sub
+
     Private Sub myComboBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
         CurrentValue = Me.Text
     End Sub

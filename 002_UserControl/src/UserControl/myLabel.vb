@@ -118,6 +118,23 @@ Partial Public Class myLabel : Inherits System.Windows.Forms.Label
         End Set
     End Property
 
+    ''' <summary>
+    ''' 値を表示書式に合わせて表示します。
+    ''' </summary>
+    Private Sub mf_SetText(ByVal p_obj変数値 As Object)
+        If IsDBNull(p_obj変数値) Then
+            Me.EditText = String.Empty
+            Exit Sub
+        End If
+        If FormatN.Length <> 0 AndAlso TypeOf p_obj変数値 Is Decimal Then
+            Me.EditText = Format(p_obj変数値, FormatN)
+        ElseIf FormatD.Length <> 0 AndAlso TypeOf p_obj変数値 Is Date Then
+            Me.EditText = Format(p_obj変数値, FormatD)
+        Else
+            Me.EditText = p_obj変数値.ToString()
+        End If
+    End Sub
+
     Private Function mf_objFormat(ByVal p_obj変数値 As Object) As Object
         Try
             If IsNothing(p_obj変数値) Then Return DBNull.Value

@@ -216,6 +216,36 @@ Public Class myTextBox
 
     ''' -----------------------------------------------------------------------------
     ''' <summary>
+    ''' 値を表示書式に合わせたテキストにして表示します。
+    ''' </summary>
+    ''' <param name="val">表示する値。(getTypeValue で型変換した値)</param>
+    ''' <returns>値が表示書式の型に合う場合 True。合わない場合は値をそのまま表示し False。</returns>
+    ''' -----------------------------------------------------------------------------
+    Private Function reviseText(ByVal val As Object) As Boolean
+        If IsDBNull(val) Then
+            Me.EditText = String.Empty
+            Return True
+        End If
+        If Me.FormatN.Length <> 0 Then
+            If Not TypeOf val Is Decimal Then
+                Me.EditText = val.ToString()
+                Return False
+            End If
+            Me.EditText = CDec(val).ToString(Me.FormatN)
+        ElseIf Me.FormatD.Length <> 0 Then
+            If Not TypeOf val Is DateTime Then
+                Me.EditText = val.ToString()
+                Return False
+            End If
+            Me.EditText = CDate(val).ToString(Me.FormatD)
+        Else
+            Me.EditText = val.ToString()
+        End If
+        Return True
+    End Function
+
+    ''' -----------------------------------------------------------------------------
+    ''' <summary>
     ''' 入力されたテキストを検証し、Valueプロパティに反映します。
     ''' </summary>
     ''' -----------------------------------------------------------------------------
@@ -510,6 +540,36 @@ Public Class myTextBox
 
         pos = idx
         Return True
+    End Function
+
+#End Region
+
+#Region " 指定されたフォーカス移動方向のフォーカス移動先を探す "
+
+    ''' <summary>
+    ''' フォーカス移動行列から、指定された方向にある移動先のコントロールを探す関数
+    ''' </summary>
+    ''' <param name="direction">フォーカス移動方向を表す FocusDirection 値</param>
+    ''' <returns>移動先のコントロール。行列の外に出た場合は FocusMatrixPrev か FocusMatrixNext。見つからない場合は Nothing。</returns>
+    Private Function getNextFocusControl(ByVal direction As FocusDirection) As Windows.Forms.Control
+        If IsNothing(Me.FocusMatrix) Then
+            Return Nothing
+        End If
+
+        Dim pos As Point = Me.FocusOrgPos
+        While Me.UpdateFocusPos(pos, direction)
+            Dim c As Windows.Forms.Control = Me.FocusMatrix(pos.Y, pos.X)
+            If Not IsNothing(c) AndAlso c.Enabled Then
+                Return c
+            End If
+        End While
+
+        Select Case direction
+            Case FocusDirection.Left, FocusDirection.Up
+                Return Me.FocusMatrixPrev
+            Case Else
+                Return Me.FocusMatrixNext
+        End Select
     End Function
 
 #End Region

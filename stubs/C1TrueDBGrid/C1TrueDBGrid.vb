@@ -1,0 +1,298 @@
+' Stands in for the ComponentOne TrueDBGrid control (C1.Win.C1TrueDBGrid), which can't be had here.
+' This file: the editable grid. Besides what BaseGrid does, it edits cells: an edit (started by the
+' code through EditActive, or by a person in the hosted view) raises BeforeColEdit when a person
+' starts it, and on its end BeforeColUpdate (which can refuse the new value), writes the value to
+' the bound row, then raises AfterColUpdate and AfterColEdit. A text that does not convert to the
+' field's type raises Error. Writing the row (UpdateData, moving to another row) raises AfterUpdate.
+' It can add a record through its add-new row (BeforeInsert) and delete the current one.
+Option Strict Off
+Option Explicit On
+
+Namespace C1.Win.C1TrueDBGrid
+
+    Partial Public Class C1TrueDBGrid
+        Inherits BaseGrid
+
+        Private _rowDirty As Boolean
+        Private _viewEditChanged As Boolean
+
+        Public Event BeforeColEdit(ByVal sender As Object, ByVal e As BeforeColEditEventArgs)
+        Public Event AfterColEdit(ByVal sender As Object, ByVal e As ColEventArgs)
+        Public Event BeforeColUpdate(ByVal sender As Object, ByVal e As BeforeColUpdateEventArgs)
+        Public Event AfterColUpdate(ByVal sender As Object, ByVal e As ColEventArgs)
+        Public Event AfterUpdate(ByVal sender As Object, ByVal e As EventArgs)
+        Public Event BeforeInsert(ByVal sender As Object, ByVal e As CancelEventArgs)
+        Public Event BeforeDelete(ByVal sender As Object, ByVal e As CancelEventArgs)
+        Public Event AfterDelete(ByVal sender As Object, ByVal e As EventArgs)
+        Public Event ColResize(ByVal sender As Object, ByVal e As ColResizeEventArgs)
+        Public Event [Error](ByVal sender As Object, ByVal e As ErrorEventArgs)
+        Public Event OwnerDrawCell(ByVal sender As Object, ByVal e As OwnerDrawCellEventArgs)
+
+        Public Sub New()
+            MyBase.New()
+        End Sub
+
+        Public Property SplitIndex As Integer
+
+        ''' <summary>Whether the record selectors (the row headers) are shown.</summary>
+        Public Property RecordSelectors As Boolean
+            Get
+                Return View.RowHeadersVisible
+            End Get
+            Set(ByVal value As Boolean)
+                View.RowHeadersVisible = value
+            End Set
+        End Property
+
+        Private _allowAddNew As Boolean
+        Public Property AllowAddNew As Boolean
+            Get
+                Return _allowAddNew
+            End Get
+            Set(ByVal value As Boolean)
+                _allowAddNew = value
+                View.AllowUserToAddRows = value
+            End Set
+        End Property
+
+        Public Property AllowDelete As Boolean
+            Get
+                Return View.AllowUserToDeleteRows
+            End Get
+            Set(ByVal value As Boolean)
+                View.AllowUserToDeleteRows = value
+            End Set
+        End Property
+
+        Private _allowUpdate As Boolean = True
+        Public Property AllowUpdate As Boolean
+            Get
+                Return _allowUpdate
+            End Get
+            Set(ByVal value As Boolean)
+                _allowUpdate = value
+                View.ReadOnly = Not value
+            End Set
+        End Property
+
+        Friend Overrides ReadOnly Property AddNewRowShown As Boolean
+            Get
+                Return _allowAddNew
+            End Get
+        End Property
+
+        ''' <summary>The current cell's style per state (only the current cell's is kept).</summary>
+        Public Sub AddCellStyle(ByVal condition As CellStyleFlag, ByVal style As Style)
+            If condition = CellStyleFlag.CurrentCell Then
+                View.DefaultCellStyle.SelectionBackColor = style.BackColor
+                View.DefaultCellStyle.SelectionForeColor = style.ForeColor
+            End If
+        End Sub
+
+        ''' <summary>The rows a person selected through the record selectors.</summary>
+        Public ReadOnly Property SelectedRows As List(Of Integer)
+            Get
+                Dim rows As New List(Of Integer)
+                For Each r As DataGridViewRow In View.SelectedRows
+                    rows.Add(r.Index)
+                Next
+                rows.Sort()
+                Return rows
+            End Get
+        End Property
+
+#Region " editing "
+        ''' <summary>
+        ''' Setting True opens the current cell for editing with its text; setting False ends the edit
+        ''' and writes the edited text (BeforeColUpdate, AfterColUpdate, AfterColEdit).
+        ''' </summary>
+        Public Property EditActive As Boolean
+            Get
+                Return Editing OrElse View.IsCurrentCellInEditMode
+            End Get
+            Set(ByVal value As Boolean)
+                If value Then
+                    If Editing OrElse Not _allowUpdate OrElse Col < 0 OrElse Col >= Columns.Count Then Exit Property
+                    If Row < 0 OrElse Row >= ListCount + If(_allowAddNew, 1, 0) Then Exit Property
+                    EditText = Columns(Col).CellText(Row)
+                    Editing = True
+                Else
+                    LeaveCell()
+                End If
+            End Set
+        End Property
+
+        Friend Overrides Sub LeaveCell()
+            If Not Editing Then Exit Sub
+            Editing = False
+            Dim c As C1DataColumn = Columns(Col)
+            If EditText <> c.CellText(Row) Then
+                Dim bu As New BeforeColUpdateEventArgs(Col, c.DisplayColumn, c.CellValue(Row))
+                OnBeforeColUpdate(bu)
+                If Not bu.Cancel Then
+                    Dim v As Object = DBNull.Value
+                    Try
+                        If EditText.Length <> 0 Then v = Convert.ChangeType(EditText, If(Nullable.GetUnderlyingType(FieldType(c)), FieldType(c)))
+                    Catch ex As Exception
+                        OnError(New ErrorEventArgs(ex))
+                        GoTo EditEnd
+                    End Try
+                    SetCellValue(Row, c, v)
+                    OnAfterColUpdate(New ColEventArgs(Col, c.DisplayColumn))
+                End If
+            End If
+EditEnd:
+            RaiseEvent AfterColEdit(Me, New ColEventArgs(Col, c.DisplayColumn))
+        End Sub
+
+        Friend Overrides Sub SetCellValue(ByVal row As Integer, ByVal col As C1DataColumn, ByVal value As Object)
+            MyBase.SetCellValue(row, col, value)
+            _rowDirty = True
+        End Sub
+
+        Friend Overrides Function BeginInsert() As Boolean
+            Dim e As New CancelEventArgs()
+            RaiseEvent BeforeInsert(Me, e)
+            Return Not e.Cancel
+        End Function
+
+        ''' <summary>Ends the edit and writes the current row to the data source (AfterUpdate).</summary>
+        Public Sub UpdateData()
+            LeaveCell()
+            EndCurrentEdit()
+            If _rowDirty Then
+                _rowDirty = False
+                RaiseEvent AfterUpdate(Me, EventArgs.Empty)
+            End If
+        End Sub
+
+        Protected Overrides Sub OnRowColChange(ByVal e As RowColChangeEventArgs)
+            If e.LastRow <> Row Then UpdateData()
+            MyBase.OnRowColChange(e)
+        End Sub
+
+        Protected Overridable Sub OnBeforeColEdit(ByVal e As BeforeColEditEventArgs)
+            RaiseEvent BeforeColEdit(Me, e)
+        End Sub
+
+        Protected Overridable Sub OnBeforeColUpdate(ByVal e As BeforeColUpdateEventArgs)
+            RaiseEvent BeforeColUpdate(Me, e)
+        End Sub
+
+        Protected Overridable Sub OnAfterColUpdate(ByVal e As ColEventArgs)
+            RaiseEvent AfterColUpdate(Me, e)
+        End Sub
+
+        Protected Overridable Sub OnError(ByVal e As ErrorEventArgs)
+            RaiseEvent [Error](Me, e)
+        End Sub
+#End Region
+
+#Region " moving and deleting "
+        Public Sub MoveFirst()
+            Row = 0
+        End Sub
+
+        Public Sub MoveLast()
+            Row = ListCount - 1
+        End Sub
+
+        ''' <summary>Deletes the current row.</summary>
+        Public Sub Delete()
+            LeaveCell()
+            RemoveCurrent()
+        End Sub
+
+        Protected Overridable Sub OnBeforeDelete(ByVal e As CancelEventArgs)
+            RaiseEvent BeforeDelete(Me, e)
+        End Sub
+
+        Protected Overridable Sub OnAfterDelete(ByVal e As EventArgs)
+            RaiseEvent AfterDelete(Me, e)
+        End Sub
+
+        Protected Overridable Sub OnColResize(ByVal e As ColResizeEventArgs)
+            RaiseEvent ColResize(Me, e)
+        End Sub
+#End Region
+
+#Region " a person's edits in the hosted view "
+        Private Sub View_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles View.CellBeginEdit
+            Dim be As New BeforeColEditEventArgs(e.ColumnIndex, Columns(e.ColumnIndex).DisplayColumn, Nothing)
+            OnBeforeColEdit(be)
+            e.Cancel = be.Cancel OrElse (View.Rows(e.RowIndex).IsNewRow AndAlso Not BeginInsert())
+            _viewEditChanged = False
+        End Sub
+
+        Private Sub View_CellValidating(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs) Handles View.CellValidating
+            If Not View.IsCurrentCellInEditMode Then Exit Sub
+            Dim c As C1DataColumn = Columns(e.ColumnIndex)
+            If CStr(e.FormattedValue) = c.CellText(e.RowIndex) Then Exit Sub
+            Dim bu As New BeforeColUpdateEventArgs(e.ColumnIndex, c.DisplayColumn, c.CellValue(e.RowIndex))
+            OnBeforeColUpdate(bu)
+            e.Cancel = bu.Cancel
+            _viewEditChanged = Not bu.Cancel
+        End Sub
+
+        Private Sub View_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles View.CellEndEdit
+            Dim c As C1DataColumn = Columns(e.ColumnIndex)
+            If _viewEditChanged Then
+                _viewEditChanged = False
+                _rowDirty = True
+                OnAfterColUpdate(New ColEventArgs(e.ColumnIndex, c.DisplayColumn))
+            End If
+            RaiseEvent AfterColEdit(Me, New ColEventArgs(e.ColumnIndex, c.DisplayColumn))
+        End Sub
+
+        Private Sub View_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles View.DataError
+            Dim ee As New ErrorEventArgs(If(e.Exception.InnerException, e.Exception))
+            OnError(ee)
+            e.ThrowException = False
+            _viewEditChanged = False
+        End Sub
+
+        Private Sub View_UserDeletingRow(ByVal sender As Object, ByVal e As DataGridViewRowCancelEventArgs) Handles View.UserDeletingRow
+            Dim ce As New CancelEventArgs()
+            OnBeforeDelete(ce)
+            e.Cancel = ce.Cancel
+        End Sub
+
+        Private Sub View_UserDeletedRow(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs) Handles View.UserDeletedRow
+            OnAfterDelete(EventArgs.Empty)
+        End Sub
+
+        Private Sub View_ColumnWidthChanged(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles View.ColumnWidthChanged
+            Dim i As Integer = e.Column.Index
+            If i >= Columns.Count OrElse Columns(i).DisplayColumn.Width = e.Column.Width Then Exit Sub
+            Dim dc As C1DisplayColumn = Columns(i).DisplayColumn
+            Dim ce As New ColResizeEventArgs(i, dc)
+            Dim oldWidth As Integer = dc.Width
+            dc.Width = e.Column.Width
+            OnColResize(ce)
+            If ce.Cancel Then dc.Width = oldWidth
+        End Sub
+
+        Private Sub View_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles View.CellPainting
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse e.ColumnIndex >= Columns.Count Then Exit Sub
+            Dim dc As C1DisplayColumn = Columns(e.ColumnIndex).DisplayColumn
+            If Not dc.OwnerDraw Then Exit Sub
+            Dim st As Style = dc.Style.Copy()
+            st.BackColor = e.CellStyle.BackColor
+            st.ForeColor = e.CellStyle.ForeColor
+            st.Font = e.CellStyle.Font
+            Dim od As New OwnerDrawCellEventArgs(e.RowIndex, e.ColumnIndex, e.Graphics, e.CellBounds, st, CStr(e.FormattedValue))
+            RaiseEvent OwnerDrawCell(Me, od)
+            e.Handled = od.Handled
+        End Sub
+
+        Private Sub View_RowValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles View.RowValidated
+            If _rowDirty Then
+                _rowDirty = False
+                RaiseEvent AfterUpdate(Me, EventArgs.Empty)
+            End If
+        End Sub
+#End Region
+
+    End Class
+
+End Namespace

@@ -24,6 +24,7 @@ Namespace C1.Win.C1TrueDBGrid
         Public Event RowColChange(ByVal sender As Object, ByVal e As RowColChangeEventArgs)
         Public Event FetchCellStyle(ByVal sender As Object, ByVal e As FetchCellStyleEventArgs)
         Public Event FormatText(ByVal sender As Object, ByVal e As FormatTextEventArgs)
+        Public Event Filter(ByVal sender As Object, ByVal e As FilterEventArgs)
         Public Event AfterSort(ByVal sender As Object, ByVal e As FilterEventArgs)
 
         Protected Sub New()
@@ -62,6 +63,7 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property ColumnFooters As Boolean
         Public Property CaptionHeight As Integer = 17
         Public Property BorderStyle As BorderStyle = BorderStyle.Fixed3D
+        Public ReadOnly Property Style As New Style
 
         Private _rowHeight As Integer = 15
         Public Property RowHeight As Integer
@@ -111,7 +113,6 @@ Namespace C1.Win.C1TrueDBGrid
 
             Dim old As New List(Of C1DataColumn)(Columns)
             Columns.Clear()
-            Splits(0).DisplayColumns.Clear()
             If _cm IsNot Nothing Then
                 For Each pd As PropertyDescriptor In _cm.GetItemProperties()
                     If GetType(IBindingList).IsAssignableFrom(pd.PropertyType) Then Continue For
@@ -119,9 +120,11 @@ Namespace C1.Win.C1TrueDBGrid
                     If c Is Nothing Then c = New C1DataColumn(pd.Name)
                     c.Owner = Me
                     Columns.Add(c)
-                    Splits(0).DisplayColumns.Add(If(c.DisplayColumn, New C1DisplayColumn(c)))
                 Next
             End If
+            For Each sp As Split In Splits
+                sp.MakeDisplayColumns(Columns)
+            Next
 
             View.DataSource = Nothing
             View.Columns.Clear()
@@ -186,16 +189,22 @@ Namespace C1.Win.C1TrueDBGrid
             If _cm IsNot Nothing AndAlso _row >= 0 AndAlso _row < _cm.Count Then _cm.RemoveAt(_row)
         End Sub
 
-        Default Public ReadOnly Property Item(ByVal row As Integer, ByVal col As Integer) As Object
+        Default Public Property Item(ByVal row As Integer, ByVal col As Integer) As Object
             Get
                 Return Columns(col).CellValue(row)
             End Get
+            Set(ByVal value As Object)
+                SetCellValue(row, Columns(col), value)
+            End Set
         End Property
 
-        Default Public ReadOnly Property Item(ByVal row As Integer, ByVal col As String) As Object
+        Default Public Property Item(ByVal row As Integer, ByVal col As String) As Object
             Get
                 Return Columns(col).CellValue(row)
             End Get
+            Set(ByVal value As Object)
+                SetCellValue(row, Columns(col), value)
+            End Set
         End Property
 #End Region
 
@@ -324,8 +333,14 @@ Namespace C1.Win.C1TrueDBGrid
             RaiseEvent FetchCellStyle(Me, e)
         End Sub
 
+        ''' <summary>
+        ''' A sort by a column header raises Filter with the sort ("Field" or "Field DESC"), then
+        ''' AfterSort with the field.
+        ''' </summary>
         Private Sub View_Sorted(ByVal sender As Object, ByVal e As EventArgs) Handles View.Sorted
-            OnAfterSort(New FilterEventArgs(View.SortedColumn.DataPropertyName))
+            Dim field As String = View.SortedColumn.DataPropertyName
+            RaiseEvent Filter(Me, New FilterEventArgs(If(View.SortOrder = SortOrder.Descending, field & " DESC", field)))
+            OnAfterSort(New FilterEventArgs(field))
         End Sub
 
         Protected Overridable Sub OnAfterSort(ByVal e As FilterEventArgs)

@@ -33,6 +33,32 @@ Namespace C1.Win.C1TrueDBGrid
         End Sub
 
         Public Property SplitIndex As Integer
+        Public Property Caption As String = ""
+        Public ReadOnly Property CaptionStyle As New Style
+        Public Property WrapCellPointer As Boolean
+        Public Property TabAction As TabActionEnum
+        Public Property TabAcrossSplits As Boolean
+        Public Property FlatStyle As FlatModeEnum
+        Public Property AllowVerticalSplit As Boolean = True
+        Public Property AllowHorizontalSplit As Boolean = True
+        Public ReadOnly Property VScrollBar As New GridScrollBar
+        Public ReadOnly Property HScrollBar As New GridScrollBar
+
+        Public Property ColumnHeaders As Boolean
+            Get
+                Return View.ColumnHeadersVisible
+            End Get
+            Set(ByVal value As Boolean)
+                View.ColumnHeadersVisible = value
+            End Set
+        End Property
+
+        ''' <summary>Inserts a split (with its own display columns of the same fields) at the index.</summary>
+        Public Sub InsertHorizontalSplit(ByVal index As Integer)
+            Dim sp As New Split(Me)
+            Splits.Insert(index, sp)
+            sp.MakeDisplayColumns(Columns)
+        End Sub
 
         ''' <summary>Whether the record selectors (the row headers) are shown.</summary>
         Public Property RecordSelectors As Boolean
@@ -89,6 +115,22 @@ Namespace C1.Win.C1TrueDBGrid
             End If
         End Sub
 
+        ''' <summary>The columns of the cells a person selected.</summary>
+        Public ReadOnly Property SelectedCols As List(Of C1DataColumn)
+            Get
+                Dim cols As New List(Of C1DataColumn)
+                For Each c As C1DataColumn In Columns
+                    For Each cell As DataGridViewCell In View.SelectedCells
+                        If cell.ColumnIndex = Columns.IndexOf(c) Then
+                            cols.Add(c)
+                            Exit For
+                        End If
+                    Next
+                Next
+                Return cols
+            End Get
+        End Property
+
         ''' <summary>The rows a person selected through the record selectors.</summary>
         Public ReadOnly Property SelectedRows As List(Of Integer)
             Get
@@ -144,6 +186,16 @@ Namespace C1.Win.C1TrueDBGrid
 EditEnd:
             RaiseEvent AfterColEdit(Me, New ColEventArgs(Col, c.DisplayColumn))
         End Sub
+
+        ''' <summary>Whether the current row holds changes not yet written (UpdateData).</summary>
+        Public Property DataChanged As Boolean
+            Get
+                Return _rowDirty
+            End Get
+            Set(ByVal value As Boolean)
+                _rowDirty = value
+            End Set
+        End Property
 
         Friend Overrides Sub SetCellValue(ByVal row As Integer, ByVal col As C1DataColumn, ByVal value As Object)
             MyBase.SetCellValue(row, col, value)

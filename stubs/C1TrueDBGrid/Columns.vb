@@ -25,6 +25,10 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property FooterText As String = ""
         Public ReadOnly Property ValueItems As New ValueItems
         Public Property DropDown As C1TrueDBDropdown
+        Public Property ButtonPicture As Image
+        Public Property SortDirection As SortDirEnum
+        ''' <summary>The control that edits the column's cells in place of the grid's own editor.</summary>
+        Public Property Editor As Control
 
         Private _caption As String = ""
         Public Property Caption As String
@@ -111,7 +115,6 @@ Namespace C1.Win.C1TrueDBGrid
     Partial Public Class C1DisplayColumn
         Friend Sub New(ByVal dataColumn As C1DataColumn)
             Me.DataColumn = dataColumn
-            dataColumn.DisplayColumn = Me
         End Sub
 
         Public ReadOnly Property DataColumn As C1DataColumn
@@ -125,6 +128,12 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property AllowFocus As Boolean = True
         Public Property AllowSizing As Boolean = True
         Public Property FetchStyle As Boolean
+        Public ReadOnly Property ColumnDivider As New GridLines
+        Public Property HeaderDivider As Boolean
+        Public Property FooterDivider As Boolean
+        Public Property DropDownList As Boolean
+        Public Property Button As Boolean
+        Public Property ButtonAlways As Boolean
 
         Public ReadOnly Property Name As String
             Get
@@ -207,6 +216,27 @@ Namespace C1.Win.C1TrueDBGrid
         Public ReadOnly Property Rows As SplitRows
         Public Property ColumnCaptionHeight As Integer = 17
         Public Property ColumnFooterHeight As Integer = 17
+        Public ReadOnly Property FooterStyle As New Style
+        Public Property SplitSizeMode As SizeModeEnum
+        Public Property SplitSize As Integer
+        Public Property RecordSelectors As Boolean = True
+        Public Property ExtendRightColumn As Boolean
+        Public Property AllowHorizontalSizing As Boolean = True
+
+        ''' <summary>
+        ''' Makes one display column per data column, keeping those the split had. The display columns
+        ''' of the last split are the ones the grid shows (a split inserted before it holds its own).
+        ''' </summary>
+        Friend Sub MakeDisplayColumns(ByVal columns As C1DataColumnCollection)
+            Dim old As New List(Of C1DisplayColumn)(DisplayColumns)
+            DisplayColumns.Clear()
+            For Each c As C1DataColumn In columns
+                Dim dc As C1DisplayColumn = old.Find(Function(x) x.DataColumn Is c)
+                If dc Is Nothing Then dc = New C1DisplayColumn(c)
+                DisplayColumns.Add(dc)
+                If _grid.Splits.IndexOf(Me) = _grid.Splits.Count - 1 Then c.DisplayColumn = dc
+            Next
+        End Sub
 
         ''' <summary>The cell's rectangle in the grid's client coordinates.</summary>
         Public Function GetCellBounds(ByVal row As Integer, ByVal col As Integer) As Rectangle
@@ -238,6 +268,7 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property Translate As Boolean
         Public Property Validate As Boolean
         Public Property Presentation As PresentationEnum
+        Public Property MaxComboItems As Integer = 5
     End Class
 
 End Namespace

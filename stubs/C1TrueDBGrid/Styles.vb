@@ -121,6 +121,11 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property Style As LineStyleEnum = LineStyleEnum.Single
     End Class
 
+    ''' <summary>A scroll bar's setting.</summary>
+    Partial Public Class GridScrollBar
+        Public Property Style As ScrollBarStyleEnum = ScrollBarStyleEnum.Automatic
+    End Class
+
     ''' <summary>Print preview settings (designer only).</summary>
     Partial Public Class PrintInfo
         Public Property Caption As String = ""

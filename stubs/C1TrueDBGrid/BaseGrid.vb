@@ -158,6 +158,18 @@ Namespace C1.Win.C1TrueDBGrid
             Return pd.GetValue(_cm.List(row))
         End Function
 
+        ''' <summary>The resultField value of the first row whose field holds the value (Nothing when none).</summary>
+        Friend Function Lookup(ByVal field As String, ByVal value As Object, ByVal resultField As String) As Object
+            Dim fc As C1DataColumn = Columns.Find(field)
+            Dim rc As C1DataColumn = Columns.Find(resultField)
+            If fc Is Nothing OrElse rc Is Nothing Then Return Nothing
+            For i As Integer = 0 To ListCount - 1
+                Dim v As Object = GetCellValue(i, fc)
+                If Object.Equals(v, value) OrElse v.ToString() = value.ToString() Then Return GetCellValue(i, rc)
+            Next
+            Return Nothing
+        End Function
+
         ''' <summary>Writes a cell; writing to the add-new row first adds a record (BeforeInsert can refuse).</summary>
         Friend Overridable Sub SetCellValue(ByVal row As Integer, ByVal col As C1DataColumn, ByVal value As Object)
             If _cm Is Nothing OrElse row < 0 Then Exit Sub
@@ -350,6 +362,11 @@ Namespace C1.Win.C1TrueDBGrid
         ' The keys and the mouse go to the hosted view; the grid passes them on as its own.
         Private Sub View_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles View.KeyDown
             OnKeyDown(e)
+        End Sub
+
+        Private Sub View_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles View.EditingControlShowing
+            RemoveHandler e.Control.KeyDown, AddressOf View_KeyDown
+            AddHandler e.Control.KeyDown, AddressOf View_KeyDown
         End Sub
 
         Private Sub View_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles View.KeyPress

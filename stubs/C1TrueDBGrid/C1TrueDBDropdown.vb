@@ -47,6 +47,57 @@ Namespace C1.Win.C1TrueDBGrid
             End Set
         End Property
 
+        Private _grid As C1TrueDBGrid
+        Private _column As C1DataColumn
+
+        ''' <summary>Shows the list under the grid's current cell.</summary>
+        Friend Sub Open(ByVal grid As C1TrueDBGrid, ByVal column As C1DataColumn)
+            _grid = grid
+            _column = column
+            If Parent IsNot Nothing Then
+                Dim r As Rectangle = grid.CellBounds(grid.Row, grid.Col)
+                Location = Parent.PointToClient(grid.PointToScreen(New Point(r.Left, r.Bottom)))
+            End If
+            Visible = True
+            BringToFront()
+            RaiseEvent DropDownOpen(Me, EventArgs.Empty)
+            View.Focus()
+        End Sub
+
+        ''' <summary>Hides the list; with pick, the current row's DataField value goes into the grid's cell.</summary>
+        Friend Sub Close(ByVal pick As Boolean)
+            If _grid Is Nothing Then Exit Sub
+            Dim grid As C1TrueDBGrid = _grid
+            _grid = Nothing
+            Visible = False
+            If pick AndAlso Row >= 0 AndAlso Row < ListCount AndAlso Columns.Find(DataField) IsNot Nothing Then
+                grid.UpdateCell(_column, Columns(DataField).CellValue(Row))
+            End If
+            RaiseEvent DropDownClose(Me, EventArgs.Empty)
+            grid.Focus()
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            Select Case e.KeyCode
+                Case Keys.Enter
+                    Close(True)
+                    e.Handled = True
+                Case Keys.Escape
+                    Close(False)
+                    e.Handled = True
+            End Select
+        End Sub
+
+        Private Sub View_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles View.CellDoubleClick
+            If e.RowIndex >= 0 Then Close(True)
+        End Sub
+
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            Close(False)
+            MyBase.OnLeave(e)
+        End Sub
+
     End Class
 
 End Namespace

@@ -169,22 +169,26 @@ Namespace C1.Win.C1TrueDBGrid
             Editing = False
             Dim c As C1DataColumn = Columns(Col)
             If EditText <> c.CellText(Row) Then
-                Dim bu As New BeforeColUpdateEventArgs(Col, c.DisplayColumn, c.CellValue(Row))
-                OnBeforeColUpdate(bu)
-                If Not bu.Cancel Then
-                    Dim v As Object = DBNull.Value
-                    Try
-                        If EditText.Length <> 0 Then v = Convert.ChangeType(EditText, If(Nullable.GetUnderlyingType(FieldType(c)), FieldType(c)))
-                    Catch ex As Exception
-                        OnError(New ErrorEventArgs(ex))
-                        GoTo EditEnd
-                    End Try
-                    SetCellValue(Row, c, v)
-                    OnAfterColUpdate(New ColEventArgs(Col, c.DisplayColumn))
-                End If
+                Dim v As Object = Nothing
+                Dim parsed As Boolean = True
+                Try
+                    v = c.ParseText(EditText)
+                Catch ex As Exception
+                    parsed = False
+                    OnError(New ErrorEventArgs(ex))
+                End Try
+                If parsed Then UpdateCell(c, v)
             End If
-EditEnd:
             RaiseEvent AfterColEdit(Me, New ColEventArgs(Col, c.DisplayColumn))
+        End Sub
+
+        ''' <summary>Writes an edited value into the current cell: BeforeColUpdate can refuse it, AfterColUpdate follows.</summary>
+        Friend Sub UpdateCell(ByVal c As C1DataColumn, ByVal v As Object)
+            Dim bu As New BeforeColUpdateEventArgs(Col, c.DisplayColumn, c.CellValue(Row))
+            OnBeforeColUpdate(bu)
+            If bu.Cancel Then Exit Sub
+            SetCellValue(Row, c, v)
+            OnAfterColUpdate(New ColEventArgs(Col, c.DisplayColumn))
         End Sub
 
         ''' <summary>Whether the current row holds changes not yet written (UpdateData).</summary>
@@ -269,6 +273,25 @@ EditEnd:
 #End Region
 
 #Region " a person's edits in the hosted view "
+        ''' <summary>Alt+Down opens the current column's drop-down.</summary>
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.Handled OrElse e.KeyData <> (Keys.Alt Or Keys.Down) Then Exit Sub
+            If Col < 0 OrElse Col >= Columns.Count OrElse Columns(Col).DropDown Is Nothing Then Exit Sub
+            If View.IsCurrentCellInEditMode Then View.EndEdit()
+            Columns(Col).DropDown.Open(Me, Columns(Col))
+            e.Handled = True
+        End Sub
+
+        ''' <summary>A typed text goes back through the value items or the drop-down (else the view's own parsing, whose failure raises Error).</summary>
+        Private Sub View_CellParsing(ByVal sender As Object, ByVal e As DataGridViewCellParsingEventArgs) Handles View.CellParsing
+            Try
+                e.Value = Columns(e.ColumnIndex).ParseText(CStr(e.Value))
+                e.ParsingApplied = True
+            Catch ex As Exception
+            End Try
+        End Sub
+
         Private Sub View_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles View.CellBeginEdit
             Dim be As New BeforeColEditEventArgs(e.ColumnIndex, Columns(e.ColumnIndex).DisplayColumn, Nothing)
             OnBeforeColEdit(be)

@@ -87,10 +87,33 @@ Namespace C1.Win.C1TrueDBGrid
                     If Object.Equals(vi.Value, v) OrElse CStr(vi.Value) = v.ToString() Then Return CStr(vi.DisplayValue)
                 Next
             End If
+            If DropDown IsNot Nothing AndAlso DropDown.ValueTranslate Then
+                Dim shown As Object = DropDown.Lookup(DropDown.DataField, v, DropDown.ListField)
+                If shown IsNot Nothing Then Return shown.ToString()
+            End If
             If NumberFormat.Length <> 0 AndAlso (IsNumeric(v) OrElse TypeOf v Is Date) Then
                 Return Microsoft.VisualBasic.Format(v, NumberFormat)
             End If
             Return v.ToString()
+        End Function
+
+        ''' <summary>
+        ''' The value for a text typed into a cell: back through the value items or the drop-down when
+        ''' they translate, else the text converted to the field's type ("" is DBNull).
+        ''' </summary>
+        Friend Function ParseText(ByVal text As String) As Object
+            If text.Length = 0 Then Return DBNull.Value
+            If ValueItems.Translate Then
+                For Each vi As ValueItem In ValueItems.Values
+                    If CStr(vi.DisplayValue) = text Then Return vi.Value
+                Next
+            End If
+            If DropDown IsNot Nothing AndAlso DropDown.ValueTranslate Then
+                Dim v As Object = DropDown.Lookup(DropDown.ListField, text, DropDown.DataField)
+                If v IsNot Nothing Then Return v
+            End If
+            Dim t As Type = Owner.FieldType(Me)
+            Return Convert.ChangeType(text, If(Nullable.GetUnderlyingType(t), t))
         End Function
     End Class
 
@@ -100,15 +123,21 @@ Namespace C1.Win.C1TrueDBGrid
 
         Default Public Overloads ReadOnly Property Item(ByVal name As String) As C1DataColumn
             Get
-                For Each c As C1DataColumn In Me
-                    If String.Equals(c.DataField, name, StringComparison.OrdinalIgnoreCase) Then Return c
-                Next
-                For Each c As C1DataColumn In Me
-                    If String.Equals(c.Caption, name, StringComparison.OrdinalIgnoreCase) Then Return c
-                Next
-                Throw New ArgumentException("No column named " & name)
+                Dim c As C1DataColumn = Find(name)
+                If c Is Nothing Then Throw New ArgumentException("No column named " & name)
+                Return c
             End Get
         End Property
+
+        Friend Function Find(ByVal name As String) As C1DataColumn
+            For Each c As C1DataColumn In Me
+                If String.Equals(c.DataField, name, StringComparison.OrdinalIgnoreCase) Then Return c
+            Next
+            For Each c As C1DataColumn In Me
+                If String.Equals(c.Caption, name, StringComparison.OrdinalIgnoreCase) Then Return c
+            Next
+            Return Nothing
+        End Function
     End Class
 
     ''' <summary>How a column is shown in a split.</summary>

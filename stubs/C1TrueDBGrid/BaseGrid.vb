@@ -359,7 +359,12 @@ Namespace C1.Win.C1TrueDBGrid
             RaiseEvent AfterSort(Me, e)
         End Sub
 
-        ' The keys and the mouse go to the hosted view; the grid passes them on as its own.
+        ' The focus, the keys and the mouse go to the hosted view; the grid passes them on as its own.
+        Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
+            MyBase.OnGotFocus(e)
+            View.Focus()
+        End Sub
+
         Private Sub View_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles View.KeyDown
             OnKeyDown(e)
         End Sub

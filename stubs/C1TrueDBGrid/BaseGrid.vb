@@ -333,17 +333,20 @@ Namespace C1.Win.C1TrueDBGrid
             e.Value = ft.Value
             e.FormattingApplied = True
             If c.DisplayColumn.FetchStyle Then
-                Dim fs As New FetchCellStyleEventArgs(e.RowIndex, e.ColumnIndex, c.DisplayColumn, c.DisplayColumn.Style.Copy())
-                OnFetchCellStyle(fs)
-                e.CellStyle.BackColor = fs.CellStyle.BackColor
-                e.CellStyle.ForeColor = fs.CellStyle.ForeColor
-                e.CellStyle.Font = fs.CellStyle.Font
+                Dim st As Style = CellStyle(e.RowIndex, e.ColumnIndex)
+                e.CellStyle.BackColor = st.BackColor
+                e.CellStyle.ForeColor = st.ForeColor
+                If st.Font IsNot Nothing Then e.CellStyle.Font = st.Font
             End If
         End Sub
 
-        Protected Overridable Sub OnFetchCellStyle(ByVal e As FetchCellStyleEventArgs)
-            RaiseEvent FetchCellStyle(Me, e)
-        End Sub
+        ''' <summary>A cell's style: its display column's, changed by FetchCellStyle when the column asks for it.</summary>
+        Friend Function CellStyle(ByVal row As Integer, ByVal col As Integer) As Style
+            Dim dc As C1DisplayColumn = Columns(col).DisplayColumn
+            Dim fs As New FetchCellStyleEventArgs(row, col, dc, dc.Style.Copy())
+            If dc.FetchStyle Then RaiseEvent FetchCellStyle(Me, fs)
+            Return fs.CellStyle
+        End Function
 
         ''' <summary>
         ''' A sort by a column header raises Filter with the sort ("Field" or "Field DESC"), then

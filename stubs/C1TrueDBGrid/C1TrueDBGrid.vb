@@ -155,7 +155,7 @@ Namespace C1.Win.C1TrueDBGrid
             Set(ByVal value As Boolean)
                 If value Then
                     If Editing OrElse Not _allowUpdate OrElse Col < 0 OrElse Col >= Columns.Count Then Exit Property
-                    If Row < 0 OrElse Row >= ListCount + If(_allowAddNew, 1, 0) Then Exit Property
+                    If Row < 0 OrElse Row >= ListCount + If(_allowAddNew, 1, 0) OrElse CellLocked(Row, Col) Then Exit Property
                     EditText = Columns(Col).CellText(Row)
                     Editing = True
                 Else
@@ -245,10 +245,6 @@ Namespace C1.Win.C1TrueDBGrid
 #End Region
 
 #Region " moving and deleting "
-        Public Sub MoveFirst()
-            Row = 0
-        End Sub
-
         Public Sub MoveLast()
             Row = ListCount - 1
         End Sub
@@ -292,7 +288,16 @@ Namespace C1.Win.C1TrueDBGrid
             End Try
         End Sub
 
+        ''' <summary>A cell is locked by its display column or by the style FetchCellStyle gives it.</summary>
+        Private Function CellLocked(ByVal row As Integer, ByVal col As Integer) As Boolean
+            Return Columns(col).DisplayColumn.Locked OrElse CellStyle(row, col).Locked
+        End Function
+
         Private Sub View_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles View.CellBeginEdit
+            If CellLocked(e.RowIndex, e.ColumnIndex) Then
+                e.Cancel = True
+                Exit Sub
+            End If
             Dim be As New BeforeColEditEventArgs(e.ColumnIndex, Columns(e.ColumnIndex).DisplayColumn, Nothing)
             OnBeforeColEdit(be)
             e.Cancel = be.Cancel OrElse (View.Rows(e.RowIndex).IsNewRow AndAlso Not BeginInsert())

@@ -89,29 +89,26 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property Right As Integer
         Public Property Top As Integer
         Public Property Bottom As Integer
+
+        Friend Function Copy() As GridBorder
+            Return CType(Me.MemberwiseClone(), GridBorder)
+        End Function
     End Class
 
     ''' <summary>The look of cells: colours, font, alignment, borders.</summary>
     Partial Public Class Style
         Public Property BackColor As Color = Color.White
         Public Property ForeColor As Color = Color.Black
-        Public Property Font As Font = Control.DefaultFont
+        Public Property Font As Font
         Public Property HorizontalAlignment As AlignHorzEnum = AlignHorzEnum.General
         Public Property VerticalAlignment As AlignVertEnum = AlignVertEnum.Top
-        Public Property WrapText As Boolean
         Public Property Locked As Boolean
         Public ReadOnly Property Borders As New GridBorder
 
         Friend Function Copy() As Style
             Dim st As Style = CType(Me.MemberwiseClone(), Style)
-            st._Borders = CType(Me.Borders.MemberwiseCloneBorder(), GridBorder)
+            st._Borders = Me.Borders.Copy()
             Return st
-        End Function
-    End Class
-
-    Partial Public Class GridBorder
-        Friend Function MemberwiseCloneBorder() As GridBorder
-            Return CType(Me.MemberwiseClone(), GridBorder)
         End Function
     End Class
 

@@ -175,7 +175,12 @@ Namespace C1.Win.C1TrueDBGrid
             If _cm Is Nothing OrElse row < 0 Then Exit Sub
             If row >= _cm.Count Then
                 If Not BeginInsert() Then Exit Sub
-                _cm.AddNew()
+                _moving = True
+                Try
+                    _cm.AddNew()
+                Finally
+                    _moving = False
+                End Try
                 row = _cm.Count - 1
                 _row = row
             End If
@@ -239,7 +244,7 @@ Namespace C1.Win.C1TrueDBGrid
             End Set
         End Property
 
-        ''' <summary>Moves the current cell (and the binding's Position), then raises RowColChange.</summary>
+        ''' <summary>Moves the current cell (and the binding's Position and the view's current cell), then raises RowColChange.</summary>
         Friend Sub MoveTo(ByVal row As Integer, ByVal col As Integer)
             If row = _row AndAlso col = _col Then Exit Sub
             LeaveCell()
@@ -247,16 +252,24 @@ Namespace C1.Win.C1TrueDBGrid
             Dim lastCol As Integer = _col
             _row = row
             _col = col
-            If _cm IsNot Nothing AndAlso row >= 0 AndAlso row < _cm.Count AndAlso _cm.Position <> row Then
-                _cm.Position = row
-            End If
-            If row < View.Rows.Count AndAlso row >= 0 AndAlso col >= 0 AndAlso col < View.Columns.Count AndAlso View.Columns(col).Visible Then
-                If View.CurrentCell Is Nothing OrElse View.CurrentCell.RowIndex <> row OrElse View.CurrentCell.ColumnIndex <> col Then
-                    View.CurrentCell = View(col, row)
+            _moving = True
+            Try
+                If _cm IsNot Nothing AndAlso row >= 0 AndAlso row < _cm.Count AndAlso _cm.Position <> row Then
+                    _cm.Position = row
                 End If
-            End If
+                ' The add-new row stays the grid's own until a value is written to it.
+                If row >= 0 AndAlso row < ListCount AndAlso col >= 0 AndAlso col < View.Columns.Count AndAlso View.Columns(col).Visible Then
+                    If View.CurrentCell Is Nothing OrElse View.CurrentCell.RowIndex <> row OrElse View.CurrentCell.ColumnIndex <> col Then
+                        View.CurrentCell = View(col, row)
+                    End If
+                End If
+            Finally
+                _moving = False
+            End Try
             OnRowColChange(New RowColChangeEventArgs(lastRow, lastCol))
         End Sub
+
+        Private _moving As Boolean
 
         ''' <summary>Whether the current cell is open for editing, and its edited text.</summary>
         Friend Editing As Boolean
@@ -270,12 +283,15 @@ Namespace C1.Win.C1TrueDBGrid
         Friend Overridable Sub LeaveCell()
         End Sub
 
+        ' A position the hosted view moves to comes back through its CurrentCellChanged.
         Private Sub OnPositionChanged(ByVal sender As Object, ByVal e As EventArgs)
-            If _cm.Position >= 0 AndAlso _cm.Position <> _row Then MoveTo(_cm.Position, _col)
+            If _moving OrElse _cm.Position < 0 OrElse _cm.Position = _row Then Exit Sub
+            If View.CurrentCell IsNot Nothing AndAlso View.CurrentCell.RowIndex = _cm.Position Then Exit Sub
+            MoveTo(_cm.Position, _col)
         End Sub
 
         Private Sub View_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles View.CurrentCellChanged
-            If View.CurrentCell IsNot Nothing Then MoveTo(View.CurrentCell.RowIndex, View.CurrentCell.ColumnIndex)
+            If Not _moving AndAlso View.CurrentCell IsNot Nothing Then MoveTo(View.CurrentCell.RowIndex, View.CurrentCell.ColumnIndex)
         End Sub
 
         Protected Overridable Sub OnRowColChange(ByVal e As RowColChangeEventArgs)

@@ -185,7 +185,7 @@ Namespace C1.Win.C1TrueDBGrid
         ''' <summary>Writes an edited value into the current cell: BeforeColUpdate can refuse it, AfterColUpdate follows.</summary>
         Friend Sub UpdateCell(ByVal c As C1DataColumn, ByVal v As Object)
             Dim bu As New BeforeColUpdateEventArgs(Col, c.DisplayColumn, c.CellValue(Row))
-            OnBeforeColUpdate(bu)
+            RaiseEvent BeforeColUpdate(Me, bu)
             If bu.Cancel Then Exit Sub
             SetCellValue(Row, c, v)
             OnAfterColUpdate(New ColEventArgs(Col, c.DisplayColumn))
@@ -229,10 +229,6 @@ Namespace C1.Win.C1TrueDBGrid
 
         Protected Overridable Sub OnBeforeColEdit(ByVal e As BeforeColEditEventArgs)
             RaiseEvent BeforeColEdit(Me, e)
-        End Sub
-
-        Protected Overridable Sub OnBeforeColUpdate(ByVal e As BeforeColUpdateEventArgs)
-            RaiseEvent BeforeColUpdate(Me, e)
         End Sub
 
         Protected Overridable Sub OnAfterColUpdate(ByVal e As ColEventArgs)
@@ -309,7 +305,7 @@ Namespace C1.Win.C1TrueDBGrid
             Dim c As C1DataColumn = Columns(e.ColumnIndex)
             If CStr(e.FormattedValue) = c.CellText(e.RowIndex) Then Exit Sub
             Dim bu As New BeforeColUpdateEventArgs(e.ColumnIndex, c.DisplayColumn, c.CellValue(e.RowIndex))
-            OnBeforeColUpdate(bu)
+            RaiseEvent BeforeColUpdate(Me, bu)
             e.Cancel = bu.Cancel
             _viewEditChanged = Not bu.Cancel
         End Sub

@@ -340,7 +340,7 @@ Namespace C1.Win.C1TrueDBGrid
             Return ht.Type = DataGridViewHitTestType.Cell
         End Function
 
-        ''' <summary>A cell's text and colours come from NumberFormat, FormatText and FetchCellStyle.</summary>
+        ''' <summary>A cell's text, colours and alignment come from NumberFormat, FormatText, its style and FetchCellStyle.</summary>
         Private Sub View_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles View.CellFormatting
             If e.ColumnIndex < 0 OrElse e.ColumnIndex >= Columns.Count OrElse e.RowIndex < 0 Then Exit Sub
             Dim c As C1DataColumn = Columns(e.ColumnIndex)
@@ -348,11 +348,16 @@ Namespace C1.Win.C1TrueDBGrid
             RaiseEvent FormatText(Me, ft)
             e.Value = ft.Value
             e.FormattingApplied = True
+            Dim st As Style = CellStyle(e.RowIndex, e.ColumnIndex)
             If c.DisplayColumn.FetchStyle Then
-                Dim st As Style = CellStyle(e.RowIndex, e.ColumnIndex)
                 e.CellStyle.BackColor = st.BackColor
                 e.CellStyle.ForeColor = st.ForeColor
                 If st.Font IsNot Nothing Then e.CellStyle.Font = st.Font
+            End If
+            If st.HorizontalAlignment <> AlignHorzEnum.General Then
+                Dim h As Integer = If(st.HorizontalAlignment = AlignHorzEnum.Near, 1, If(st.HorizontalAlignment = AlignHorzEnum.Center, 2, 4))
+                Dim v As Integer = If(st.VerticalAlignment = AlignVertEnum.Top, 1, If(st.VerticalAlignment = AlignVertEnum.Center, 16, 256))
+                e.CellStyle.Alignment = CType(h * v, DataGridViewContentAlignment)
             End If
         End Sub
 

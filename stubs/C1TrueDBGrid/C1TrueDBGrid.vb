@@ -4,7 +4,8 @@
 ' starts it, and on its end BeforeColUpdate (which can refuse the new value), writes the value to
 ' the bound row, then raises AfterColUpdate and AfterColEdit. A text that does not convert to the
 ' field's type raises Error. Writing the row (UpdateData, moving to another row) raises AfterUpdate.
-' It can add a record through its add-new row (BeforeInsert) and delete the current one.
+' It can add a record through its add-new row (BeforeInsert) and delete the current one; Alt+Down
+' opens the current column's drop-down.
 Option Strict Off
 Option Explicit On
 

@@ -12,9 +12,6 @@ Namespace C1.Win.C1TrueDBGrid
         Friend Owner As BaseGrid
         Friend DisplayColumn As C1DisplayColumn
 
-        Public Sub New()
-        End Sub
-
         Friend Sub New(ByVal dataField As String)
             Me.DataField = dataField
             Me.Caption = dataField

@@ -32,7 +32,10 @@ Partial Public Class AccountReportForm
             xPNM01.Message_form()
 
             '印刷用データ作成
-            ExecuteMonthlyClose()
+            If ExecuteMonthlyClose() = False Then
+                xPNM01.Message_form_end()
+                Exit Sub
+            End If
 
             'レポート インスタンス生成
             rpt = New InvoiceReport

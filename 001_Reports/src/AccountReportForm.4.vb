@@ -95,7 +95,7 @@ Partial Public Class AccountReportForm
             AppHelpers.ReleaseComObject(xlSheet)
             xlSheet = CType(xlApp.ActiveSheet, Excel.Worksheet)
 
-            ExecuteMonthlyClose()
+            If ExecuteMonthlyClose() = False Then Return Nothing
 
             detailSql = String.Empty
             detailSql += StringDecoder.Decode("")

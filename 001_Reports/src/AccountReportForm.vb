@@ -22,7 +22,7 @@ Partial Public Class AccountReportForm
         End Select
     End Sub
 
-    Private Sub ShowExportStatus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowExportStatus(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExport.Click
         Dim officeInstalled As Boolean = AppHelpers.IsOfficeInstalled()
         If Not officeInstalled Then
             AppHelpers.ShowMessage(StringDecoder.Lookup(""), MessageBoxIcon.Information)
@@ -52,77 +52,77 @@ Partial Public Class AccountReportForm
         End If
     End Sub
 
-    Private Sub HandleFilterOnClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFilterOnClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
         Call ShowReport(True)
     End Sub
 
-    Private Sub HandleFilterOffClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFilterOffClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Call ShowReport(False)
     End Sub
 
     '終了
-    Private Sub HandleCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
         Me.Close()
     End Sub
 
-    Private Sub HandleFilterReset(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleFilterReset(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoFilterKamokuN.CheckedChanged
         Me.rdoFilterKamokuN.TabStop = False
         Me.rdoFilterKamokuY.TabStop = False
         Call ApplyAccountFilter()
     End Sub
 
     'ラジオボタン
-    Private Sub HandleFilterNoChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFilterNoChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblFilterKamokuN.Click
         rdoFilterKamokuN.Checked = True
     End Sub
 
     'ラジオボタン
-    Private Sub HandleFilterYesChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFilterYesChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblFilterKamokuY1.Click, lblFilterKamokuY2.Click
         rdoFilterKamokuY.Checked = True
     End Sub
 
     'グリッドの選択ボタン処理
-    Private Sub HandleSelectIncomeClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSelectIncomeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelSisan.Click
         Call SetRowSelection(3, True)
     End Sub
-    Private Sub HandleClearIncomeClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleClearIncomeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRelSisan.Click
         Call SetRowSelection(3, False)
     End Sub
-    Private Sub HandleSelectExpenseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSelectExpenseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelHusai.Click
         Call SetRowSelection(4, True)
     End Sub
-    Private Sub HandleClearExpenseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleClearExpenseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRelHusai.Click
         Call SetRowSelection(4, False)
     End Sub
-    Private Sub HandleSelectAssetsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSelectAssetsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelSyunyu.Click
         Call SetRowSelection(1, True)
     End Sub
-    Private Sub HandleClearAssetsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleClearAssetsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRelSyunyu.Click
         Call SetRowSelection(1, False)
     End Sub
-    Private Sub HandleSelectLiabilitiesClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSelectLiabilitiesClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelSisyutu.Click
         Call SetRowSelection(2, True)
     End Sub
-    Private Sub HandleClearLiabilitiesClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleClearLiabilitiesClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRelSisyutu.Click
         Call SetRowSelection(2, False)
     End Sub
-    Private Sub HandleSelectAllClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSelectAllClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelAll.Click
         Call SetRowSelection(0, True)
     End Sub
-    Private Sub HandleClearAllClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleClearAllClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRelAll.Click
         Call SetRowSelection(0, False)
     End Sub
 
     'グリッドのセルをクリック
-    Private Sub HandleGridMouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub HandleGridMouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGrid.MouseUp
         Dim rowIndex As Integer, colIndex As Integer
         If DataGrid.CellContaining(e.X, e.Y, rowIndex, colIndex) Then DataGrid.Item(rowIndex, StringDecoder.Lookup("遽掚㋖㏫㒱")) = Not AppHelpers.ToBooleanOrDefault(DataGrid.Item(rowIndex, StringDecoder.Lookup("遽掚㋖㏫㒱")), False)
         Call UpdateSelectionButtons()
     End Sub
 
     'グリッドのスタイル設定
-    Private Sub HandleFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
+    Private Sub HandleFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles DataGrid.FetchCellStyle
         Call ApplyCellStyle(DataGrid, e)
     End Sub
 

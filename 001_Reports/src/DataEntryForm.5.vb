@@ -163,6 +163,33 @@ Partial Public Class DataEntryForm
     End Function
 
     ''' <summary>
+    ''' 全グリッドの入力チェック（未入力の行があればそのセルへ移動して False）
+    ''' </summary>
+    Private Function HasPendingChanges() As Boolean
+        Dim innerTabs() As UserControl.myTabControl = {tabTab2, tabTab3, tabTab4, tabTab5}
+
+        For i As Integer = LBound(_grids, 1) To UBound(_grids, 1)
+            For j As Integer = LBound(_grids, 2) To UBound(_grids, 2)
+                If HasIncompleteRows(_grids(i, j)) = False Then
+                    tabTab1.SelectedIndex = i
+                    innerTabs(i).SelectedIndex = j
+                    _grids(i, j).Select()
+                    Return False
+                End If
+            Next
+        Next
+
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' 席数チェック（登録できる行数の上限）
+    ''' </summary>
+    Private Function mfm(ByVal grid As UserControl.myC1TrueDBGrid) As Boolean
+        Return ReportHelpers.ValidateGridRows(TextTransformer.TransformAndIntern(""), grid)
+    End Function
+
+    ''' <summary>
     ''' 登録
     ''' </summary>
     Private Function SaveAllInTransaction() As Boolean

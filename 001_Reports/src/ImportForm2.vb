@@ -41,7 +41,7 @@ Public Class ImportForm2
         End Select
     End Sub
 
-    Private Sub btnExport_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub btnExport_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles btnExport.Click
 
         Call Enable_Switch(False)
 
@@ -88,7 +88,7 @@ Public Class ImportForm2
 
     End Sub
 
-    Private Sub btnImport_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub btnImport_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles btnImport.Click
 
         Call Enable_Switch(False)
 
@@ -131,7 +131,7 @@ Public Class ImportForm2
 
     End Sub
 
-    Private Sub btnCancel_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub btnCancel_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles btnCancel.Click
 
         Call Me.Close()
 

@@ -81,7 +81,7 @@ Partial Public Class MainForm4
 
     End Sub
 
-    Private Sub HandleDetailsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleDetailsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
 
         Dim result As DialogResult
         Dim succeeded As Boolean = True
@@ -116,7 +116,7 @@ Partial Public Class MainForm4
 
     End Sub
 
-    Private Sub HandleSaveAllClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleSaveAllClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
         Dim index As Integer
         Dim succeeded As Boolean
@@ -153,13 +153,13 @@ Partial Public Class MainForm4
 
     End Sub
 
-    Private Sub HandleCloseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
         Me.Close()
 
     End Sub
 
-    Private Sub HandleColumnChanged(ByVal sender As Object, ByVal e As myC1TrueDBGrid.ColEventArgs)
+    Private Sub HandleColumnChanged(ByVal sender As Object, ByVal e As myC1TrueDBGrid.ColEventArgs) Handles GRD1.AfterColUpdate, GRD2.AfterColUpdate, GRD3.AfterColUpdate, GRD4.AfterColUpdate
 
         _hasChanges = True
 
@@ -178,7 +178,7 @@ Partial Public Class MainForm4
 
     End Sub
 
-    Private Sub HandleGridEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleGridEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GRD1.Enter, GRD2.Enter, GRD3.Enter, GRD4.Enter
 
         Dim grid As myC1TrueDBGrid = CType(sender, myC1TrueDBGrid)
 
@@ -190,7 +190,7 @@ Partial Public Class MainForm4
 
     End Sub
 
-    Private Sub HandleBeforeColumnUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColUpdateEventArgs)
+    Private Sub HandleBeforeColumnUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColUpdateEventArgs) Handles GRD1.BeforeColUpdate, GRD2.BeforeColUpdate, GRD3.BeforeColUpdate, GRD4.BeforeColUpdate
 
         Dim grid As myC1TrueDBGrid = CType(sender, myC1TrueDBGrid)
         Dim key As String
@@ -225,16 +225,16 @@ Partial Public Class MainForm4
 
     End Sub
 
-    Private Sub HandleFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
+    Private Sub HandleFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles GRD1.FetchCellStyle, GRD2.FetchCellStyle, GRD3.FetchCellStyle, GRD4.FetchCellStyle
         Dim grid As myC1TrueDBGrid = CType(sender, myC1TrueDBGrid)
         StyleFetchedCell(grid, e)
     End Sub
 
-    Private Sub HandleAfterColumnUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs)
+    Private Sub HandleAfterColumnUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles GRD1.AfterColEdit, GRD2.AfterColEdit, GRD3.AfterColEdit, GRD4.AfterColEdit
         _editBlocked = False
     End Sub
 
-    Private Sub HandleBeforeColumnEdit(ByVal sender As Object, ByVal e As myC1TrueDBGrid.BeforeColEditEventArgs)
+    Private Sub HandleBeforeColumnEdit(ByVal sender As Object, ByVal e As myC1TrueDBGrid.BeforeColEditEventArgs) Handles GRD1.BeforeColEdit, GRD2.BeforeColEdit, GRD3.BeforeColEdit, GRD4.BeforeColEdit
 
         With CType(sender, myC1TrueDBGrid)
             Select Case e.Column.DataColumn.DataField
@@ -269,7 +269,7 @@ Partial Public Class MainForm4
 
     End Sub
 
-    Private Sub HandleTabSelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleTabSelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabTab1.SelectedIndexChanged
         Select Case tabTab1.SelectedIndex
             Case -1
             Case Else
@@ -416,6 +416,178 @@ Partial Public Class MainForm4
         End Try
 
     End Sub
+
+    Private Sub FormatGrid(ByVal tabNo As Integer)
+
+        Dim grid As myC1TrueDBGrid = _grids(tabNo - 1)
+
+        With grid
+            .AllowAddNew = True
+            .AllowDelete = True
+            .AllowColMove = False
+            .AllowSort = False
+            .AllowColSelect = False
+            .AllowHorizontalSplit = False
+            .AllowVerticalSplit = False
+            .WrapCellPointer = True
+            .TabAction = C1.Win.C1TrueDBGrid.TabActionEnum.ColumnNavigation
+            .FlatStyle = C1.Win.C1TrueDBGrid.FlatModeEnum.Popup
+            .ColumnFooters = True
+            .Splits(0).ColumnCaptionHeight = 20
+            .Splits(0).ColumnFooterHeight = 20
+            .RowHeight = 20
+            .Style.VerticalAlignment = C1.Win.C1TrueDBGrid.AlignVertEnum.Center
+            .AllowRowSizing = C1.Win.C1TrueDBGrid.RowSizingEnum.None
+        End With
+
+        ''科目コード・区分は非表示、全列をFetchCellStyleの対象にする
+        For Each displayColumn As C1.Win.C1TrueDBGrid.C1DisplayColumn In grid.Splits(0).DisplayColumns
+            With displayColumn
+                .HeadingStyle.HorizontalAlignment = C1.Win.C1TrueDBGrid.AlignHorzEnum.Center
+                .HeadingStyle.BackColor = AppHelpers.FromRgb(255, 136, 119)
+                .HeadingStyle.ForeColor = System.Drawing.Color.White
+                .FetchStyle = True
+
+                Select Case .DataColumn.DataField
+                    Case TextTransformer.TransformAndIntern("秔矪㊰㏾㓈"), TextTransformer.TransformAndIntern("朙颓榏駛圸圇")
+                        .Visible = False
+                        .AllowSizing = False
+                End Select
+            End With
+        Next
+
+        grid.Refresh()
+        grid.ScaleRowCol(AppSettings.GridRowScale, AppSettings.GridColScale)
+
+    End Sub
+
+    ''' <summary>
+    ''' 金額列の合計をフッターに表示
+    ''' </summary>
+    Private Sub UpdateFooterTotal(ByVal grid As myC1TrueDBGrid)
+
+        ''データが読めなかったグリッドには合計がない
+        If grid.SourceTable Is Nothing Then Exit Sub
+
+        Dim total As Decimal = AppHelpers.ToDecimalOrDefault(grid.SourceTable.Compute("SUM([" & TextTransformer.TransformAndIntern("望颕榉駙") & "])", ""), 0D)
+        grid.Columns(TextTransformer.TransformAndIntern("望颕榉駙")).FooterText = Format(total, TextTransformer.TransformAndIntern("&ĨȠ̡б"))
+
+    End Sub
+
+    ''' <summary>
+    ''' 全グリッドの金額を入力時と同じ丸め（円未満）にそろえる
+    ''' </summary>
+    Private Sub AdjustGridValues()
+
+        For Each grid As myC1TrueDBGrid In _grids
+            If grid.SourceTable Is Nothing Then Continue For
+
+            For Each row As DataRow In grid.SourceTable.Select("", "", DataViewRowState.CurrentRows)
+                Dim amount As Object = row(TextTransformer.TransformAndIntern("望颕榉駙"))
+                If IsDBNull(amount) Then Continue For
+
+                Dim rounded As Object = AppHelpers.RoundNumber(amount, 0, 1)
+                If AppHelpers.ToDecimalOrDefault(rounded, 0D) <> AppHelpers.ToDecimalOrDefault(amount, 0D) Then
+                    row(TextTransformer.TransformAndIntern("望颕榉駙")) = rounded
+                End If
+            Next
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' 金額を入力できないセル（区分1、科目コード10800～11100・11400～11600）を色分けしてロック
+    ''' </summary>
+    Private Sub StyleFetchedCell(ByVal grid As myC1TrueDBGrid, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
+
+        If grid.Columns(e.Col).DataField <> TextTransformer.TransformAndIntern("望颕榉駙") Then Exit Sub
+
+        Dim kind As Integer = AppHelpers.ToIntegerOrDefault(grid(e.Row, TextTransformer.TransformAndIntern("朙颓榏駛圸圇")), 0)
+        Dim code As Integer = AppHelpers.ToIntegerOrDefault(grid(e.Row, TextTransformer.TransformAndIntern("秔矪㊰㏾㓈")), 0)
+
+        Select Case True
+            Case kind = 1, code >= 10800 AndAlso code <= 11100, code >= 11400 AndAlso code <= 11600
+                e.CellStyle.BackColor = AppHelpers.FromRgb(210, 220, 250)
+                e.CellStyle.ForeColor = System.Drawing.Color.Black
+                e.CellStyle.Locked = True
+        End Select
+
+    End Sub
+
+    ''' <summary>
+    ''' 全タブの入力チェック（科目名が未入力の行があればそのタブ・セルへ移動して False）
+    ''' </summary>
+    Private Function ValidateAllTabs() As Boolean
+
+        Dim index As Integer
+        Dim row As Integer
+
+        For index = LBound(_grids) To UBound(_grids)
+            With _grids(index)
+                For row = 0 To .RowCount - 1
+                    If IsDBNull(AppHelpers.ValueOrDbNull(.Item(row, TextTransformer.TransformAndIntern("秒矬嘌")))) Then
+                        tabTab1.SelectedTab = _tabPages(index)
+                        .Select()
+                        .Row = row
+                        .Col = .Columns.IndexOf(.Columns(TextTransformer.TransformAndIntern("秒矬嘌")))
+                        Return False
+                    End If
+                Next
+            End With
+        Next
+
+        Return True
+
+    End Function
+
+    ''' <summary>
+    ''' 登録（4タブ分をひとつのトランザクションで更新）
+    ''' </summary>
+    Private Function SaveInTransaction() As Boolean
+
+        Dim transaction As OleDb.OleDbTransaction = Nothing
+        Dim succeeded As Boolean = False
+
+        Try
+            Database2.OpenConnection()
+            transaction = Database2.SharedConnection.BeginTransaction
+            Database2.SharedCommand.Transaction = transaction
+
+            For tabNo As Integer = 1 To 4
+                UpdateDataset(Database2.SharedCommand, tabNo)
+            Next
+
+            transaction.Commit()
+            succeeded = True
+
+        Catch ex As Exception
+            If transaction IsNot Nothing Then
+                transaction.Rollback()
+            End If
+            AppHelpers.LogException(ex)
+
+        Finally
+            Database2.CloseConnection()
+
+        End Try
+
+        Return succeeded
+
+    End Function
+
+    ''' <summary>
+    ''' 席数チェック（登録できる行数の上限）
+    ''' </summary>
+    Private Function HasPendingRows(ByVal grid As myC1TrueDBGrid) As Boolean
+        Return ReportHelpers.ValidateGridRows(TextTransformer.TransformAndIntern(""), grid)
+    End Function
+
+    ''' <summary>
+    ''' 既存伝票チェック（指定の科目コードを使う伝票があればその伝票番号を、なければ "" を返す）
+    ''' </summary>
+    Private Function BuildLookupKey(ByVal code As Integer) As String
+        Return AppHelpers.ToStringOrDefault(Database2.ExecuteScalar(TextTransformer.TransformAndIntern(""), TextTransformer.TransformAndIntern(""), "" & code.ToString), "")
+    End Function
 
 #End Region
 

@@ -587,7 +587,10 @@ Public Class MonthlyReportForm
             launcher.ShowWaitDialog()
 
             '保存処理実行
-            UpdateData()
+            If UpdateData() = False Then
+                launcher.CloseWaitDialog()
+                Exit Sub
+            End If
 
             rpt = New PageReport
             rpt.Kaipage = chkKaipage.Checked
@@ -802,7 +805,7 @@ Public Class MonthlyReportForm
             AppHelpers.ReleaseComObject(worksheet)
             worksheet = app.ActiveSheet
 
-            UpdateData()
+            If UpdateData() = False Then Return Nothing
 
             Dim strSQL As String = ""
             Dim strSQL2 As String = ""

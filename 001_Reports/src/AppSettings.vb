@@ -55,6 +55,16 @@ Public NotInheritable Class AppSettings
 #End Region
 
 #Region "data entry (issue 5)"
+    ' Excel 出力のひな形ファイル名とシート名（隠されている）
+    Public Const TemplateFileName As String = ""
+    Public Const TemplateSheetName As String = ""
+
+    ' 取込対象外の科目コード（区切り文字で連結、隠されている）
+    Public Const ExcludedCodes As String = ""
+
+    ' 科目一覧を読むSQLの取得元名と年度（隠されている）
+    Public Const SqlSourceName As String = ""
+    Public Const FiscalYear As String = ""
 #End Region
 
 #Region "statement (issue 6)"

@@ -46,7 +46,7 @@ Partial Public Class PrintOptionsForm3
     '//-----------------------------------------------------------------------------------
     '// 印刷ボタンクリック時に発生
     '//-----------------------------------------------------------------------------------
-    Private Sub btnPrint_ClickEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+    Private Sub btnPrint_ClickEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.ClickEvent
 
         Dim r01 As DetailReport2
         Dim r02 As ReportLayout
@@ -126,7 +126,7 @@ Partial Public Class PrintOptionsForm3
     '//-----------------------------------------------------------------------------------
     '// キャンセルボタンクリック時に発生
     '//-----------------------------------------------------------------------------------
-    Private Sub btnCancel_ClickEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_ClickEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.ClickEvent
 
         Me.Close()
 

@@ -1,0 +1,154 @@
+Imports System.Reflection
+
+' Data entry, carry-over and the account report (issue 5). The forms' loads stop where they open the
+' database (or, in AccountReportForm, at hidden column types), so each test gives the grids an
+' in-memory table and then works them as a person would: typing into cells and pressing buttons.
+Public Class DataEntryTests
+
+    ''' <summary>Raises a control's protected On... event method as Windows Forms would; gives back what it threw.</summary>
+    Private Shared Function Raise(ByVal target As Control, ByVal method As String) As Exception
+        Try
+            target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(EventArgs)}, Nothing).Invoke(target, {EventArgs.Empty})
+        Catch ex As TargetInvocationException
+            Return ex.InnerException
+        End Try
+        Return Nothing
+    End Function
+
+    Private Shared Sub SetField(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(target, value)
+    End Sub
+
+    ''' <summary>Answers each message box shown meanwhile, and counts them.</summary>
+    Private NotInheritable Class MessageBoxes
+        Implements IDisposable
+        Public ReadOnly Shown As New HashSet(Of Form)
+        Private ReadOnly _timer As New Timer With {.Interval = 20}
+
+        Public Sub New(ByVal answer As DialogResult)
+            AddHandler _timer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                            If f.GetType().Name = "MessageBoxForm" AndAlso Shown.Add(f) Then f.DialogResult = answer
+                                        Next
+                                    End Sub
+            _timer.Start()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _timer.Dispose()
+        End Sub
+    End Class
+
+    Private Shared Function T(ByVal name As String) As String
+        Return TextTransformer.TransformAndIntern(name)
+    End Function
+
+#Region " MainForm4 (carry-over) "
+
+    ''' <summary>
+    ''' The carry-over form as its load leaves it (the load lists its grids and tab pages, then stops at
+    ''' the database), each tab's grid on a table of (code, name, kind, amount).
+    ''' </summary>
+    Private Shared Function CarryOverForm(ByRef table As DataTable) As MainForm4
+        Dim f As New MainForm4
+        SetField(f, "_grids", New UserControl.myC1TrueDBGrid() {f.GRD1, f.GRD2, f.GRD3, f.GRD4})
+        SetField(f, "_tabPages", New TabPage() {f.TabPage1, f.TabPage2, f.TabPage3, f.TabPage4})
+        For Each g As UserControl.myC1TrueDBGrid In {f.GRD1, f.GRD2, f.GRD3, f.GRD4}
+            table = New DataTable
+            table.Columns.Add(T("秔矪㊰㏾㓈"), GetType(Integer))
+            table.Columns.Add(T("秒矬嘌"), GetType(String))
+            table.Columns.Add(T("朙颓榏駛圸圇"), GetType(Integer))
+            table.Columns.Add(T("望颕榉駙"), GetType(Decimal))
+            table.Rows.Add(10100, "a", 0, 100D)
+            table.Rows.Add(10200, "b", 1, 200D)
+            table.Rows.Add(10900, "c", 0, 300D)
+            g.SetDataBinding(table, "")
+        Next
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub CarryOver_RoundsTypedAmountsAndRefusesComputedOnes()
+        Dim table As DataTable = Nothing
+        Using f As MainForm4 = CarryOverForm(table), boxes As New MessageBoxes(DialogResult.OK)
+            Dim g As UserControl.myC1TrueDBGrid = f.GRD4
+            g.Col = 3
+            g.EditActive = True
+            g.Columns(3).Value = "1234.5"
+            g.EditActive = False
+            Assert.Equal(1235D, table.Rows(0)(3))
+
+            g.Row = 1
+            Assert.False(g.EditActivate())
+            g.Row = 2
+            Assert.False(g.EditActivate())
+            Assert.Equal(2, boxes.Shown.Count)
+            g.Row = 0
+            Assert.True(g.EditActivate())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CarryOver_SaveStopsAtARowWithoutAccountName()
+        Dim table As DataTable = Nothing
+        Using f As MainForm4 = CarryOverForm(table)
+            CType(f.GRD3.DataSource, DataTable).Rows(2)(1) = DBNull.Value
+            Assert.Null(Raise(f.btnOK, "OnClick"))
+            Assert.Same(f.TabPage3, f.tabTab1.SelectedTab)
+            Assert.Equal(2, f.GRD3.Row)
+            Assert.Equal(1, f.GRD3.Col)
+
+            CType(f.GRD3.DataSource, DataTable).Rows(2)(1) = "c"
+            Assert.IsType(Of TypeInitializationException)(Raise(f.btnOK, "OnClick"))
+        End Using
+    End Sub
+
+#End Region
+
+#Region " AccountReportForm, MonthlyReportForm "
+
+    <Fact>
+    Public Sub AccountReport_SelectsByKindAndGroupsTheFilteredRows()
+        Using f As New AccountReportForm
+            Dim table As New DataTable
+            table.Columns.Add("秕短儸儇", GetType(Integer))
+            table.Columns.Add("遽掚㋖㏫㒱", GetType(Boolean))
+            table.Columns.Add("胈杬儸儇", GetType(Integer))
+            For Each kind As Integer In {1, 1, 3, 4}
+                table.Rows.Add(kind, False, 0)
+            Next
+            f.DataGrid.SetDataBinding(table, "")
+            Dim selected = Function() String.Join("", table.Rows.Cast(Of DataRow).Select(Function(r) If(CBool(r(1)), "1", "0")))
+
+            ' Each press sets the rows, then the button states stop at a hidden count expression.
+            Assert.IsAssignableFrom(Of InvalidExpressionException)(Raise(f.cmdSelSisan, "OnClick"))
+            Assert.Equal("0010", selected())
+            Raise(f.cmdSelAll, "OnClick")
+            Assert.Equal("1111", selected())
+            Raise(f.cmdRelSyunyu, "OnClick")
+            Assert.Equal("0011", selected())
+
+            f.rdoFilterKamokuY.Checked = True
+            Assert.ThrowsAny(Of InvalidExpressionException)(Sub() f.rdoFilterKamokuN.Checked = True)
+            Assert.Equal({1, 1, 0, 1}, table.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(2))).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MonthlyReport_PrintsNothingWhenItsSaveFails()
+        Using f As New MonthlyReportForm, boxes As New MessageBoxes(DialogResult.OK)
+            Dim table As New DataTable
+            table.Columns.Add("勘定科目区分", GetType(Integer))
+            table.Columns.Add("削除", GetType(Boolean))
+            f.ResultGrid.SetDataBinding(table, "")
+            Assert.Null(Raise(f.btnPreview, "OnClick"))
+            table.Rows.Add(1, True)
+            Assert.Null(Raise(f.btnPreview, "OnClick"))
+            Assert.Equal(2, boxes.Shown.Count)
+            Assert.Empty(Application.OpenForms.OfType(Of ReportViewerForm))
+        End Using
+    End Sub
+
+#End Region
+
+End Class

@@ -105,6 +105,24 @@ Public Class DataEntryTests
 
 #End Region
 
+#Region " PrintOptionsForm3 "
+
+    <Fact>
+    Public Sub PrintOptions_AsksForASheetThenStopsAtTheDatabase()
+        Using f As New PrintOptionsForm3, boxes As New MessageBoxes(DialogResult.OK)
+            f.Show()
+            For Each sheet As CheckBox In {f.chkPrint01, f.chkPrint02, f.chkPrint03, f.chkPrint04}
+                sheet.Checked = False
+            Next
+            f.btnPrint.ClickMe()
+            Assert.Equal(1, boxes.Shown.Count)
+            f.chkPrint02.Checked = True
+            Assert.Throws(Of TypeInitializationException)(Sub() f.btnPrint.ClickMe())
+        End Using
+    End Sub
+
+#End Region
+
 #Region " AccountReportForm, MonthlyReportForm "
 
     <Fact>

@@ -165,7 +165,7 @@ Partial Public Class DeductionForm
 
 #Region " データグリッドでのキー入力 "
 
-    Private Sub OnGridColumnChanged(ByVal sender As System.Object, ByVal e As myC1TrueDBGrid.ColEventArgs) Handles AccountGrid3.AfterColUpdate
+    Private Sub OnGridColumnChanged(ByVal sender As System.Object, ByVal e As myC1TrueDBGrid.ColEventArgs) Handles AccountGrid1.AfterColUpdate, AccountGrid2.AfterColUpdate, AccountGrid3.AfterColUpdate, DetailGrid.AfterColUpdate
 
         Me._dataLoaded = True
 
@@ -263,7 +263,7 @@ Partial Public Class DeductionForm
     ''' <param name="sender">イベントを呼び出したコントロール</param>
     ''' <param name="e">イベント時の情報を提供する System.EventArgs クラス</param>
     ''' <remarks></remarks>
-    Private Sub OnGridCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccountGrid3.AfterUpdate
+    Private Sub OnGridCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccountGrid1.AfterUpdate, AccountGrid2.AfterUpdate, AccountGrid3.AfterUpdate, DetailGrid.AfterUpdate
 
         Dim MyFlextGr As myC1TrueDBGrid = DirectCast(sender, myC1TrueDBGrid)
 
@@ -281,7 +281,7 @@ Partial Public Class DeductionForm
     ''' <param name="sender">イベントを呼び出したコントロール</param>
     ''' <param name="e">イベント時の情報を提供する System.EventArgs クラス</param>
     ''' <remarks></remarks>
-    Private Sub OnBeforeGridColumnUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColUpdateEventArgs) Handles AccountGrid3.BeforeColUpdate
+    Private Sub OnBeforeGridColumnUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColUpdateEventArgs) Handles AccountGrid1.BeforeColUpdate, AccountGrid2.BeforeColUpdate, AccountGrid3.BeforeColUpdate, DetailGrid.BeforeColUpdate
         Dim MyFlextGr As myC1TrueDBGrid = DirectCast(sender, myC1TrueDBGrid)
 
         Select Case MyFlextGr.Name
@@ -305,7 +305,7 @@ Partial Public Class DeductionForm
         End Select
     End Sub
 
-    Private Sub OnFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles AccountGrid3.FetchCellStyle
+    Private Sub OnFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles AccountGrid1.FetchCellStyle, AccountGrid2.FetchCellStyle, AccountGrid3.FetchCellStyle, DetailGrid.FetchCellStyle
         Dim MyFlextGr As myC1TrueDBGrid = DirectCast(sender, myC1TrueDBGrid)
 
         Select Case MyFlextGr.Name
@@ -325,11 +325,11 @@ Partial Public Class DeductionForm
         End Select
     End Sub
 
-    Private Sub OnColumnEditEnded(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles AccountGrid3.AfterColEdit
+    Private Sub OnColumnEditEnded(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles AccountGrid1.AfterColEdit, AccountGrid2.AfterColEdit, AccountGrid3.AfterColEdit, DetailGrid.AfterColEdit
         Me._columnEditing = False
     End Sub
 
-    Private Sub OnBeforeColumnEdit(ByVal sender As Object, ByVal e As myC1TrueDBGrid.BeforeColEditEventArgs) Handles AccountGrid3.BeforeColEdit
+    Private Sub OnBeforeColumnEdit(ByVal sender As Object, ByVal e As myC1TrueDBGrid.BeforeColEditEventArgs) Handles AccountGrid1.BeforeColEdit, AccountGrid2.BeforeColEdit, AccountGrid3.BeforeColEdit, DetailGrid.BeforeColEdit
         Me._columnEditing = True
     End Sub
 

@@ -229,4 +229,32 @@ Partial Public Class DeductionForm
             Database2.CloseConnection()
         End Try
     End Sub
+
+    '*******************************************************************************
+    '	機能　：	合計行(3行目)に明細行(1～2行目)の金額を集計する
+    '	関数名：	LoadGridSummaries
+    '*******************************************************************************
+    Private Sub LoadGridSummaries(ByVal grid As UserControl.myC1TrueDBGrid)
+        Dim total As Decimal
+        For Each column As DataColumn In grid.SourceTable.Columns
+            If column.DataType IsNot GetType(Decimal) Then Continue For
+            total = 0D
+            For row As Integer = 0 To 1
+                total += AppHelpers.ToDecimalOrDefault(grid(row, column.ColumnName), 0D)
+            Next
+            grid(2, column.ColumnName) = total
+        Next
+    End Sub
+
+    '*******************************************************************************
+    '	機能　：	計算タブの金額入力欄のIMEモード設定
+    '	関数名：	ConfigureTabImeModes
+    '*******************************************************************************
+    Private Sub ConfigureTabImeModes()
+        For Each c As Control In tabTab1.TabPages(1).Controls
+            If TypeOf c Is UserControl.myTextBox AndAlso c IsNot txtTokusyu Then
+                c.ImeMode = ImeMode.Disable
+            End If
+        Next
+    End Sub
 End Class

@@ -154,7 +154,7 @@ Partial Public Class DeductionForm
                             End Select
                     End Select
                     '色設定
-                    ApplyCellStyleByKind(intCalNum, e)
+                    GridForm2.ApplyCellStyleByKind(intCalNum, e)
                 End If
             End With
         End With

@@ -145,7 +145,7 @@ Partial Public Class DeductionForm
                         colorKbn = 5
                     End If
             End Select
-            ApplyCellStyleByKind(colorKbn, Arg3)
+            GridForm2.ApplyCellStyleByKind(colorKbn, Arg3)
         End If
     End Sub
 
@@ -325,7 +325,7 @@ Partial Public Class DeductionForm
                         colorKbn = 2
                     End If
             End Select
-            ApplyCellStyleByKind(colorKbn, Arg3)
+            GridForm2.ApplyCellStyleByKind(colorKbn, Arg3)
         End If
     End Sub
 
@@ -359,6 +359,73 @@ Partial Public Class DeductionForm
             Database2.CloseConnection()
         End Try
 
+    End Sub
+
+    Private Sub FormatGridColumns()
+        With DetailGrid
+            .AllowAddNew = False
+            .AllowDelete = False
+            .AllowColMove = False
+            .AllowSort = False
+            .AllowColSelect = False
+            .AllowHorizontalSplit = False
+            .AllowVerticalSplit = False
+            .RecordSelectors = False
+            .BorderStyle = BorderStyle.None
+            .RowDivider.Color = System.Drawing.Color.Black
+            .HScrollBar.Style = C1.Win.C1TrueDBGrid.ScrollBarStyleEnum.None
+            .VScrollBar.Style = C1.Win.C1TrueDBGrid.ScrollBarStyleEnum.None
+            .WrapCellPointer = True
+            .TabAction = C1.Win.C1TrueDBGrid.TabActionEnum.GridNavigation
+            .FlatStyle = C1.Win.C1TrueDBGrid.FlatModeEnum.System
+            .Font = AppHelpers.CreateFont(11.25F, "", FontStyle.Regular)
+            .ColumnHeaders = True
+            .ColumnFooters = False
+            .Splits(0).ColumnFooterHeight = 22
+            .RowHeight = 21
+            .Style.VerticalAlignment = C1.Win.C1TrueDBGrid.AlignVertEnum.Center
+            .AllowRowSizing = C1.Win.C1TrueDBGrid.RowSizingEnum.None
+            For Each DisplayColumn As C1.Win.C1TrueDBGrid.C1DisplayColumn In .Splits(0).DisplayColumns
+                With DisplayColumn
+                    .HeadingStyle.HorizontalAlignment = C1.Win.C1TrueDBGrid.AlignHorzEnum.Center
+                    .HeadingStyle.BackColor = AppHelpers.FromRgb(0, 98, 196)
+                    .HeadingStyle.ForeColor = System.Drawing.Color.White
+                    .HeaderDivider = True
+                    .AllowSizing = False
+                    .ColumnDivider.Style = C1.Win.C1TrueDBGrid.LineStyleEnum.None
+                    .ColumnDivider.Color = System.Drawing.Color.Black
+                    Select Case .DataColumn.DataField
+                        Case "KEY_NO", "KEY_NO2"
+                            .Visible = False
+                        Case "BUNRUI"
+                            .Style.HorizontalAlignment = C1.Win.C1TrueDBGrid.AlignHorzEnum.Center
+                        Case Else
+                            .Style.HorizontalAlignment = C1.Win.C1TrueDBGrid.AlignHorzEnum.Far
+                    End Select
+                End With
+            Next
+            For Each Split As C1.Win.C1TrueDBGrid.Split In .Splits
+                For Each DisplayColumn As C1.Win.C1TrueDBGrid.C1DisplayColumn In Split.DisplayColumns
+                    DisplayColumn.FetchStyle = True
+                Next
+            Next
+            .Refresh()
+            .ScaleRowCol(AppSettings.RATE_ROW, AppSettings.RATE_COL)
+        End With
+    End Sub
+
+    Private Sub ApplyFetchedCellStyle(ByRef MyGRID As UserControl.myC1TrueDBGrid, ByVal Arg3 As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
+        If Arg3.Column.Visible Then
+            Dim colorKbn As Integer = 0
+            If Arg3.Row = 2 Then
+                If MyGRID.Columns(Arg3.Col).DataField = "BUNRUI" Then
+                    colorKbn = 3
+                Else
+                    colorKbn = 2
+                End If
+            End If
+            GridForm2.ApplyCellStyleByKind(colorKbn, Arg3)
+        End If
     End Sub
 
 End Class

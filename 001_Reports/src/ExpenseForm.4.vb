@@ -188,4 +188,45 @@ Partial Public Class ExpenseForm
 
 #End Region
 
+#Region "初期処理・保存"
+    ''' <summary>
+    ''' 初期処理(データ表示とツールチップの設定)
+    ''' </summary>
+    Public Sub LoadForm()
+        LoadExpenseLabels()
+        InitializeTooltips()
+        _initializedFlag = True
+    End Sub
+
+    ''' <summary>
+    ''' 表の保存(金額コントロールの値をDBの項目名で書き込む。SQLは伏せられている)
+    ''' </summary>
+    ''' <returns>True=保存済み</returns>
+    Public Function SaveValues() As Boolean
+        Dim result As Boolean = False
+        Dim trn As OleDbTransaction = Nothing
+        Try
+            Database2.OpenConnection()
+            trn = Database2.SharedConnection.BeginTransaction()
+            Database2.SharedCommand.Transaction = trn
+            Dim prm As OleDbParameterCollection = Database2.SharedCommand.Parameters
+            Database2.SharedCommand.CommandText = ""
+            prm.Clear()
+            For Each ctl As Control In Me.Controls
+                If Regex.IsMatch(ctl.Name, TXT_NAME) = False Then Continue For
+                prm.Add(ctl.Name.Insert(1, FLD_NAME_KFN), AppHelpers.ValueOrDbNull(ctl.Text))
+            Next
+            Database2.SharedCommand.ExecuteNonQuery()
+            trn.Commit()
+            result = True
+        Catch ex As Exception
+            If Not IsNothing(trn) Then trn.Rollback()
+            AppHelpers.LogException(ex)
+        Finally
+            Database2.CloseConnection()
+        End Try
+        Return result
+    End Function
+#End Region
+
 End Class

@@ -66,6 +66,11 @@ Public Class GridEditorForm
     '<summary> データアダプター(体系小分類)の変数を定義 </summary>
     '
     Private mDataAdapter2ItemSmlBSD As OleDb.OleDbDataAdapter       'データアダプター
+    '
+    '<summary> 体系中分類・小分類のテーブル名(初回コミットで伏せられている) </summary>
+    '
+    Private Const cTableNM001 As String = ""
+    Private Const cTableNM002 As String = ""
 
     '
     '<summary> フォームロード時イベント </summary>
@@ -77,7 +82,7 @@ Public Class GridEditorForm
     '
     '<summary> GRD セルスタイル取得時イベント </summary>
     '
-    Private Sub GRD_FetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
+    Private Sub GRD_FetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles GRD1.FetchCellStyle, GRD2.FetchCellStyle
         Dim oGrid As UserControl.myC1TrueDBGrid = CType(sender, UserControl.myC1TrueDBGrid)
         Call VariousColor(CType(sender, UserControl.myC1TrueDBGrid), e)
     End Sub
@@ -85,21 +90,21 @@ Public Class GridEditorForm
     '
     '<summary> GRD セル編集後イベント </summary>
     '
-    Private Sub GRD_AfterColEdit(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs)
+    Private Sub GRD_AfterColEdit(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles GRD1.AfterColEdit, GRD2.AfterColEdit
         mbIsGridEdit = False
     End Sub
 
     '
     '<summary> GRD セル編集前イベント </summary>
     '
-    Private Sub GRD_BeforeColEdit(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.BeforeColEditEventArgs)
+    Private Sub GRD_BeforeColEdit(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.BeforeColEditEventArgs) Handles GRD1.BeforeColEdit, GRD2.BeforeColEdit
         mbIsGridEdit = True
     End Sub
 
     '
     '<summary> GRD セル描画イベント </summary>
     '
-    Private Sub GRD_OwnerDrawCell(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.OwnerDrawCellEventArgs)
+    Private Sub GRD_OwnerDrawCell(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.OwnerDrawCellEventArgs) Handles GRD1.OwnerDrawCell, GRD2.OwnerDrawCell
         Dim oGrid As UserControl.myC1TrueDBGrid = CType(sender, UserControl.myC1TrueDBGrid)
         Dim iRow As Integer
 

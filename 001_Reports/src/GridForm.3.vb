@@ -1,7 +1,7 @@
 Partial Public Class GridForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub HandleColumnValueChanged(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.ColEventArgs) Handles GRD1.AfterColUpdate
+    Private Sub HandleColumnValueChanged(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.ColEventArgs) Handles Grid.AfterColUpdate
         _gridChanged = True
         Dim grid As UserControl.myC1TrueDBGrid = CType(sender, UserControl.myC1TrueDBGrid)
         With grid
@@ -85,7 +85,7 @@ Partial Public Class GridForm
         End If
     End Sub
 
-    Private Sub HandleRefreshRequest(ByVal sender As Object, ByVal e As System.EventArgs) Handles GRD1.AfterUpdate
+    Private Sub HandleRefreshRequest(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.AfterUpdate
         _gridChanged = True
         RecalculateTotals()
     End Sub

@@ -216,7 +216,7 @@ Partial Public Class GridForm
 		Next
 	End Sub
 
-	Private Sub ApplyCellStyle(ByVal sender As System.Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles Grid.FetchCellStyle, GRD2.FetchCellStyle
+	Private Sub ApplyCellStyle(ByVal sender As System.Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles Grid.FetchCellStyle, DetailGrid.FetchCellStyle
 		Me.ApplyCellStyle(CType(sender, myC1TrueDBGrid), e)
 		If Grid.IsNewRow Then
 			btnLineInsert.Enabled = False

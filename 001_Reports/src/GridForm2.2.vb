@@ -7,13 +7,13 @@ Partial Public Class GridForm2
     ''' Handles the form's Load event, so data is loaded before the form first appears.
     ''' </summary>
     Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        RefreshData()
+        MOVE_LAST()
     End Sub
 
     ''' <summary>
     ''' 現金雑収入科目選択ボタン押下
     ''' </summary>
-    Private Sub ImportDetailClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ImportDetailClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSel2.Click
 
         '選択画面に渡す
         Dim frm As New AccountSelectForm
@@ -77,7 +77,7 @@ Partial Public Class GridForm2
     ''' <summary>
     ''' 未払金科目選択ボタン押下
     ''' </summary>
-    Private Sub ImportSecondaryClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ImportSecondaryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSel3.Click
 
         '選択画面に渡す
         Dim frm As New AccountSelectForm
@@ -121,7 +121,7 @@ Partial Public Class GridForm2
     ''' <summary>
     ''' 雑給科目選択ボタン押下
     ''' </summary>
-    Private Sub ImportTotalClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ImportTotalClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSel5.Click
 
         '選択画面に渡す
         Dim frm As New AccountSelectForm
@@ -174,7 +174,7 @@ Partial Public Class GridForm2
 
     End Sub
 
-    Private Sub HandleTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNinbun.KeyDown
         Dim Key_Ctrl As Boolean     'Ctrlキー(左右)が押されているか
 
         Key_Ctrl = e.Control               'Ctrl(左右)キー押下チェック
@@ -229,7 +229,7 @@ Partial Public Class GridForm2
     ''' <summary>
     ''' 行決定
     ''' </summary>
-    Private Sub CommitNinbunText(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitNinbunText(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNinbun.Validated
 
         ' Always writes to grid row 3, as text.
         Me.DetailGrid.Item(3, TextTransformer.TransformAndIntern("吏磱")) = Me.txtNinbun.Text

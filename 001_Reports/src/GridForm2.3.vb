@@ -2,7 +2,7 @@ Partial Public Class GridForm2
     Inherits System.Windows.Forms.Form
 
     Private Sub HandleColumnValueChanged(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.ColEventArgs) _
-   Handles GRD1.AfterColUpdate, DetailGrid.AfterColUpdate, GRD3.AfterColUpdate, GRD4.AfterColUpdate, GRD5.AfterColUpdate
+   Handles GRD1.AfterColUpdate, DetailGrid.AfterColUpdate, SecondaryGrid.AfterColUpdate, DetailGrid4.AfterColUpdate, DetailGrid5.AfterColUpdate
         _isCellChanging = True
         Dim keta As UserControl.myC1TrueDBGrid
         keta = sender
@@ -83,14 +83,14 @@ Partial Public Class GridForm2
     End Sub
 
     Private Sub HandleGridRefresh(ByVal sender As Object, ByVal e As EventArgs) _
-   Handles GRD1.AfterUpdate, DetailGrid.AfterUpdate, GRD3.AfterUpdate, GRD4.AfterUpdate, GRD5.AfterUpdate
+   Handles GRD1.AfterUpdate, DetailGrid.AfterUpdate, SecondaryGrid.AfterUpdate, DetailGrid4.AfterUpdate, DetailGrid5.AfterUpdate
         Dim drv As UserControl.myC1TrueDBGrid
         drv = sender
         ApplyGridFormats(drv)
     End Sub
 
     Private Sub HandleFetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) _
-   Handles GRD1.FetchCellStyle, DetailGrid.FetchCellStyle, GRD3.FetchCellStyle, GRD4.FetchCellStyle, GRD5.FetchCellStyle
+   Handles GRD1.FetchCellStyle, DetailGrid.FetchCellStyle, SecondaryGrid.FetchCellStyle, DetailGrid4.FetchCellStyle, DetailGrid5.FetchCellStyle
         Dim drv As UserControl.myC1TrueDBGrid
         Select Case CType(sender, UserControl.myC1TrueDBGrid).Name
             Case TextTransformer.TransformAndIntern("CőɆ̰")
@@ -133,12 +133,12 @@ Partial Public Class GridForm2
     End Sub
 
     Private Sub OnColumnEditEnded(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) _
-   Handles GRD1.AfterColEdit, DetailGrid.AfterColEdit, GRD3.AfterColEdit, GRD4.AfterColEdit, GRD5.AfterColEdit
+   Handles GRD1.AfterColEdit, DetailGrid.AfterColEdit, SecondaryGrid.AfterColEdit, DetailGrid4.AfterColEdit, DetailGrid5.AfterColEdit
         _gridEditFlag = False
     End Sub
 
     Private Sub OnBeforeColumnEdit(ByVal sender As Object, ByVal e As UserControl.myC1TrueDBGrid.BeforeColEditEventArgs) _
-   Handles GRD1.BeforeColEdit, DetailGrid.BeforeColEdit, GRD3.BeforeColEdit, GRD4.BeforeColEdit, GRD5.BeforeColEdit
+   Handles GRD1.BeforeColEdit, DetailGrid.BeforeColEdit, SecondaryGrid.BeforeColEdit, DetailGrid4.BeforeColEdit, DetailGrid5.BeforeColEdit
         _gridEditFlag = True
     End Sub
 
@@ -159,7 +159,7 @@ Partial Public Class GridForm2
     End Sub
 
     Public Sub Initialize()
-        InitializeGrids()
+        SUB_Formatting()
         LoadSubjectLabels()
         _initedFlag = True
     End Sub

@@ -220,7 +220,7 @@ Partial Public Class GridForm2
 	''' Kinds 1 to 5 set colours and lock the cell; any other value leaves the style unchanged.
 	''' Kind 3 reuses the heading blue and white.
 	''' </summary>
-	Private Sub ApplyCellStyleByKind(ByVal i As Integer, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
+	Friend Shared Sub ApplyCellStyleByKind(ByVal i As Integer, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
 
 		With e.CellStyle
 			Select Case i

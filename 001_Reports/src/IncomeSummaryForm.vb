@@ -21,20 +21,20 @@ Public Class IncomeSummaryForm
         If Not Me.DialogResult = Windows.Forms.DialogResult.Ignore Then Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub
     '判断に誤りのある場合の判断無視
-    Private Sub btnIgnore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnIgnore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIgnore.Click
         Dim msgx As String = "確定申告書に記載すると青色申告の承認が取り消されます。"
         If (AppHelpers.ShowYesNoMessageDefaultNo(msgx, MessageBoxIcon.Error)) = System.Windows.Forms.DialogResult.Yes Then Me.DialogResult = Windows.Forms.DialogResult.Ignore
     End Sub
 
-    Private Sub picIcon_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub picIcon_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picIcon.Paint
         e.Graphics.DrawIcon(Drawing.SystemIcons.Warning, New Rectangle(0, 0, picIcon.Width, picIcon.Height))
     End Sub
 
-    Private Sub MyLabel6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MyLabel6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyLabel6.Click
         InfoForm.ShowOrActivate()
     End Sub
 

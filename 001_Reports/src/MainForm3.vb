@@ -915,7 +915,7 @@ Public Class MainForm3
     '各表の保存
     Private Sub SaveSheets()
         frmSub1.SaveValues()
-        frmSub2.SaveChanges()
+        frmSub2.DB_UPDATE()
         _frmSub3.SaveChanges()
         _frmSub4.SaveAll()
         frmSub5.SaveChanges()

@@ -41,7 +41,7 @@ Public Class PrintOptionsForm
     End Sub
 
     '発行処理
-    Private Sub btnPrint(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintC.Click, btnPrintM.Click
 
         Dim Frm As ReportViewerForm = Nothing
         Dim rpt41 As DataReport = Nothing
@@ -174,11 +174,11 @@ Public Class PrintOptionsForm
 
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 
-    Private Sub chkPrint01_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkPrint01_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPrint01.CheckedChanged, chkPrint02.CheckedChanged, chkPrint03.CheckedChanged, chkPrint04.CheckedChanged
 
         If (sender Is chkPrint01) Then
 
@@ -239,7 +239,7 @@ Public Class PrintOptionsForm
 
     End Sub
 
-    Private Sub txtSeiriNo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSeiriNo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSubmitDate.KeyPress
         'スラッシュ、マイナス、ピリオド、スペースと「H」は入力できる
         If Char.IsNumber(e.KeyChar) = False _
            AndAlso Char.IsControl(e.KeyChar) = False _
@@ -253,7 +253,7 @@ Public Class PrintOptionsForm
         End If
     End Sub
 
-    Private Sub txtSubmitDate_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtSubmitDate_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSubmitDate.Validating
 
         '検索
         Dim myctl As UserControl.myTextBox = DirectCast(sender, UserControl.myTextBox)
@@ -285,7 +285,7 @@ Public Class PrintOptionsForm
 
     End Sub
 
-    Private Sub txtSeiriNo_KeyPress_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSeiriNo_KeyPress_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSeiriNo.KeyPress
         ' 半角数字以外の入力を不許可
         If e.KeyChar >= System.Convert.ToChar(Int(32)) Then
             If (e.KeyChar < System.Convert.ToChar(Int(48)) OrElse e.KeyChar > System.Convert.ToChar(Int(57))) Then
@@ -294,7 +294,7 @@ Public Class PrintOptionsForm
         End If
     End Sub
 
-    Private Sub txtSeiriNo_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtSeiriNo_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSeiriNo.Validating
         txtSeiriNo.Text = StrConv(txtSeiriNo.Text, VbStrConv.Narrow)
         txtSeiriNo.Text = System.Text.RegularExpressions.Regex.Replace(txtSeiriNo.Text, TextTransformer.TransformAndIntern("]śȴ̮л՜"), TextTransformer.TransformAndIntern("-"))
     End Sub

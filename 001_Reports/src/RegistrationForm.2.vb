@@ -26,7 +26,7 @@ Partial Public Class RegistrationForm
 
     End Sub
 
-    Private Sub ValidatePostCodeInput(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValidatePostCodeInput(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSetZeimusyo.Click
         Dim len1 As Integer
         len1 = Me.txtPost1.Text.Length
         If len1 = 0 Then
@@ -63,7 +63,7 @@ Partial Public Class RegistrationForm
         End If
     End Sub
 
-    Private Sub ValidateAddressInput(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValidateAddressInput(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSetAddr.Click
         Dim len1 As Integer
         len1 = Me.txtPost1.Text.Length
         If len1 = 0 Then
@@ -100,19 +100,19 @@ Partial Public Class RegistrationForm
         End If
     End Sub
 
-    Private Sub OpenTaxOfficeDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenTaxOfficeDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblHelp1.Click, lblHelp2.Click, lblHelp3.Click
         Dim flm As New HelpDialog
         flm.ShowDialog(Me)
         flm.Dispose()
     End Sub
 
-    Private Sub OpenAddressDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenAddressDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAboutETax.Click
         Dim flm As New NoticeForm2
         flm.ShowDialog(Me)
         flm.Dispose()
     End Sub
 
-    Private Sub RunPostCodeLookup(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RunPostCodeLookup(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
 
         '必須入力チェック
         If Me.ValidateInput() = False Then
@@ -140,19 +140,19 @@ Partial Public Class RegistrationForm
 
     End Sub
 
-    Private Sub HandleCloseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Call Me.Close()
     End Sub
 
-    Private Sub OnTaxPrefectureChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTaxPrefectureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaxOfficePrefecture.SelectionChangeCommitted
         Call Me.BindTaxOfficeCombo(Me.TaxOfficePrefecture.SelectedValue)
     End Sub
 
-    Private Sub OnAddressPrefectureChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddressPrefectureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAddrKen.SelectionChangeCommitted
         Call Me.BindAddressCombo(Me.cmbAddrKen.SelectedValue)
     End Sub
 
-    Private Sub FilterNumericKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterNumericKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSubmitDate.KeyPress
         If Char.IsNumber(e.KeyChar) = True Or Char.IsControl(e.KeyChar) = True Then
             '数字かコントロールキーならOK
         ElseIf e.KeyChar = "/"c Or e.KeyChar = "-"c Or e.KeyChar = "."c Or e.KeyChar = " "c Or Char.ToUpper(e.KeyChar) = "H"c Then
@@ -162,7 +162,7 @@ Partial Public Class RegistrationForm
         End If
     End Sub
 
-    Private Sub FilterDateKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterDateKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBirthday.KeyPress
         If Char.IsNumber(e.KeyChar) = True Or Char.IsControl(e.KeyChar) = True Then
             '数字かコントロールキーならOK
         ElseIf e.KeyChar = "/"c Or e.KeyChar = "-"c Or e.KeyChar = " "c Or e.KeyChar = "M"c Or Char.ToUpper(e.KeyChar) = "T"c Or Char.ToUpper(e.KeyChar) = "S"c Or Char.ToUpper(e.KeyChar) = "H"c Then
@@ -172,7 +172,7 @@ Partial Public Class RegistrationForm
         End If
     End Sub
 
-    Private Sub FormatDateOnValidate(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub FormatDateOnValidate(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSubmitDate.Validating, txtBirthday.Validating
         Dim tb As UserControl.myTextBox = CType(sender, UserControl.myTextBox)
         Dim p_a As String = Trim(tb.Text)
         If p_a = "" Then

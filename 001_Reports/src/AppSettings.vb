@@ -58,6 +58,10 @@ Public NotInheritable Class AppSettings
 #End Region
 
 #Region "statement (issue 6)"
+    ' DeductionForm の 5.5% 計算の端数処理(RoundNumber の区分。値は隠されている)
+    Public Shared TaxRoundingMode As Byte = 0
+    ' PrintForm が開く Excel のひな形ブックの名前(隠されている)
+    Public Const StatementTemplateFileName As String = ""
 #End Region
 
 #Region "tax forms (issue 7)"

@@ -83,7 +83,7 @@ Public Class MainForm3
     '------------------------------------------------------------------------------------------------------------------------------
     Private Sub BtnETax2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnETax.Click
 
-        If AppSettings.IsRegistered Then
+        If ReportHelpers.IsRegistered(2016) Then
             If ActivationChecker.IsActivated(ActivationChecker.GetMachineCode()) = False Then
                 Call AppHelpers.ShowMessage("m_PG_KEY & vbCrLf & ﾃﾞｰﾀ更新中のため、操作できません。", MessageBoxIcon.Warning)
                 If ActivationChecker.RunActivation(Me) = False Then Exit Sub

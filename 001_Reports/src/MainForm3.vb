@@ -83,7 +83,7 @@ Public Class MainForm3
     '------------------------------------------------------------------------------------------------------------------------------
     Private Sub BtnETax2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnETax.Click
 
-        If AppSettings.IsRegistered Then
+        If ReportHelpers.IsRegistered(2016) Then
             If ActivationChecker.IsActivated(ActivationChecker.GetMachineCode()) = False Then
                 Call AppHelpers.ShowMessage("m_PG_KEY & vbCrLf & ﾃﾞｰﾀ更新中のため、操作できません。", MessageBoxIcon.Warning)
                 If ActivationChecker.RunActivation(Me) = False Then Exit Sub
@@ -915,7 +915,7 @@ Public Class MainForm3
     '各表の保存
     Private Sub SaveSheets()
         frmSub1.SaveValues()
-        frmSub2.SaveChanges()
+        frmSub2.DB_UPDATE()
         _frmSub3.SaveChanges()
         _frmSub4.SaveAll()
         frmSub5.SaveChanges()

@@ -61,6 +61,15 @@ Public NotInheritable Class AppSettings
 #End Region
 
 #Region "tax forms (issue 7)"
+    ' 消費税計算表の Excel 出力：テンプレートとシートの名前（隠された値）
+    Public Shared ReadOnly YUTOUHYO_EXCEL_DEF As String = ""
+    Public Shared ReadOnly YUTO_APPSHEET_NAME As String = ""
+    Public Shared ReadOnly YUTO_APPSHEET_SHEETNAME2 As String = ""
+    Public Shared ReadOnly YUTO_APPSHEET_SHEETNAME3 As String = ""
+    Public Shared ReadOnly TemplateFileName As String = ""
+    Public Shared ReadOnly Sheet5Name As String = ""
+    Public Shared ReadOnly Sheet6Name As String = ""
+    Public Shared ReadOnly Sheet7Name As String = ""
 #End Region
 
 #Region "start (issue 8)"

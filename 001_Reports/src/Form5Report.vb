@@ -667,7 +667,7 @@ Public Class Form5Report
     End Sub
 
 
-    Private Sub Form5Report_ReportStart(sender As Object, e As EventArgs)
+    Private Sub Form5Report_ReportStart(sender As Object, e As EventArgs) Handles MyBase.ReportStart
 
         Dim dataMain As ReportHelpers.CompanyInfo = ReportHelpers.LoadCompanyInfo()
 

@@ -517,7 +517,7 @@ Public Class FormReport
 
 #End Region
 
-    Private Sub FormReport_ReportStart(sender As Object, e As System.EventArgs)
+    Private Sub FormReport_ReportStart(sender As Object, e As System.EventArgs) Handles MyBase.ReportStart
         Dim info As ReportHelpers.CompanyInfo = ReportHelpers.LoadCompanyInfo()
         Me.CompanyPhoneLabel.Text = info.CompanyPhone
         Me.CompanyFaxLabel.Text = info.CompanyFax

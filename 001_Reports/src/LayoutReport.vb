@@ -94,7 +94,7 @@ Public Class LayoutReport
         Me.svs3.Report = New Form5Report(frmMain)
     End Sub
 
-    Private Sub PageHeader_Format(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PageHeader_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader.Format
         Me.lblTitle.Text = AppHelpers.GetJapaneseEraName(2016)
         Dim intFlg As Integer = 1
         If intFlg <> 0 Then

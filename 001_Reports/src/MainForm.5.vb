@@ -50,7 +50,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnExport.Click
         If Not AppHelpers.IsOfficeInstalled() Then
             AppHelpers.ShowMessage("", MessageBoxIcon.Information)
             Exit Sub
@@ -94,15 +94,15 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnEnableClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnEnableClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPreview.Click
         PreviewOrPrintReport(True)
     End Sub
 
-    Private Sub OnDisableClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnDisableClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
         PreviewOrPrintReport(False)
     End Sub
 
-    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         If ValidateInputs() Then
             ReportHelpers.SetLabelStatus(HDR_MSG, "百鈶䰮㍥㑘", True)
             Dim saved As Boolean = SaveEntries()
@@ -118,7 +118,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
         Close()
     End Sub
 

@@ -2,6 +2,203 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     '-------------------------------------------------------------------------------
+    '　再計算（入力値から各ページの合計・税額を求める）
+    '-------------------------------------------------------------------------------
+    Private Sub RecalculateTotals()
+        '''''''''''''''''''''''''''''''1ページ''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+        ThirdLabel.Value = AppHelpers.SumValues(Section1Row01UpperLabelA.Value, FifthLabel.Value, FourthLabel.Value)
+        Page1UpperLabelD.Value = AppHelpers.SumValues(FirstLabel2.Value, Page1UpperLabelB.Value, Page1UpperLabelC.Value)
+        Page2UpperLabelD.Value = AppHelpers.SumValues(Page2UpperLabelA.Value, Page2UpperLabelB.Value, Page2UpperLabelC.Value)
+        Page3UpperLabelD.Value = AppHelpers.SumValues(Page3UpperLabelA.Value, Page3UpperLabelB.Value, Page3UpperLabelC.Value)
+        Page0UpperLabelD.Value = AppHelpers.SumValues(Page0UpperLabelA.Value, Page0UpperLabelB.Value, Page0UpperLabelC.Value)
+
+        SyncLabelSlot46.Value = ThirdLabel.Value
+        SyncLabelSlot45.Value = Page1UpperLabelD.Value
+        SyncLabelSlot44.Value = Page2UpperLabelD.Value
+        SyncLabelSlot43.Value = Page3UpperLabelD.Value
+        SyncLabelSlot41.Value = AppHelpers.SumValues(SyncLabelSlot46.Value, SyncLabelSlot45.Value, SyncLabelSlot44.Value, SyncLabelSlot43.Value)
+        SyncLabelSlot35.Value = AppHelpers.SumValues(AppHelpers.SubtractValues(SyncLabelSlot41.Value, Section1Row05UpperLabelK.Value), Section1Row06UpperLabelK.Value)
+
+        '上段合計から下段入力を引いた残りを右列へ
+        ApplyColorValue(ThirdLabel, Page1Line01A, Page1Line01B, NoteLabel01C)
+        ApplyColorValue(Page1UpperLabelD, FirstTextBox, Page1Line021B, NoteLabel021C)
+        ApplyColorValue(Page2UpperLabelD, Page1Line022A, Page1Line022B, NoteLabel022C)
+        ApplyColorValue(Page3UpperLabelD, Page1Line03A, Page1Line03B, NoteLabel03C)
+        ApplyColorValue(Page0UpperLabelD, Page0LowerTextA, Page0LowerTextB, NoteLabel00C)
+
+        SecondLabel.Value = AppHelpers.SumValues(Page1Line01A.Value, Page1Line01B.Value, NoteLabel01C.Value)
+        Page1LabelLowerD.Value = AppHelpers.SumValues(FirstTextBox.Value, Page1Line021B.Value, NoteLabel021C.Value)
+        Page2LabelLowerD.Value = AppHelpers.SumValues(Page1Line022A.Value, Page1Line022B.Value, NoteLabel022C.Value)
+        Page3LabelLowerD.Value = AppHelpers.SumValues(Page1Line03A.Value, Page1Line03B.Value, NoteLabel03C.Value)
+        Page0LabelLowerD.Value = AppHelpers.SumValues(Page0LowerTextA.Value, Page0LowerTextB.Value, NoteLabel00C.Value)
+
+        TwelfthLabel.Value = AppHelpers.SumValues(Page1Line01A.Value, FirstTextBox.Value, Page1Line022A.Value, Page1Line03A.Value, Page0LowerTextA.Value)
+        EleventhLabel.Value = AppHelpers.SumValues(Page1Line01B.Value, Page1Line021B.Value, Page1Line022B.Value, Page1Line03B.Value, Page0LowerTextB.Value)
+        TenthLabel.Value = AppHelpers.SumValues(NoteLabel01C.Value, NoteLabel021C.Value, NoteLabel022C.Value, NoteLabel03C.Value, NoteLabel00C.Value)
+
+        SyncLabelSlot52.Value = AppHelpers.SumValues(Page1Line01A.Value, Page1Line01B.Value)
+        SyncLabelSlot51.Value = AppHelpers.SumValues(FirstTextBox.Value, Page1Line021B.Value)
+        SyncLabelSlot50.Value = AppHelpers.SumValues(Page1Line022A.Value, Page1Line022B.Value)
+        SyncLabelSlot49.Value = AppHelpers.SumValues(Page1Line03A.Value, Page1Line03B.Value)
+        SyncLabelSlot48.Value = AppHelpers.SumValues(Page0LowerTextA.Value, Page0LowerTextB.Value)
+        SyncLabelSlot47.Value = AppHelpers.SumValues(TwelfthLabel.Value, EleventhLabel.Value)
+        '''''''''''''''''''''''''''''''3ページ''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+        LabelBThree.Value = TwelfthLabel.Value
+        LabelCThree.Value = EleventhLabel.Value
+        Row03TitleLabel.Value = AppHelpers.SumValues(LabelBThree.Value, LabelCThree.Value)
+        FourthLabel2.Value = TenthLabel.Value
+        ThirdLabel2.Value = AppHelpers.SumValues(FourthLabel2.Value, Row03TitleLabel.Value)
+        LabelTwelveA.Value = AppHelpers.SumValues(Page3Row12B.Value, Page3Row12C.Value)
+        SecondLabel2.Value = AppHelpers.SumValues(FirstTextBox2.Value, LabelTwelveA.Value)
+        LabelBThirteen.Value = AppHelpers.SumValues(LabelBThree.Value, Page3Row12B.Value)
+        LabelCThirteen.Value = AppHelpers.SumValues(LabelCThree.Value, Page3Row12C.Value)
+        LabelThirteenA.Value = AppHelpers.SumValues(LabelBThirteen.Value, LabelCThirteen.Value)
+        LabelFourteen.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(AppHelpers.MultiplyValues(LabelBThirteen.Value, 100), 105), 0, 2)
+        LabelFifteen.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(AppHelpers.MultiplyValues(LabelCThirteen.Value, 100), 108), 0, 2)
+        LabelSixteen.Value = AppHelpers.SumValues(LabelFourteen.Value, LabelFifteen.Value)
+        '''''''''''''''''''''''''''''''4ページ''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+        '課税売上高（税抜）と事業区分別の合計（ValidateInputs で突き合わせる）
+        Slot4Label03B.Value = LabelFourteen.Value
+        Slot4Label03C.Value = LabelFifteen.Value
+        Slot4Label10B.Value = AppHelpers.SumValues(Page4Row04B.Value, Page4Row05B.Value, Page4Row06B.Value, Page4Row07B.Value, Page4Row08B.Value, Page4Row09B.Value)
+        Slot4Label10C.Value = AppHelpers.SumValues(Page4Row04C.Value, Page4Row05C.Value, Page4Row06C.Value, Page4Row07C.Value, Page4Row08C.Value, Page4Row09C.Value)
+        '''''''''''''''''''''''''''''''6ページ（課税標準額と消費税額）''''''''''''''''''''''''''''''''
+        Group6Label01B.Value = AppHelpers.RoundNumber(LabelFourteen.Value, -3, 2)
+        Group6Label01C.Value = AppHelpers.RoundNumber(LabelFifteen.Value, -3, 2)
+        Group6Label01D.Value = AppHelpers.SumValues(Group6Label01B.Value, Group6Label01C.Value)
+        Group6Label02B.Value = AppHelpers.DivideValues(AppHelpers.MultiplyValues(Group6Label01B.Value, 4), 100)
+        Group6Label02C.Value = AppHelpers.DivideValues(AppHelpers.MultiplyValues(Group6Label01C.Value, 6.3), 100)
+        Group6Label02D.Value = AppHelpers.SumValues(Group6Label02B.Value, Group6Label02C.Value)
+        '''''''''''''''''''''''''''''''5ページ''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+        Slot5Label01B.Value = Group6Label02B.Value
+        Slot5Label01C.Value = Group6Label02C.Value
+        Slot5Label01D.Value = Group6Label02D.Value
+        Group5Item04Badge.Value = Slot5Label01B.Value
+        Group5Item04Caption.Value = Slot5Label01C.Value
+        Group5Item04Display.Value = Slot5Label01D.Value
+
+        '事業区分別の課税売上高・売上割合・消費税額
+        Group5Item06Badge.Value = Slot4Label10B.Value
+        Group5Item06Caption.Value = Slot4Label10C.Value
+        Group5Item06Display.Value = AppHelpers.SumValues(Group5Item06Badge.Value, Group5Item06Caption.Value)
+        SetBusinessRow(Page4Row04B, Page4Row04C, Group5Item07Badge, Group5Item07Caption, Group5Item07Display, Group5Item07Primary, Row14NameLabel, Row14CodeLabel, Row14DescLabel)
+        SetBusinessRow(Page4Row05B, Page4Row05C, Group5Item08Badge, Group5Item08Caption, Group5Item08Display, Group5Item08Primary, Row15NameLabel, Row15CodeLabel, Row15DescLabel)
+        SetBusinessRow(Page4Row06B, Page4Row06C, Group5Item09Badge, Group5Item09Caption, Group5Item09Display, Group5Item09Primary, Row16NameLabel, Row16CodeLabel, Row16DescLabel)
+        SetBusinessRow(Page4Row07B, Page4Row07C, Group5Item10Badge, Group5Item10Caption, Group5Item10Display, Group5Item10Primary, Row17NameLabel, Row17CodeLabel, Row17DescLabel)
+        SetBusinessRow(Page4Row08B, Page4Row08C, Group5Item11Badge, Group5Item11Caption, Group5Item11Display, Group5Item11Primary, Row18NameLabel, Row18CodeLabel, Row18DescLabel)
+        SetBusinessRow(Page4Row09B, Page4Row09C, Row12NameLabel, Row12CodeLabel, Row12DescLabel, Row12PriceLabel, Row19NameLabel, Row19CodeLabel, Row19DescLabel)
+        Row13NameLabel.Value = AppHelpers.SumValues(Row14NameLabel.Value, Row15NameLabel.Value, Row16NameLabel.Value, Row17NameLabel.Value, Row18NameLabel.Value, Row19NameLabel.Value)
+        Row13CodeLabel.Value = AppHelpers.SumValues(Row14CodeLabel.Value, Row15CodeLabel.Value, Row16CodeLabel.Value, Row17CodeLabel.Value, Row18CodeLabel.Value, Row19CodeLabel.Value)
+        Row13DescLabel.Value = AppHelpers.SumValues(Row13NameLabel.Value, Row13CodeLabel.Value)
+
+        '1種類の事業の専業者：みなし仕入率をかける
+        Dim filled As Integer = CountFilledFields()
+        If filled = 1 Then
+            Group5Item05Badge.Value = AppHelpers.RoundNumber(AppHelpers.MultiplyValues(Group5Item04Badge.Value, ComputeBaseScore()), 0, 2)
+            Group5Item05Caption.Value = AppHelpers.RoundNumber(AppHelpers.MultiplyValues(Group5Item04Caption.Value, ComputeBaseScore()), 0, 2)
+        Else
+            Group5Item05Badge.Value = DBNull.Value
+            Group5Item05Caption.Value = DBNull.Value
+        End If
+        Group5Item05Display.Value = AppHelpers.SumValues(Group5Item05Badge.Value, Group5Item05Caption.Value)
+
+        '2種類以上：原則計算（消費税額で加重平均したみなし仕入率）と特例計算（75%以上の事業のみなし仕入率）
+        If filled >= 2 Then
+            Group5Item20Badge.Value = AppHelpers.RoundNumber(AppHelpers.MultiplyValues(Group5Item04Badge.Value, ComputeWeightedTotal(Row14NameLabel.Value, Row15NameLabel.Value, Row16NameLabel.Value, Row17NameLabel.Value, Row18NameLabel.Value, Row19NameLabel.Value)), 0, 2)
+            Group5Item20Caption.Value = AppHelpers.RoundNumber(AppHelpers.MultiplyValues(Group5Item04Caption.Value, ComputeWeightedTotal(Row14CodeLabel.Value, Row15CodeLabel.Value, Row16CodeLabel.Value, Row17CodeLabel.Value, Row18CodeLabel.Value, Row19CodeLabel.Value)), 0, 2)
+            StatusLabelB.Value = AppHelpers.RoundNumber(AppHelpers.MultiplyValues(Group5Item04Badge.Value, ComputeGradeValue()), 0, 2)
+            StatusLabelC.Value = AppHelpers.RoundNumber(AppHelpers.MultiplyValues(Group5Item04Caption.Value, ComputeGradeValue()), 0, 2)
+        Else
+            Group5Item20Badge.Value = DBNull.Value
+            Group5Item20Caption.Value = DBNull.Value
+            StatusLabelB.Value = DBNull.Value
+            StatusLabelC.Value = DBNull.Value
+        End If
+        Group5Item20Display.Value = AppHelpers.SumValues(Group5Item20Badge.Value, Group5Item20Caption.Value)
+        Group5Item21Display.Value = AppHelpers.SumValues(StatusLabelB.Value, StatusLabelC.Value)
+
+        '控除対象仕入税額：選択した計算式区分の金額
+        If OptionRadio.Checked Then
+            DetailLabelB.Value = Group5Item05Badge.Value : DetailLabelC.Value = Group5Item05Caption.Value
+        ElseIf ModeRadio.Checked Then
+            DetailLabelB.Value = Group5Item20Badge.Value : DetailLabelC.Value = Group5Item20Caption.Value
+        ElseIf Section4Option13.Checked Then
+            DetailLabelB.Value = StatusLabelB.Value : DetailLabelC.Value = StatusLabelC.Value
+        Else
+            DetailLabelB.Value = DBNull.Value : DetailLabelC.Value = DBNull.Value
+        End If
+        DetailLabelD.Value = AppHelpers.SumValues(DetailLabelB.Value, DetailLabelC.Value)
+        '''''''''''''''''''''''''''''''6ページ''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+        Group6Label04B.Value = DetailLabelB.Value : Group6Label04C.Value = DetailLabelC.Value
+        Group6Label04D.Value = AppHelpers.SumValues(Group6Label04B.Value, Group6Label04C.Value)
+        Group6Label07B.Value = Group6Label04B.Value : Group6Label07C.Value = Group6Label04C.Value
+        Group6Label07D.Value = AppHelpers.SumValues(Group6Label07B.Value, Group6Label07C.Value)
+        Group6Label09B.Value = AppHelpers.SubtractValues(Group6Label02B.Value, Group6Label07B.Value)
+        Group6Label09C.Value = AppHelpers.SubtractValues(Group6Label02C.Value, Group6Label07C.Value)
+        Group6Label09D.Value = AppHelpers.SumValues(Group6Label09B.Value, Group6Label09C.Value)
+        Group6Label10D.Value = Group6Label09D.Value
+        Group6Label12B.Value = Group6Label09B.Value : Group6Label12C.Value = Group6Label09C.Value
+        Group6Label12D.Value = AppHelpers.SumValues(Group6Label12B.Value, Group6Label12C.Value)
+        Group6Label13D.Value = Group6Label12D.Value
+        Group6Label15B.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(AppHelpers.MultiplyValues(Group6Label12B.Value, 25), 100), 0, 2)
+        Group6Label15C.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(AppHelpers.MultiplyValues(Group6Label12C.Value, 17), 63), 0, 2)
+        Group6Label15D.Value = AppHelpers.SumValues(Group6Label15B.Value, Group6Label15C.Value)
+        SyncedLabelMain.Value = Group6Label15D.Value
+        '''''''''''''''''''''''''''''''7ページ''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+        Group7Label01.Value = Group6Label01D.Value
+        Group7Label02.Value = Group6Label02D.Value
+        Group7Label04.Value = Group6Label04D.Value
+        Group7Label07.Value = Group6Label07D.Value
+        Group7Label09.Value = AppHelpers.RoundNumber(Group6Label09D.Value, -2, 2)
+        Group7TextBox10.Value = AppHelpers.RoundNumber(Group7TextBox10.Value, -2, 2)
+        If AppHelpers.ToDecimalOrDefault(Group7Label09.Value, 0D) >= AppHelpers.ToDecimalOrDefault(Group7TextBox10.Value, 0D) Then
+            Group7Label11.Value = AppHelpers.SubtractValues(Group7Label09.Value, Group7TextBox10.Value)
+            Group7Label12.Value = DBNull.Value
+        Else
+            Group7Label11.Value = DBNull.Value
+            Group7Label12.Value = AppHelpers.SubtractValues(Group7TextBox10.Value, Group7Label09.Value)
+        End If
+        Group7Label15.Value = LabelSixteen.Value
+        Group7Label18.Value = AppHelpers.RoundNumber(Group6Label12D.Value, -2, 2)
+        Group7Label20.Value = AppHelpers.RoundNumber(Group6Label15D.Value, -2, 2)
+        Group7TextBox21.Value = AppHelpers.RoundNumber(Group7TextBox21.Value, -2, 2)
+        If AppHelpers.ToDecimalOrDefault(Group7Label20.Value, 0D) >= AppHelpers.ToDecimalOrDefault(Group7TextBox21.Value, 0D) Then
+            Group7Label22.Value = AppHelpers.SubtractValues(Group7Label20.Value, Group7TextBox21.Value)
+            Group7Label23.Value = DBNull.Value
+        Else
+            Group7Label22.Value = DBNull.Value
+            Group7Label23.Value = AppHelpers.SubtractValues(Group7TextBox21.Value, Group7Label20.Value)
+        End If
+        Group7Label26.Value = AppHelpers.SubtractValues(AppHelpers.SumValues(Group7Label11.Value, Group7Label22.Value), AppHelpers.SumValues(Group7Label12.Value, Group7Label23.Value))
+
+        '事業区分別の課税売上高（千円）と売上割合（%）
+        ExampleLabel201K.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(Group5Item07Display.Value, 1000), 0, 2) : ExampleLabel201P.Value = AppHelpers.MultiplyValues(Group5Item07Primary.Value, 100)
+        ExampleLabel202K.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(Group5Item08Display.Value, 1000), 0, 2) : ExampleLabel202P.Value = AppHelpers.MultiplyValues(Group5Item08Primary.Value, 100)
+        ExampleLabel203K.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(Group5Item09Display.Value, 1000), 0, 2) : ExampleLabel203P.Value = AppHelpers.MultiplyValues(Group5Item09Primary.Value, 100)
+        ExampleLabel204K.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(Group5Item10Display.Value, 1000), 0, 2) : ExampleLabel204P.Value = AppHelpers.MultiplyValues(Group5Item10Primary.Value, 100)
+        ExampleLabel205K.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(Group5Item11Display.Value, 1000), 0, 2) : ExampleLabel205P.Value = AppHelpers.MultiplyValues(Group5Item11Primary.Value, 100)
+        ExampleLabel206K.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(Row12DescLabel.Value, 1000), 0, 2) : Ex2Row06PriceLabel.Value = AppHelpers.MultiplyValues(Row12PriceLabel.Value, 100)
+        '税率別の課税標準額（千円）・消費税額と地方消費税の課税標準となる消費税額
+        ExampleLabel440K.Value = AppHelpers.DivideValues(Group6Label01B.Value, 1000) : ExampleLabel440S.Value = Group6Label02B.Value
+        ExampleLabel463K.Value = AppHelpers.DivideValues(Group6Label01C.Value, 1000) : ExampleLabel463S.Value = Group6Label02C.Value
+        ExampleLabel540S.Value = Group6Label12B.Value
+        ExampleLabel563S.Value = Group6Label12C.Value
+    End Sub
+
+    '事業区分1行分：課税売上高(B,C,D)と売上割合、消費税額(B 4%、C 6.3%、D)
+    Private Sub SetBusinessRow(ByVal inB As UserControl.myTextBox, ByVal inC As UserControl.myTextBox, _
+                               ByVal salesB As UserControl.myLabel, ByVal salesC As UserControl.myLabel, ByVal salesD As UserControl.myLabel, ByVal share As UserControl.myLabel, _
+                               ByVal taxB As UserControl.myLabel, ByVal taxC As UserControl.myLabel, ByVal taxD As UserControl.myLabel)
+        salesB.Value = inB.Value
+        salesC.Value = inC.Value
+        salesD.Value = AppHelpers.SumValues(salesB.Value, salesC.Value)
+        share.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(AppHelpers.ToDecimalOrDefault(salesD.Value, 0D), Group5Item06Display.Value), 3, 2)
+        taxB.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(AppHelpers.MultiplyValues(salesB.Value, 4), 100), 0, 2)
+        taxC.Value = AppHelpers.RoundNumber(AppHelpers.DivideValues(AppHelpers.MultiplyValues(salesC.Value, 6.3), 100), 0, 2)
+        taxD.Value = AppHelpers.SumValues(taxB.Value, taxC.Value)
+    End Sub
+
+    '-------------------------------------------------------------------------------
     '　行動面(4-4)の結果選択
     '-------------------------------------------------------------------------------
     Private Function ComputeBaseScore() As Object

@@ -58,7 +58,7 @@ Partial Public Class MainForm2
         End If
     End Sub
 
-    Private Sub HandleSaveClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleSaveClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnExport.Click
         If Not AppHelpers.IsOfficeInstalled() Then
             AppHelpers.ShowMessage("", MessageBoxIcon.Information)
             Return
@@ -79,7 +79,7 @@ Partial Public Class MainForm2
         End If
 
         If isValid Then
-            If Not ValidateInputs() Then Return
+            If Not ValidateEntries() Then Return
 
             Dim fileName As String = AppHelpers.ShowSaveFileDialog(TextTransformer.TransformAndIntern("涄趰砄褁羟揿ئܭ䘄謯缪ନ"), TextTransformer.TransformAndIntern("{Ůɲ"))
             If fileName <> String.Empty Then
@@ -101,14 +101,14 @@ Partial Public Class MainForm2
         End If
     End Sub
 
-    Private Sub HandleUnlockClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleUnlockClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPreview.Click
         ShowReport(True)
     End Sub
-    Private Sub HandleLockClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleLockClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
         ShowReport(False)
     End Sub
 
-    Private Sub HandleCheckClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleCheckClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         '更新確認
         If Not ValidateEntries() Then Return
 
@@ -127,11 +127,11 @@ Partial Public Class MainForm2
         End If
     End Sub
 
-    Private Sub HandleExitClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 
-    Private Sub HandleLinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs)
+    Private Sub HandleLinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lblLink1.LinkClicked
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor  'マウスポインタをビジー状態にする
         System.Diagnostics.Process.Start(lblLink1.Text)  'システム関連付け（IEなど）またはアプリケーションを起動する
         Me.Cursor = System.Windows.Forms.Cursors.Default     'マウスポインタを元に戻す
@@ -164,14 +164,14 @@ Partial Public Class MainForm2
         Dim targetText As UserControl.myTextBox = DirectCast(AppHelpers.FindControlByName(Me, _lbl.Name.Replace(TextTransformer.TransformAndIntern("\ŀɆ"), "")), UserControl.myTextBox)
         targetText.Select()
     End Sub
-    Private Sub HandleRightArrowKey(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub HandleRightArrowKey(ByVal sender As Object, ByVal e As KeyEventArgs) Handles GroupSevenTextBoxTen.KeyDown
         Dim pressedKey As Keys = e.KeyData
         Select Case pressedKey
             Case Keys.Right
                 Me.ExtraTextBox.Select()
         End Select
     End Sub
-    Private Sub HandleLeftArrowKey(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub HandleLeftArrowKey(ByVal sender As Object, ByVal e As KeyEventArgs) Handles ExtraTextBox.KeyDown
         Dim pressedKey As Keys = e.KeyData
         Select Case pressedKey
             Case Keys.Left
@@ -316,6 +316,86 @@ Partial Public Class MainForm2
                 End If
             End If
         Next
+    End Sub
+
+
+    '印刷系処理
+    Private Sub ShowReport(ByVal isPreview As Boolean)
+
+        Dim isSaved As Boolean = True
+        '====================================================================================================
+        '   データ更新
+        '====================================================================================================
+        If Me._hasChanges = True Then
+            If AppHelpers.ShowYesNoMessage("年度が更新されていないデータを変更するとこれまでの計算結果の（ IKOU_h、TabaCode_D ）は失われます。",
+                MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
+                Return
+            End If
+            If Not ValidateEntries() Then Return
+            'データ更新実処理
+            ReportHelpers.SetLabelStatus(Me.HDR_MSG, TextTransformer.TransformAndIntern("百鈶䰮㍥㑘"), True)
+            isSaved = SaveControlValues()
+            If isSaved Then
+                Me._hasChanges = False
+            End If
+            ReportHelpers.SetLabelStatus(Me.HDR_MSG, "", False)
+        End If
+        '====================================================================================================
+        '   帳票印刷
+        '====================================================================================================
+        If Not isSaved Then
+            AppHelpers.ShowMessage("データが更新されていないため中止しました", MessageBoxIcon.Error)
+            Return
+        End If
+
+        Dim report As DataDynamics.ActiveReports.ActiveReport = Nothing
+
+        Dim choiceForm As New ReportChoiceForm()
+        choiceForm.Gensoku = True
+        choiceForm.Preview = isPreview
+        choiceForm.ShowDialog(Me)        ' 選択画面Open
+
+        If choiceForm.DialogResult = System.Windows.Forms.DialogResult.OK Then
+            If choiceForm.SelectRQ Then
+                report = New SummaryReport3(Me)
+            Else
+                report = New SummaryReport6(Me)
+            End If
+        End If
+        choiceForm.Dispose()
+
+        If IsNothing(report) Then Return
+
+        Dim owner As New DialogLauncher()
+        Try
+            'プレビュー画面起動前処理
+            owner.PrepareForPreview()
+
+            report.Run()
+
+            Dim frm As New ReportViewerForm()
+            frm.ReportClassName = ""
+            frm.Report = report
+            frm.Text = "レセプト表示"
+            frm.rptViewer.Document = report.Document
+            frm.rptViewer.ReportViewer.Zoom = -1.0F
+            frm.Text += "(" + Now.ToString("")
+
+            'プレビュー画面起動後処理
+            owner.FinishPreview()
+
+            If isPreview Then
+                frm.Show()
+            Else
+                frm.PrintReport(Me)
+            End If
+
+        Catch ex As Exception
+            'プレビュー画面起動後処理
+            owner.FinishPreview()
+            AppHelpers.ShowMessage(ex.Message, MessageBoxIcon.Error)
+        End Try
+
     End Sub
 
 End Class

@@ -579,6 +579,127 @@ Partial Public Class MainForm2
 
     End Function
 
+
+    '*****************************************************************************
+    '　機能：画面の各項目（RefreshReportData で読み込む項目）を保存する
+    '
+    '　戻値：True          ： 処理成功
+    '        False         ： 処理失敗
+    '
+    '*****************************************************************************
+    Private Function SaveControlValues() As Boolean
+        Dim trans As OleDbTransaction = Nothing
+        Dim result As Boolean = False
+        Dim controls As Control() = {
+            Cell01UA, Cell01UB, Cell01UC, Input01LA, Input01LB, ListLabel01,
+            Cell021UA, Cell021UB, Cell021UC, Input021LA, Input021LB, ListLabel021,
+            Cell022UA, Cell022UB, Cell022UC, Input022LA, Input022LB, ListLabel022,
+            Cell03UA, Cell03UB, Cell03UC, Input03LA, Input03LB, ListLabel03,
+            Cell00UA, Cell00UB, Cell00UC, Input00LA, Input00LB, ListLabel00,
+            LabelSlot18, LabelSlot17, Row08UpperLabelA, F2Label08UB, F2Label08UC, Row08LowerTextBoxA,
+            F2TextBox08L, ListLabel208, Row09UpperALabel, Row09UpperBLabel, Row09UpperCLabel, Row09LowerATextBox,
+            Row09LowerBTextBox, ListLabel209, Row10UpperLabelA, Row10UpperLabelB, Row10UpperLabelC, Row10LowerTextBoxA,
+            Row10LowerTextBoxB, ListLabel210, Row11UpperLabelA, Row11UpperLabelB, Row11UpperLabelC, Row11LowerTextBoxA,
+            Row11LowerTextBoxB, ListLabel211, Row12UpperLabelA, Row12UpperLabelB, Row12UpperLabelC, Row12LowerTextBoxA,
+            Row12LowerTextBoxB, ListLabel212, Row13UpperLabelA, Row13UpperLabelB, Row13UpperLabelC, Row13LowerTextBoxA,
+            Row13LowerTextBoxB, ListLabel213, Row14UpperLabelA, Row14UpperLabelB, Row14UpperLabelC, Row14LowerTextBoxA,
+            Row14LowerTextBoxB, ListLabel214, Row15UpperLabelA, Row15UpperLabelB, Row15UpperLabelC, Row15LowerTextBoxA,
+            Row15LowerTextBoxB, ListLabel215, Row16UpperLabelA, Row16UpperLabelB, Row16UpperLabelC, Row16LowerTextBoxA,
+            Row16LowerTextBoxB, ListLabel216, Row17UpperALabel, Row17UpperBLabel, Row17UpperCLabel, Row17LowerATextBox,
+            Row17LowerBTextBox, ListLabel217, Row18UpperALabel, Row18UpperBLabel, Row18UpperCLabel, Row18LowerATextBox,
+            Row18LowerBTextBox, ListLabel218, Caption19UpperA, Caption19UpperB, Caption19UpperC, InputBox19LowerA,
+            InputBox19LowerB, ListLabel219, LabelSlot122, LabelSlot06, LabelSlot05, TextBoxSlot10,
+            TextBoxSlot07, LabelSlot11, Caption21UpperA, Caption21UpperB, Caption21UpperC, InputBox21LowerA,
+            InputBox21LowerB, ListLabel221, Caption22UpperA, Caption22UpperB, Caption22UpperC, InputBox22LowerA,
+            InputBox22LowerB, ListLabel222, LabelSlot212, LabelSlot192, LabelSlot182, TextBoxSlot22,
+            TextBoxSlot20, LabelSlot152, Caption24UpperA, Caption24UpperB, Caption24UpperC, InputBox24LowerA,
+            InputBox24LowerB, ListLabel224, Caption25UpperA, Caption25UpperB, Caption25UpperC, InputBox25LowerA,
+            InputBox25LowerB, ListLabel225, Caption26UpperA, Caption26UpperB, Caption26UpperC, InputBox26LowerA,
+            InputBox26LowerB, ListLabel226, Row27UpperALabel, Row27UpperBLabel, Row27UpperCLabel, InputBox27LowerA,
+            Row27LowerBTextBox, ListLabel227, Row28UpperALabel, Row28UpperBLabel, Row28UpperCLabel, Row28LowerATextBox,
+            Row28LowerBTextBox, ListLabel228, Row29UpperALabel, Row29UpperBLabel, Row29UpperCLabel, Row29LowerATextBox,
+            Row29LowerBTextBox, ListLabel229, Row30UpperALabel, Row30UpperBLabel, Row30UpperCLabel, Row30LowerATextBox,
+            Row30LowerBTextBox, ListLabel230, SecondUpperLabel32, SecondUpperLabel33, SecondUpperLabel34, Cell3_12B,
+            Cell3_12C, Section3Row11A, Cell4_12B, Cell4_12C, Section4Row11A, GroupFiveTextBoxD,
+            Section5Entry03D, Section5Entry06D, Section5Entry10B, Cell5_10C, Cell5_11B, Cell5_11C,
+            GroupSevenTextBoxTen, GroupSevenTextBoxTwentyOne, ExtraTextBox}
+        Try
+            Dim sql As String
+            Dim prms As OleDbParameterCollection
+
+            Database2.OpenConnection()
+
+            trans = Database2.SharedConnection.BeginTransaction()
+            Database2.SharedCommand.Transaction = trans
+
+            prms = Database2.SharedCommand.Parameters
+
+            sql = ""
+            sql = sql & " DELETE * "
+            sql = sql & " FROM    TegataMeisai "
+            sql = sql & " WHERE    TegataKbn = 2 "
+
+            Database2.SharedCommand.CommandText = sql
+            Database2.SharedCommand.ExecuteNonQuery()
+
+            sql = ""
+            sql = sql & " INSERT INTO TegataMeisai ("
+            sql = sql & "     MotaraiKanyuKbn,"
+            sql = sql & "     SurPlusFusokuKbn,"
+            sql = sql & "     ItemCode"
+            sql = sql & " ) "
+            sql = sql & " VALUES ("
+            sql = sql & "  ?,"
+            sql = sql & "  ?,"
+            sql = sql & "  ? "
+            sql = sql & " ) "
+
+            Database2.SharedCommand.CommandText = sql
+            For Each ctl As Control In controls
+
+                prms.Clear()
+
+                prms.Add("@MotaraiKanyuKbn", AppHelpers.ValueOrDbNull(ctl.Name))
+
+                Select Case ctl.Name.Split("_"c)(0)
+                    Case "F1", "F3", "F4"
+                        prms.Add("@SurPlusFusokuKbn", 3)
+
+                    Case Else
+                        prms.Add("@SurPlusFusokuKbn", 2)
+
+                End Select
+
+                If TypeOf ctl Is UserControl.myTextBox Then
+                    prms.Add("@ItemCode", AppHelpers.ValueOrDbNull(CType(ctl, UserControl.myTextBox).Value))
+                Else
+                    prms.Add("@ItemCode", AppHelpers.ValueOrDbNull(CType(ctl, UserControl.myLabel).Value))
+                End If
+
+                Database2.SharedCommand.ExecuteNonQuery()
+            Next
+
+            trans.Commit()
+            result = True
+
+        Catch ex As Exception
+            If IsNothing(trans) = False Then
+                trans.Rollback()
+            End If
+
+            ' エラーの記録
+            AppHelpers.LogException(ex)
+
+        Finally
+
+            Database2.CloseConnection()
+
+        End Try
+
+        Return result
+
+    End Function
+
 #End Region
 
 End Class

@@ -1,6 +1,6 @@
 Partial Public Class PageReport2
 
-    Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
         Dim eraText As String = AppHelpers.GetJapaneseEraName(2016) & TextTransformer.TransformAndIntern("!") & AppHelpers.GetJapaneseEraYear(2016)
         Me.F22_Cell.Text = TextTransformer.TransformAndIntern(")") & eraText & TextTransformer.TransformAndIntern("$彷倄̨")
         With Me.ownerForm

@@ -62,21 +62,21 @@ Public Class ReportChoiceForm
     End Sub
 #End Region
 
-    Private Sub btnNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRequired.Click
         Me.pSelectRQ = True
 
         '正常終了
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
-    Private Sub btnNotNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNotNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotRequired.Click
         Me.pSelectRQ = False
 
         '正常終了
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         '終了
         Me.Close()
     End Sub

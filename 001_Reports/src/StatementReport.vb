@@ -503,7 +503,7 @@ Public Class StatementReport
         Me.Shape241 = CType(Me.GroupHeader.Controls(240), DataDynamics.ActiveReports.Shape)
     End Sub
 
-    Private Sub StatementReport_ReportStart(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StatementReport_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.ReportStart
         Dim info As ReportHelpers.CompanyInfo = ReportHelpers.LoadCompanyInfo()
         Label222.Text = info.CompanyPhone
         Label223.Text = info.CompanyFax

@@ -74,7 +74,7 @@ Public Class SummaryReport3
 
 
     '逐次処理３イベント
-    Private Sub GroupHeader_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs)
+    Private Sub GroupHeader_Format(ByVal sender As System.Object, ByVal eArgs As System.EventArgs) Handles GroupHeader.Format
         Me.Label1.Text = AppHelpers.GetJapaneseEraName(2016)
 
         Dim v_Flg As Integer = 1

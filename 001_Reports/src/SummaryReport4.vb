@@ -228,7 +228,7 @@ Public Class SummaryReport4
         Label95 = Me.GroupHeader.Controls(95)
     End Sub
 
-    Private Sub SummaryReport4_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SummaryReport4_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
         Dim YMD As String = String.Empty
         Dim mode As Integer = 1
         If mode <> 0 Then

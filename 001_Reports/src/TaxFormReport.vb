@@ -395,7 +395,7 @@ Public Class TaxFormReport
         Me.Label85 = CType(Me.GroupHeader.Controls(185), DataDynamics.ActiveReports.Label)
     End Sub
 
-    Private Sub FillReportFields(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FillReportFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupHeader.Format
         Dim eraText As String
         Dim info As ReportHelpers.CompanyInfo = ReportHelpers.LoadCompanyInfo()
         eraText = AppHelpers.GetEraCode(2016)

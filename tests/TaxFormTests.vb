@@ -122,4 +122,45 @@ Public Class TaxFormTests
         End Using
     End Sub
 
+    Private Shared Function Printed(ByVal rpt As DataDynamics.ActiveReports.ActiveReport, ByVal name As String) As String
+        Return rpt.Document.Pages(0).Items.First(Function(i) i.Name = name).Text
+    End Function
+
+    <Fact>
+    Public Sub MainForm_PageOnePrintsTheEnteredAmounts()
+        Using f As New MainForm()
+            Enter(f.Page1Line01A, 105000, f.Page1Line01B, 216000)
+            CallPrivate(f, "RecalculateTotals")
+            Dim rpt As New SummaryReport2(f)
+            rpt.Run()
+            Assert.Equal("105000", Printed(rpt, "Label57"))
+            Assert.Equal("321000", Printed(rpt, "Label56"))
+            ' 1・3ページの帳票は 3ページ（PageReport2）のレイアウト名が隠されていて止まる
+            Assert.Throws(Of ArgumentException)(Sub() Call New SectionedReport(f).Run())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MainForm2_PagesOneAndTwoPrintTheEnteredAmounts()
+        Using f As New MainForm2()
+            Enter(f.Input01LA, 105000, f.Row10LowerTextBoxA, 52500)
+            CallPrivate(f, "RecalculateValues")
+            Dim rpt As New SummaryReport5(f)
+            rpt.Run()
+            Assert.Equal("105000", Printed(rpt, "F1_01_LA"))
+            Assert.Equal("52500", Printed(rpt, "F1_10_K"))
+            Assert.Equal("52500", Printed(rpt, "F2_31_LA"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MainForm_ExcelExportStopsAtTheHiddenInstallFolder()
+        Using f As New MainForm()
+            Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "taxform-export.xls")
+            Dim message As String = CStr(f.GetType().GetMethod("GenerateReport", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {path}))
+            Assert.NotEqual("", message)
+            Assert.False(IO.File.Exists(path))
+        End Using
+    End Sub
+
 End Class

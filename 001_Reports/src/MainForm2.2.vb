@@ -128,280 +128,281 @@ Partial Public Class MainForm2
             New Control() {Me.LabelSlot41, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Me.LabelSlot17},
             New Control() {Me.LabelSlot50, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Me.LabelSlot19}})
         '2ページ
+        '各行の項目は帳票 SummaryReport5 が名前 F1_(行)_J～O で探す（J 科目名、L 上段計、K・M 下段入力、N 下段入力計、O 残額）
         Me.SectionTab2 = New TabPage("2ページ") With {.Name = "SectionTab2"}
-        Me.Row08Label = New UserControl.myLabel() With {.Name = "Row08Label"}
+        Me.Row08Label = New UserControl.myLabel() With {.Name = "F1_08_J"}
         Me.Row08UpperLabelA = New UserControl.myLabel() With {.Name = "Row08UpperLabelA"}
         Me.F2Label08UB = New UserControl.myLabel() With {.Name = "F2Label08UB"}
         Me.F2Label08UC = New UserControl.myLabel() With {.Name = "F2Label08UC"}
         Me.F2Label08UD = New UserControl.myLabel() With {.Name = "F2Label08UD"}
-        Me.Row08LowerTextBoxA = New UserControl.myTextBox() With {.Name = "Row08LowerTextBoxA"}
-        Me.F2TextBox08L = New UserControl.myTextBox() With {.Name = "F2TextBox08L"}
-        Me.ListLabel208 = New UserControl.myLabel() With {.Name = "ListLabel208"}
+        Me.Row08LowerTextBoxA = New UserControl.myTextBox() With {.Name = "F1_08_K"}
+        Me.F2TextBox08L = New UserControl.myTextBox() With {.Name = "F1_08_M"}
+        Me.ListLabel208 = New UserControl.myLabel() With {.Name = "F1_08_O"}
         Me.F2Label08LD = New UserControl.myLabel() With {.Name = "F2Label08LD"}
-        Me.LabelSlot502 = New UserControl.myLabel() With {.Name = "LabelSlot502"}
-        Me.SecondLowerLabel08 = New UserControl.myLabel() With {.Name = "SecondLowerLabel08"}
+        Me.LabelSlot502 = New UserControl.myLabel() With {.Name = "F1_08_L"}
+        Me.SecondLowerLabel08 = New UserControl.myLabel() With {.Name = "F1_08_N"}
         Me.ValueLabelC = New UserControl.myLabel() With {.Name = "ValueLabelC"}
-        Me.F2Label09K = New UserControl.myLabel() With {.Name = "F2Label09K"}
+        Me.F2Label09K = New UserControl.myLabel() With {.Name = "F1_09_J"}
         Me.Row09UpperALabel = New UserControl.myLabel() With {.Name = "Row09UpperALabel"}
         Me.Row09UpperBLabel = New UserControl.myLabel() With {.Name = "Row09UpperBLabel"}
         Me.Row09UpperCLabel = New UserControl.myLabel() With {.Name = "Row09UpperCLabel"}
         Me.Row09UpperDLabel = New UserControl.myLabel() With {.Name = "Row09UpperDLabel"}
-        Me.Row09LowerATextBox = New UserControl.myTextBox() With {.Name = "Row09LowerATextBox"}
-        Me.Row09LowerBTextBox = New UserControl.myTextBox() With {.Name = "Row09LowerBTextBox"}
-        Me.ListLabel209 = New UserControl.myLabel() With {.Name = "ListLabel209"}
+        Me.Row09LowerATextBox = New UserControl.myTextBox() With {.Name = "F1_09_K"}
+        Me.Row09LowerBTextBox = New UserControl.myTextBox() With {.Name = "F1_09_M"}
+        Me.ListLabel209 = New UserControl.myLabel() With {.Name = "F1_09_O"}
         Me.Row09LowerDLabel = New UserControl.myLabel() With {.Name = "Row09LowerDLabel"}
-        Me.LabelSlot512 = New UserControl.myLabel() With {.Name = "LabelSlot512"}
-        Me.SecondLowerLabel09 = New UserControl.myLabel() With {.Name = "SecondLowerLabel09"}
+        Me.LabelSlot512 = New UserControl.myLabel() With {.Name = "F1_09_L"}
+        Me.SecondLowerLabel09 = New UserControl.myLabel() With {.Name = "F1_09_N"}
         Me.ValueLabelA2 = New UserControl.myLabel() With {.Name = "ValueLabelA2"}
-        Me.F2Label10K = New UserControl.myLabel() With {.Name = "F2Label10K"}
+        Me.F2Label10K = New UserControl.myLabel() With {.Name = "F1_10_J"}
         Me.Row10UpperLabelA = New UserControl.myLabel() With {.Name = "Row10UpperLabelA"}
         Me.Row10UpperLabelB = New UserControl.myLabel() With {.Name = "Row10UpperLabelB"}
         Me.Row10UpperLabelC = New UserControl.myLabel() With {.Name = "Row10UpperLabelC"}
         Me.Row10UpperLabelD = New UserControl.myLabel() With {.Name = "Row10UpperLabelD"}
-        Me.Row10LowerTextBoxA = New UserControl.myTextBox() With {.Name = "Row10LowerTextBoxA"}
-        Me.Row10LowerTextBoxB = New UserControl.myTextBox() With {.Name = "Row10LowerTextBoxB"}
-        Me.ListLabel210 = New UserControl.myLabel() With {.Name = "ListLabel210"}
+        Me.Row10LowerTextBoxA = New UserControl.myTextBox() With {.Name = "F1_10_K"}
+        Me.Row10LowerTextBoxB = New UserControl.myTextBox() With {.Name = "F1_10_M"}
+        Me.ListLabel210 = New UserControl.myLabel() With {.Name = "F1_10_O"}
         Me.Row10LowerLabelD = New UserControl.myLabel() With {.Name = "Row10LowerLabelD"}
-        Me.LabelSlot52 = New UserControl.myLabel() With {.Name = "LabelSlot52"}
-        Me.SecondLowerLabel10 = New UserControl.myLabel() With {.Name = "SecondLowerLabel10"}
+        Me.LabelSlot52 = New UserControl.myLabel() With {.Name = "F1_10_L"}
+        Me.SecondLowerLabel10 = New UserControl.myLabel() With {.Name = "F1_10_N"}
         Me.GroupTwoNumberTen = New UserControl.myLabel() With {.Name = "GroupTwoNumberTen"}
-        Me.F2Label11K = New UserControl.myLabel() With {.Name = "F2Label11K"}
+        Me.F2Label11K = New UserControl.myLabel() With {.Name = "F1_11_J"}
         Me.Row11UpperLabelA = New UserControl.myLabel() With {.Name = "Row11UpperLabelA"}
         Me.Row11UpperLabelB = New UserControl.myLabel() With {.Name = "Row11UpperLabelB"}
         Me.Row11UpperLabelC = New UserControl.myLabel() With {.Name = "Row11UpperLabelC"}
         Me.Row11UpperLabelD = New UserControl.myLabel() With {.Name = "Row11UpperLabelD"}
-        Me.Row11LowerTextBoxA = New UserControl.myTextBox() With {.Name = "Row11LowerTextBoxA"}
-        Me.Row11LowerTextBoxB = New UserControl.myTextBox() With {.Name = "Row11LowerTextBoxB"}
-        Me.ListLabel211 = New UserControl.myLabel() With {.Name = "ListLabel211"}
+        Me.Row11LowerTextBoxA = New UserControl.myTextBox() With {.Name = "F1_11_K"}
+        Me.Row11LowerTextBoxB = New UserControl.myTextBox() With {.Name = "F1_11_M"}
+        Me.ListLabel211 = New UserControl.myLabel() With {.Name = "F1_11_O"}
         Me.Row11LowerLabelD = New UserControl.myLabel() With {.Name = "Row11LowerLabelD"}
-        Me.SecondUpperLabel11 = New UserControl.myLabel() With {.Name = "SecondUpperLabel11"}
-        Me.SecondLowerLabel11 = New UserControl.myLabel() With {.Name = "SecondLowerLabel11"}
+        Me.SecondUpperLabel11 = New UserControl.myLabel() With {.Name = "F1_11_L"}
+        Me.SecondLowerLabel11 = New UserControl.myLabel() With {.Name = "F1_11_N"}
         Me.GroupTwoNumberEleven = New UserControl.myLabel() With {.Name = "GroupTwoNumberEleven"}
-        Me.F2Label12K = New UserControl.myLabel() With {.Name = "F2Label12K"}
+        Me.F2Label12K = New UserControl.myLabel() With {.Name = "F1_12_J"}
         Me.Row12UpperLabelA = New UserControl.myLabel() With {.Name = "Row12UpperLabelA"}
         Me.Row12UpperLabelB = New UserControl.myLabel() With {.Name = "Row12UpperLabelB"}
         Me.Row12UpperLabelC = New UserControl.myLabel() With {.Name = "Row12UpperLabelC"}
         Me.Row12UpperLabelD = New UserControl.myLabel() With {.Name = "Row12UpperLabelD"}
-        Me.Row12LowerTextBoxA = New UserControl.myTextBox() With {.Name = "Row12LowerTextBoxA"}
-        Me.Row12LowerTextBoxB = New UserControl.myTextBox() With {.Name = "Row12LowerTextBoxB"}
-        Me.ListLabel212 = New UserControl.myLabel() With {.Name = "ListLabel212"}
+        Me.Row12LowerTextBoxA = New UserControl.myTextBox() With {.Name = "F1_12_K"}
+        Me.Row12LowerTextBoxB = New UserControl.myTextBox() With {.Name = "F1_12_M"}
+        Me.ListLabel212 = New UserControl.myLabel() With {.Name = "F1_12_O"}
         Me.Row12LowerLabelD = New UserControl.myLabel() With {.Name = "Row12LowerLabelD"}
-        Me.LabelSlot53 = New UserControl.myLabel() With {.Name = "LabelSlot53"}
-        Me.SecondLowerLabel12 = New UserControl.myLabel() With {.Name = "SecondLowerLabel12"}
+        Me.LabelSlot53 = New UserControl.myLabel() With {.Name = "F1_12_L"}
+        Me.SecondLowerLabel12 = New UserControl.myLabel() With {.Name = "F1_12_N"}
         Me.GroupTwoNumberTwelve = New UserControl.myLabel() With {.Name = "GroupTwoNumberTwelve"}
-        Me.F2Label13K = New UserControl.myLabel() With {.Name = "F2Label13K"}
+        Me.F2Label13K = New UserControl.myLabel() With {.Name = "F1_13_J"}
         Me.Row13UpperLabelA = New UserControl.myLabel() With {.Name = "Row13UpperLabelA"}
         Me.Row13UpperLabelB = New UserControl.myLabel() With {.Name = "Row13UpperLabelB"}
         Me.Row13UpperLabelC = New UserControl.myLabel() With {.Name = "Row13UpperLabelC"}
         Me.Row13UpperLabelD = New UserControl.myLabel() With {.Name = "Row13UpperLabelD"}
-        Me.Row13LowerTextBoxA = New UserControl.myTextBox() With {.Name = "Row13LowerTextBoxA"}
-        Me.Row13LowerTextBoxB = New UserControl.myTextBox() With {.Name = "Row13LowerTextBoxB"}
-        Me.ListLabel213 = New UserControl.myLabel() With {.Name = "ListLabel213"}
+        Me.Row13LowerTextBoxA = New UserControl.myTextBox() With {.Name = "F1_13_K"}
+        Me.Row13LowerTextBoxB = New UserControl.myTextBox() With {.Name = "F1_13_M"}
+        Me.ListLabel213 = New UserControl.myLabel() With {.Name = "F1_13_O"}
         Me.Row13LowerLabelD = New UserControl.myLabel() With {.Name = "Row13LowerLabelD"}
-        Me.SecondUpperLabel13 = New UserControl.myLabel() With {.Name = "SecondUpperLabel13"}
-        Me.SecondLowerLabel13 = New UserControl.myLabel() With {.Name = "SecondLowerLabel13"}
+        Me.SecondUpperLabel13 = New UserControl.myLabel() With {.Name = "F1_13_L"}
+        Me.SecondLowerLabel13 = New UserControl.myLabel() With {.Name = "F1_13_N"}
         Me.GroupTwoNumberThirteen = New UserControl.myLabel() With {.Name = "GroupTwoNumberThirteen"}
-        Me.F2Label14K = New UserControl.myLabel() With {.Name = "F2Label14K"}
+        Me.F2Label14K = New UserControl.myLabel() With {.Name = "F1_14_J"}
         Me.Row14UpperLabelA = New UserControl.myLabel() With {.Name = "Row14UpperLabelA"}
         Me.Row14UpperLabelB = New UserControl.myLabel() With {.Name = "Row14UpperLabelB"}
         Me.Row14UpperLabelC = New UserControl.myLabel() With {.Name = "Row14UpperLabelC"}
         Me.Row14UpperLabelD = New UserControl.myLabel() With {.Name = "Row14UpperLabelD"}
-        Me.Row14LowerTextBoxA = New UserControl.myTextBox() With {.Name = "Row14LowerTextBoxA"}
-        Me.Row14LowerTextBoxB = New UserControl.myTextBox() With {.Name = "Row14LowerTextBoxB"}
-        Me.ListLabel214 = New UserControl.myLabel() With {.Name = "ListLabel214"}
+        Me.Row14LowerTextBoxA = New UserControl.myTextBox() With {.Name = "F1_14_K"}
+        Me.Row14LowerTextBoxB = New UserControl.myTextBox() With {.Name = "F1_14_M"}
+        Me.ListLabel214 = New UserControl.myLabel() With {.Name = "F1_14_O"}
         Me.Row14LowerLabelD = New UserControl.myLabel() With {.Name = "Row14LowerLabelD"}
-        Me.SecondUpperLabel14 = New UserControl.myLabel() With {.Name = "SecondUpperLabel14"}
-        Me.SecondLowerLabel14 = New UserControl.myLabel() With {.Name = "SecondLowerLabel14"}
+        Me.SecondUpperLabel14 = New UserControl.myLabel() With {.Name = "F1_14_L"}
+        Me.SecondLowerLabel14 = New UserControl.myLabel() With {.Name = "F1_14_N"}
         Me.GroupTwoNumberFourteen = New UserControl.myLabel() With {.Name = "GroupTwoNumberFourteen"}
-        Me.F2Label15K = New UserControl.myLabel() With {.Name = "F2Label15K"}
+        Me.F2Label15K = New UserControl.myLabel() With {.Name = "F1_15_J"}
         Me.Row15UpperLabelA = New UserControl.myLabel() With {.Name = "Row15UpperLabelA"}
         Me.Row15UpperLabelB = New UserControl.myLabel() With {.Name = "Row15UpperLabelB"}
         Me.Row15UpperLabelC = New UserControl.myLabel() With {.Name = "Row15UpperLabelC"}
         Me.Row15UpperLabelD = New UserControl.myLabel() With {.Name = "Row15UpperLabelD"}
-        Me.Row15LowerTextBoxA = New UserControl.myTextBox() With {.Name = "Row15LowerTextBoxA"}
-        Me.Row15LowerTextBoxB = New UserControl.myTextBox() With {.Name = "Row15LowerTextBoxB"}
-        Me.ListLabel215 = New UserControl.myLabel() With {.Name = "ListLabel215"}
+        Me.Row15LowerTextBoxA = New UserControl.myTextBox() With {.Name = "F1_15_K"}
+        Me.Row15LowerTextBoxB = New UserControl.myTextBox() With {.Name = "F1_15_M"}
+        Me.ListLabel215 = New UserControl.myLabel() With {.Name = "F1_15_O"}
         Me.Row15LowerLabelD = New UserControl.myLabel() With {.Name = "Row15LowerLabelD"}
-        Me.SecondUpperLabel15 = New UserControl.myLabel() With {.Name = "SecondUpperLabel15"}
-        Me.SecondLowerLabel15 = New UserControl.myLabel() With {.Name = "SecondLowerLabel15"}
+        Me.SecondUpperLabel15 = New UserControl.myLabel() With {.Name = "F1_15_L"}
+        Me.SecondLowerLabel15 = New UserControl.myLabel() With {.Name = "F1_15_N"}
         Me.GroupTwoNumberFifteen = New UserControl.myLabel() With {.Name = "GroupTwoNumberFifteen"}
-        Me.F2Label16K = New UserControl.myLabel() With {.Name = "F2Label16K"}
+        Me.F2Label16K = New UserControl.myLabel() With {.Name = "F1_16_J"}
         Me.Row16UpperLabelA = New UserControl.myLabel() With {.Name = "Row16UpperLabelA"}
         Me.Row16UpperLabelB = New UserControl.myLabel() With {.Name = "Row16UpperLabelB"}
         Me.Row16UpperLabelC = New UserControl.myLabel() With {.Name = "Row16UpperLabelC"}
         Me.Row16UpperLabelD = New UserControl.myLabel() With {.Name = "Row16UpperLabelD"}
-        Me.Row16LowerTextBoxA = New UserControl.myTextBox() With {.Name = "Row16LowerTextBoxA"}
-        Me.Row16LowerTextBoxB = New UserControl.myTextBox() With {.Name = "Row16LowerTextBoxB"}
-        Me.ListLabel216 = New UserControl.myLabel() With {.Name = "ListLabel216"}
+        Me.Row16LowerTextBoxA = New UserControl.myTextBox() With {.Name = "F1_16_K"}
+        Me.Row16LowerTextBoxB = New UserControl.myTextBox() With {.Name = "F1_16_M"}
+        Me.ListLabel216 = New UserControl.myLabel() With {.Name = "F1_16_O"}
         Me.Row16LowerLabelD = New UserControl.myLabel() With {.Name = "Row16LowerLabelD"}
-        Me.SecondUpperLabel16 = New UserControl.myLabel() With {.Name = "SecondUpperLabel16"}
-        Me.SecondLowerLabel16 = New UserControl.myLabel() With {.Name = "SecondLowerLabel16"}
+        Me.SecondUpperLabel16 = New UserControl.myLabel() With {.Name = "F1_16_L"}
+        Me.SecondLowerLabel16 = New UserControl.myLabel() With {.Name = "F1_16_N"}
         Me.GroupTwoNumberSixteen = New UserControl.myLabel() With {.Name = "GroupTwoNumberSixteen"}
-        Me.F2Label17K = New UserControl.myLabel() With {.Name = "F2Label17K"}
+        Me.F2Label17K = New UserControl.myLabel() With {.Name = "F1_17_J"}
         Me.Row17UpperALabel = New UserControl.myLabel() With {.Name = "Row17UpperALabel"}
         Me.Row17UpperBLabel = New UserControl.myLabel() With {.Name = "Row17UpperBLabel"}
         Me.Row17UpperCLabel = New UserControl.myLabel() With {.Name = "Row17UpperCLabel"}
         Me.Row17UpperDLabel = New UserControl.myLabel() With {.Name = "Row17UpperDLabel"}
-        Me.Row17LowerATextBox = New UserControl.myTextBox() With {.Name = "Row17LowerATextBox"}
-        Me.Row17LowerBTextBox = New UserControl.myTextBox() With {.Name = "Row17LowerBTextBox"}
-        Me.ListLabel217 = New UserControl.myLabel() With {.Name = "ListLabel217"}
+        Me.Row17LowerATextBox = New UserControl.myTextBox() With {.Name = "F1_17_K"}
+        Me.Row17LowerBTextBox = New UserControl.myTextBox() With {.Name = "F1_17_M"}
+        Me.ListLabel217 = New UserControl.myLabel() With {.Name = "F1_17_O"}
         Me.Row17LowerDLabel = New UserControl.myLabel() With {.Name = "Row17LowerDLabel"}
-        Me.SecondUpperLabel17 = New UserControl.myLabel() With {.Name = "SecondUpperLabel17"}
-        Me.SecondLowerLabel17 = New UserControl.myLabel() With {.Name = "SecondLowerLabel17"}
+        Me.SecondUpperLabel17 = New UserControl.myLabel() With {.Name = "F1_17_L"}
+        Me.SecondLowerLabel17 = New UserControl.myLabel() With {.Name = "F1_17_N"}
         Me.GroupTwoNumberSeventeen = New UserControl.myLabel() With {.Name = "GroupTwoNumberSeventeen"}
-        Me.F2Label18K = New UserControl.myLabel() With {.Name = "F2Label18K"}
+        Me.F2Label18K = New UserControl.myLabel() With {.Name = "F1_18_J"}
         Me.Row18UpperALabel = New UserControl.myLabel() With {.Name = "Row18UpperALabel"}
         Me.Row18UpperBLabel = New UserControl.myLabel() With {.Name = "Row18UpperBLabel"}
         Me.Row18UpperCLabel = New UserControl.myLabel() With {.Name = "Row18UpperCLabel"}
         Me.Row18UpperDLabel = New UserControl.myLabel() With {.Name = "Row18UpperDLabel"}
-        Me.Row18LowerATextBox = New UserControl.myTextBox() With {.Name = "Row18LowerATextBox"}
-        Me.Row18LowerBTextBox = New UserControl.myTextBox() With {.Name = "Row18LowerBTextBox"}
-        Me.ListLabel218 = New UserControl.myLabel() With {.Name = "ListLabel218"}
+        Me.Row18LowerATextBox = New UserControl.myTextBox() With {.Name = "F1_18_K"}
+        Me.Row18LowerBTextBox = New UserControl.myTextBox() With {.Name = "F1_18_M"}
+        Me.ListLabel218 = New UserControl.myLabel() With {.Name = "F1_18_O"}
         Me.Row18LowerDLabel = New UserControl.myLabel() With {.Name = "Row18LowerDLabel"}
-        Me.SecondUpperLabel18 = New UserControl.myLabel() With {.Name = "SecondUpperLabel18"}
-        Me.SecondLowerLabel18 = New UserControl.myLabel() With {.Name = "SecondLowerLabel18"}
+        Me.SecondUpperLabel18 = New UserControl.myLabel() With {.Name = "F1_18_L"}
+        Me.SecondLowerLabel18 = New UserControl.myLabel() With {.Name = "F1_18_N"}
         Me.GroupTwoNumberEighteen = New UserControl.myLabel() With {.Name = "GroupTwoNumberEighteen"}
-        Me.F2Label19K = New UserControl.myLabel() With {.Name = "F2Label19K"}
+        Me.F2Label19K = New UserControl.myLabel() With {.Name = "F1_19_J"}
         Me.Caption19UpperA = New UserControl.myLabel() With {.Name = "Caption19UpperA"}
         Me.Caption19UpperB = New UserControl.myLabel() With {.Name = "Caption19UpperB"}
         Me.Caption19UpperC = New UserControl.myLabel() With {.Name = "Caption19UpperC"}
         Me.Caption19UpperD = New UserControl.myLabel() With {.Name = "Caption19UpperD"}
-        Me.InputBox19LowerA = New UserControl.myTextBox() With {.Name = "InputBox19LowerA"}
-        Me.InputBox19LowerB = New UserControl.myTextBox() With {.Name = "InputBox19LowerB"}
-        Me.ListLabel219 = New UserControl.myLabel() With {.Name = "ListLabel219"}
+        Me.InputBox19LowerA = New UserControl.myTextBox() With {.Name = "F1_19_K"}
+        Me.InputBox19LowerB = New UserControl.myTextBox() With {.Name = "F1_19_M"}
+        Me.ListLabel219 = New UserControl.myLabel() With {.Name = "F1_19_O"}
         Me.Caption19LowerD = New UserControl.myLabel() With {.Name = "Caption19LowerD"}
-        Me.SecondUpperLabel19 = New UserControl.myLabel() With {.Name = "SecondUpperLabel19"}
-        Me.SecondLowerLabel19 = New UserControl.myLabel() With {.Name = "SecondLowerLabel19"}
+        Me.SecondUpperLabel19 = New UserControl.myLabel() With {.Name = "F1_19_L"}
+        Me.SecondLowerLabel19 = New UserControl.myLabel() With {.Name = "F1_19_N"}
         Me.ValueLabelB2 = New UserControl.myLabel() With {.Name = "ValueLabelB2"}
-        Me.LabelSlot09 = New UserControl.myLabel() With {.Name = "LabelSlot09"}
+        Me.LabelSlot09 = New UserControl.myLabel() With {.Name = "F1_20_J"}
         Me.LabelSlot122 = New UserControl.myLabel() With {.Name = "LabelSlot122"}
         Me.LabelSlot06 = New UserControl.myLabel() With {.Name = "LabelSlot06"}
         Me.LabelSlot05 = New UserControl.myLabel() With {.Name = "LabelSlot05"}
         Me.LabelSlot04 = New UserControl.myLabel() With {.Name = "LabelSlot04"}
-        Me.TextBoxSlot10 = New UserControl.myTextBox() With {.Name = "TextBoxSlot10"}
-        Me.TextBoxSlot07 = New UserControl.myTextBox() With {.Name = "TextBoxSlot07"}
-        Me.LabelSlot11 = New UserControl.myLabel() With {.Name = "LabelSlot11"}
+        Me.TextBoxSlot10 = New UserControl.myTextBox() With {.Name = "F1_20_K"}
+        Me.TextBoxSlot07 = New UserControl.myTextBox() With {.Name = "F1_20_M"}
+        Me.LabelSlot11 = New UserControl.myLabel() With {.Name = "F1_20_O"}
         Me.LabelSlot03 = New UserControl.myLabel() With {.Name = "LabelSlot03"}
-        Me.SecondUpperLabel20 = New UserControl.myLabel() With {.Name = "SecondUpperLabel20"}
-        Me.SecondLowerLabel20 = New UserControl.myLabel() With {.Name = "SecondLowerLabel20"}
-        Me.F2Label21K = New UserControl.myLabel() With {.Name = "F2Label21K"}
+        Me.SecondUpperLabel20 = New UserControl.myLabel() With {.Name = "F1_20_L"}
+        Me.SecondLowerLabel20 = New UserControl.myLabel() With {.Name = "F1_20_N"}
+        Me.F2Label21K = New UserControl.myLabel() With {.Name = "F1_21_J"}
         Me.Caption21UpperA = New UserControl.myLabel() With {.Name = "Caption21UpperA"}
         Me.Caption21UpperB = New UserControl.myLabel() With {.Name = "Caption21UpperB"}
         Me.Caption21UpperC = New UserControl.myLabel() With {.Name = "Caption21UpperC"}
         Me.Caption21UpperD = New UserControl.myLabel() With {.Name = "Caption21UpperD"}
-        Me.InputBox21LowerA = New UserControl.myTextBox() With {.Name = "InputBox21LowerA"}
-        Me.InputBox21LowerB = New UserControl.myTextBox() With {.Name = "InputBox21LowerB"}
-        Me.ListLabel221 = New UserControl.myLabel() With {.Name = "ListLabel221"}
+        Me.InputBox21LowerA = New UserControl.myTextBox() With {.Name = "F1_21_K"}
+        Me.InputBox21LowerB = New UserControl.myTextBox() With {.Name = "F1_21_M"}
+        Me.ListLabel221 = New UserControl.myLabel() With {.Name = "F1_21_O"}
         Me.Caption21LowerD = New UserControl.myLabel() With {.Name = "Caption21LowerD"}
-        Me.SecondUpperLabel21 = New UserControl.myLabel() With {.Name = "SecondUpperLabel21"}
-        Me.SecondLowerLabel21 = New UserControl.myLabel() With {.Name = "SecondLowerLabel21"}
+        Me.SecondUpperLabel21 = New UserControl.myLabel() With {.Name = "F1_21_L"}
+        Me.SecondLowerLabel21 = New UserControl.myLabel() With {.Name = "F1_21_N"}
         Me.GroupTwoNumberTwentyOne = New UserControl.myLabel() With {.Name = "GroupTwoNumberTwentyOne"}
-        Me.F2Label22K = New UserControl.myLabel() With {.Name = "F2Label22K"}
+        Me.F2Label22K = New UserControl.myLabel() With {.Name = "F1_22_J"}
         Me.Caption22UpperA = New UserControl.myLabel() With {.Name = "Caption22UpperA"}
         Me.Caption22UpperB = New UserControl.myLabel() With {.Name = "Caption22UpperB"}
         Me.Caption22UpperC = New UserControl.myLabel() With {.Name = "Caption22UpperC"}
         Me.Caption22UpperD = New UserControl.myLabel() With {.Name = "Caption22UpperD"}
-        Me.InputBox22LowerA = New UserControl.myTextBox() With {.Name = "InputBox22LowerA"}
-        Me.InputBox22LowerB = New UserControl.myTextBox() With {.Name = "InputBox22LowerB"}
-        Me.ListLabel222 = New UserControl.myLabel() With {.Name = "ListLabel222"}
+        Me.InputBox22LowerA = New UserControl.myTextBox() With {.Name = "F1_22_K"}
+        Me.InputBox22LowerB = New UserControl.myTextBox() With {.Name = "F1_22_M"}
+        Me.ListLabel222 = New UserControl.myLabel() With {.Name = "F1_22_O"}
         Me.Caption22LowerD = New UserControl.myLabel() With {.Name = "Caption22LowerD"}
-        Me.SecondUpperLabel22 = New UserControl.myLabel() With {.Name = "SecondUpperLabel22"}
-        Me.SecondLowerLabel22 = New UserControl.myLabel() With {.Name = "SecondLowerLabel22"}
+        Me.SecondUpperLabel22 = New UserControl.myLabel() With {.Name = "F1_22_L"}
+        Me.SecondLowerLabel22 = New UserControl.myLabel() With {.Name = "F1_22_N"}
         Me.GroupTwoNumberTwentyTwo = New UserControl.myLabel() With {.Name = "GroupTwoNumberTwentyTwo"}
-        Me.LabelSlot132 = New UserControl.myLabel() With {.Name = "LabelSlot132"}
+        Me.LabelSlot132 = New UserControl.myLabel() With {.Name = "F1_23_J"}
         Me.LabelSlot212 = New UserControl.myLabel() With {.Name = "LabelSlot212"}
         Me.LabelSlot192 = New UserControl.myLabel() With {.Name = "LabelSlot192"}
         Me.LabelSlot182 = New UserControl.myLabel() With {.Name = "LabelSlot182"}
         Me.LabelSlot172 = New UserControl.myLabel() With {.Name = "LabelSlot172"}
-        Me.TextBoxSlot22 = New UserControl.myTextBox() With {.Name = "TextBoxSlot22"}
-        Me.TextBoxSlot20 = New UserControl.myTextBox() With {.Name = "TextBoxSlot20"}
-        Me.LabelSlot152 = New UserControl.myLabel() With {.Name = "LabelSlot152"}
+        Me.TextBoxSlot22 = New UserControl.myTextBox() With {.Name = "F1_23_K"}
+        Me.TextBoxSlot20 = New UserControl.myTextBox() With {.Name = "F1_23_M"}
+        Me.LabelSlot152 = New UserControl.myLabel() With {.Name = "F1_23_O"}
         Me.LabelSlot162 = New UserControl.myLabel() With {.Name = "LabelSlot162"}
-        Me.SecondUpperLabel23 = New UserControl.myLabel() With {.Name = "SecondUpperLabel23"}
-        Me.SecondLowerLabel23 = New UserControl.myLabel() With {.Name = "SecondLowerLabel23"}
-        Me.F2Label24K = New UserControl.myLabel() With {.Name = "F2Label24K"}
+        Me.SecondUpperLabel23 = New UserControl.myLabel() With {.Name = "F1_23_L"}
+        Me.SecondLowerLabel23 = New UserControl.myLabel() With {.Name = "F1_23_N"}
+        Me.F2Label24K = New UserControl.myLabel() With {.Name = "F1_24_J"}
         Me.Caption24UpperA = New UserControl.myLabel() With {.Name = "Caption24UpperA"}
         Me.Caption24UpperB = New UserControl.myLabel() With {.Name = "Caption24UpperB"}
         Me.Caption24UpperC = New UserControl.myLabel() With {.Name = "Caption24UpperC"}
         Me.Caption24UpperD = New UserControl.myLabel() With {.Name = "Caption24UpperD"}
-        Me.InputBox24LowerA = New UserControl.myTextBox() With {.Name = "InputBox24LowerA"}
-        Me.InputBox24LowerB = New UserControl.myTextBox() With {.Name = "InputBox24LowerB"}
-        Me.ListLabel224 = New UserControl.myLabel() With {.Name = "ListLabel224"}
+        Me.InputBox24LowerA = New UserControl.myTextBox() With {.Name = "F1_24_K"}
+        Me.InputBox24LowerB = New UserControl.myTextBox() With {.Name = "F1_24_M"}
+        Me.ListLabel224 = New UserControl.myLabel() With {.Name = "F1_24_O"}
         Me.Caption24LowerD = New UserControl.myLabel() With {.Name = "Caption24LowerD"}
-        Me.SecondUpperLabel24 = New UserControl.myLabel() With {.Name = "SecondUpperLabel24"}
-        Me.SecondLowerLabel24 = New UserControl.myLabel() With {.Name = "SecondLowerLabel24"}
+        Me.SecondUpperLabel24 = New UserControl.myLabel() With {.Name = "F1_24_L"}
+        Me.SecondLowerLabel24 = New UserControl.myLabel() With {.Name = "F1_24_N"}
         Me.GroupTwoNumberTwentyFour = New UserControl.myLabel() With {.Name = "GroupTwoNumberTwentyFour"}
-        Me.F2Label25K = New UserControl.myLabel() With {.Name = "F2Label25K"}
+        Me.F2Label25K = New UserControl.myLabel() With {.Name = "F1_25_J"}
         Me.Caption25UpperA = New UserControl.myLabel() With {.Name = "Caption25UpperA"}
         Me.Caption25UpperB = New UserControl.myLabel() With {.Name = "Caption25UpperB"}
         Me.Caption25UpperC = New UserControl.myLabel() With {.Name = "Caption25UpperC"}
         Me.Caption25UpperD = New UserControl.myLabel() With {.Name = "Caption25UpperD"}
-        Me.InputBox25LowerA = New UserControl.myTextBox() With {.Name = "InputBox25LowerA"}
-        Me.InputBox25LowerB = New UserControl.myTextBox() With {.Name = "InputBox25LowerB"}
-        Me.ListLabel225 = New UserControl.myLabel() With {.Name = "ListLabel225"}
+        Me.InputBox25LowerA = New UserControl.myTextBox() With {.Name = "F1_25_K"}
+        Me.InputBox25LowerB = New UserControl.myTextBox() With {.Name = "F1_25_M"}
+        Me.ListLabel225 = New UserControl.myLabel() With {.Name = "F1_25_O"}
         Me.Caption25LowerD = New UserControl.myLabel() With {.Name = "Caption25LowerD"}
-        Me.SecondUpperLabel25 = New UserControl.myLabel() With {.Name = "SecondUpperLabel25"}
-        Me.SecondLowerLabel25 = New UserControl.myLabel() With {.Name = "SecondLowerLabel25"}
+        Me.SecondUpperLabel25 = New UserControl.myLabel() With {.Name = "F1_25_L"}
+        Me.SecondLowerLabel25 = New UserControl.myLabel() With {.Name = "F1_25_N"}
         Me.GroupTwoNumberTwentyFive = New UserControl.myLabel() With {.Name = "GroupTwoNumberTwentyFive"}
-        Me.F2Label26K = New UserControl.myLabel() With {.Name = "F2Label26K"}
+        Me.F2Label26K = New UserControl.myLabel() With {.Name = "F1_26_J"}
         Me.Caption26UpperA = New UserControl.myLabel() With {.Name = "Caption26UpperA"}
         Me.Caption26UpperB = New UserControl.myLabel() With {.Name = "Caption26UpperB"}
         Me.Caption26UpperC = New UserControl.myLabel() With {.Name = "Caption26UpperC"}
         Me.Caption26UpperD = New UserControl.myLabel() With {.Name = "Caption26UpperD"}
-        Me.InputBox26LowerA = New UserControl.myTextBox() With {.Name = "InputBox26LowerA"}
-        Me.InputBox26LowerB = New UserControl.myTextBox() With {.Name = "InputBox26LowerB"}
-        Me.ListLabel226 = New UserControl.myLabel() With {.Name = "ListLabel226"}
+        Me.InputBox26LowerA = New UserControl.myTextBox() With {.Name = "F1_26_K"}
+        Me.InputBox26LowerB = New UserControl.myTextBox() With {.Name = "F1_26_M"}
+        Me.ListLabel226 = New UserControl.myLabel() With {.Name = "F1_26_O"}
         Me.Caption26LowerD = New UserControl.myLabel() With {.Name = "Caption26LowerD"}
-        Me.SecondUpperLabel26 = New UserControl.myLabel() With {.Name = "SecondUpperLabel26"}
-        Me.SecondLowerLabel26 = New UserControl.myLabel() With {.Name = "SecondLowerLabel26"}
+        Me.SecondUpperLabel26 = New UserControl.myLabel() With {.Name = "F1_26_L"}
+        Me.SecondLowerLabel26 = New UserControl.myLabel() With {.Name = "F1_26_N"}
         Me.GroupTwoNumberTwentySix = New UserControl.myLabel() With {.Name = "GroupTwoNumberTwentySix"}
-        Me.F2Label27K = New UserControl.myLabel() With {.Name = "F2Label27K"}
+        Me.F2Label27K = New UserControl.myLabel() With {.Name = "F1_27_J"}
         Me.Row27UpperALabel = New UserControl.myLabel() With {.Name = "Row27UpperALabel"}
         Me.Row27UpperBLabel = New UserControl.myLabel() With {.Name = "Row27UpperBLabel"}
         Me.Row27UpperCLabel = New UserControl.myLabel() With {.Name = "Row27UpperCLabel"}
         Me.Row27UpperDLabel = New UserControl.myLabel() With {.Name = "Row27UpperDLabel"}
-        Me.InputBox27LowerA = New UserControl.myTextBox() With {.Name = "InputBox27LowerA"}
-        Me.Row27LowerBTextBox = New UserControl.myTextBox() With {.Name = "Row27LowerBTextBox"}
-        Me.ListLabel227 = New UserControl.myLabel() With {.Name = "ListLabel227"}
+        Me.InputBox27LowerA = New UserControl.myTextBox() With {.Name = "F1_27_K"}
+        Me.Row27LowerBTextBox = New UserControl.myTextBox() With {.Name = "F1_27_M"}
+        Me.ListLabel227 = New UserControl.myLabel() With {.Name = "F1_27_O"}
         Me.Row27LowerDLabel = New UserControl.myLabel() With {.Name = "Row27LowerDLabel"}
-        Me.SecondUpperLabel27 = New UserControl.myLabel() With {.Name = "SecondUpperLabel27"}
-        Me.SecondLowerLabel27 = New UserControl.myLabel() With {.Name = "SecondLowerLabel27"}
+        Me.SecondUpperLabel27 = New UserControl.myLabel() With {.Name = "F1_27_L"}
+        Me.SecondLowerLabel27 = New UserControl.myLabel() With {.Name = "F1_27_N"}
         Me.GroupTwoNumberTwentySeven = New UserControl.myLabel() With {.Name = "GroupTwoNumberTwentySeven"}
-        Me.F2Label28K = New UserControl.myLabel() With {.Name = "F2Label28K"}
+        Me.F2Label28K = New UserControl.myLabel() With {.Name = "F1_28_J"}
         Me.Row28UpperALabel = New UserControl.myLabel() With {.Name = "Row28UpperALabel"}
         Me.Row28UpperBLabel = New UserControl.myLabel() With {.Name = "Row28UpperBLabel"}
         Me.Row28UpperCLabel = New UserControl.myLabel() With {.Name = "Row28UpperCLabel"}
         Me.Row28UpperDLabel = New UserControl.myLabel() With {.Name = "Row28UpperDLabel"}
-        Me.Row28LowerATextBox = New UserControl.myTextBox() With {.Name = "Row28LowerATextBox"}
-        Me.Row28LowerBTextBox = New UserControl.myTextBox() With {.Name = "Row28LowerBTextBox"}
-        Me.ListLabel228 = New UserControl.myLabel() With {.Name = "ListLabel228"}
+        Me.Row28LowerATextBox = New UserControl.myTextBox() With {.Name = "F1_28_K"}
+        Me.Row28LowerBTextBox = New UserControl.myTextBox() With {.Name = "F1_28_M"}
+        Me.ListLabel228 = New UserControl.myLabel() With {.Name = "F1_28_O"}
         Me.Row28LowerDLabel = New UserControl.myLabel() With {.Name = "Row28LowerDLabel"}
-        Me.SecondUpperLabel28 = New UserControl.myLabel() With {.Name = "SecondUpperLabel28"}
-        Me.Label2_28 = New UserControl.myLabel() With {.Name = "Label2_28"}
+        Me.SecondUpperLabel28 = New UserControl.myLabel() With {.Name = "F1_28_L"}
+        Me.Label2_28 = New UserControl.myLabel() With {.Name = "F1_28_N"}
         Me.GroupTwoNumberTwentyEight = New UserControl.myLabel() With {.Name = "GroupTwoNumberTwentyEight"}
-        Me.F2Label29K = New UserControl.myLabel() With {.Name = "F2Label29K"}
+        Me.F2Label29K = New UserControl.myLabel() With {.Name = "F1_29_J"}
         Me.Row29UpperALabel = New UserControl.myLabel() With {.Name = "Row29UpperALabel"}
         Me.Row29UpperBLabel = New UserControl.myLabel() With {.Name = "Row29UpperBLabel"}
         Me.Row29UpperCLabel = New UserControl.myLabel() With {.Name = "Row29UpperCLabel"}
         Me.Row29UpperDLabel = New UserControl.myLabel() With {.Name = "Row29UpperDLabel"}
-        Me.Row29LowerATextBox = New UserControl.myTextBox() With {.Name = "Row29LowerATextBox"}
-        Me.Row29LowerBTextBox = New UserControl.myTextBox() With {.Name = "Row29LowerBTextBox"}
-        Me.ListLabel229 = New UserControl.myLabel() With {.Name = "ListLabel229"}
+        Me.Row29LowerATextBox = New UserControl.myTextBox() With {.Name = "F1_29_K"}
+        Me.Row29LowerBTextBox = New UserControl.myTextBox() With {.Name = "F1_29_M"}
+        Me.ListLabel229 = New UserControl.myLabel() With {.Name = "F1_29_O"}
         Me.Row29LowerDLabel = New UserControl.myLabel() With {.Name = "Row29LowerDLabel"}
-        Me.SecondUpperLabel29 = New UserControl.myLabel() With {.Name = "SecondUpperLabel29"}
-        Me.Label2_29 = New UserControl.myLabel() With {.Name = "Label2_29"}
+        Me.SecondUpperLabel29 = New UserControl.myLabel() With {.Name = "F1_29_L"}
+        Me.Label2_29 = New UserControl.myLabel() With {.Name = "F1_29_N"}
         Me.GroupTwoNumberTwentyNine = New UserControl.myLabel() With {.Name = "GroupTwoNumberTwentyNine"}
-        Me.F2Label30K = New UserControl.myLabel() With {.Name = "F2Label30K"}
+        Me.F2Label30K = New UserControl.myLabel() With {.Name = "F1_30_J"}
         Me.Row30UpperALabel = New UserControl.myLabel() With {.Name = "Row30UpperALabel"}
         Me.Row30UpperBLabel = New UserControl.myLabel() With {.Name = "Row30UpperBLabel"}
         Me.Row30UpperCLabel = New UserControl.myLabel() With {.Name = "Row30UpperCLabel"}
         Me.Row30UpperDLabel = New UserControl.myLabel() With {.Name = "Row30UpperDLabel"}
-        Me.Row30LowerATextBox = New UserControl.myTextBox() With {.Name = "Row30LowerATextBox"}
-        Me.Row30LowerBTextBox = New UserControl.myTextBox() With {.Name = "Row30LowerBTextBox"}
-        Me.ListLabel230 = New UserControl.myLabel() With {.Name = "ListLabel230"}
+        Me.Row30LowerATextBox = New UserControl.myTextBox() With {.Name = "F1_30_K"}
+        Me.Row30LowerBTextBox = New UserControl.myTextBox() With {.Name = "F1_30_M"}
+        Me.ListLabel230 = New UserControl.myLabel() With {.Name = "F1_30_O"}
         Me.Row30LowerDLabel = New UserControl.myLabel() With {.Name = "Row30LowerDLabel"}
-        Me.SecondUpperLabel30 = New UserControl.myLabel() With {.Name = "SecondUpperLabel30"}
-        Me.Label2_30 = New UserControl.myLabel() With {.Name = "Label2_30"}
+        Me.SecondUpperLabel30 = New UserControl.myLabel() With {.Name = "F1_30_L"}
+        Me.Label2_30 = New UserControl.myLabel() With {.Name = "F1_30_N"}
         Me.GroupTwoNumberThirty = New UserControl.myLabel() With {.Name = "GroupTwoNumberThirty"}
         Me.GroupTwoKeyThirtyOne = New UserControl.myLabel() With {.Name = "GroupTwoKeyThirtyOne"}
         Me.Row31UpperALabel = New UserControl.myLabel() With {.Name = "Row31UpperALabel"}

@@ -1,5 +1,8 @@
 Public Class AboutForm
 
+    Private Const gcstrSupportPeriod As String = ""
+    Private Const C_YEAR_OF_SERVICE_LIMIT_WORD As String = ""
+
     Public Sub New()
         MyBase.New()
         InitializeComponent()

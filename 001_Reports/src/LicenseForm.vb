@@ -53,7 +53,7 @@ Public Class LicenseForm
     'Build    : 25/07/2004
     'Comment  : 
     '*****************************************************************************
-    Private Sub txt_SerialNo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_SerialNo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSerialNo.TextChanged
 
         Dim Buff As String = txtSerialNo.Text     '一時バッファ
 
@@ -78,7 +78,7 @@ Public Class LicenseForm
     'Build    : 07/07/2004
     'Comment  : 
     '*****************************************************************************
-    Private Sub btnFix_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFix_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
         If check_sub() = False Then
             Exit Sub
@@ -116,7 +116,7 @@ Public Class LicenseForm
     'Build    : 03/01/2004
     'Comment  : 
     '*****************************************************************************
-    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 

@@ -11,7 +11,7 @@ Partial Public Class MainForm5
     End Sub
 
     'PictureBox クリックイベント
-    Private Sub picBtn01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub picBtn01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Call 窓音(True)
 		Call 選択背景色解除()
 		Call 初期処理()
@@ -19,7 +19,7 @@ Partial Public Class MainForm5
 
     'PictureBox クリックイベント
     'サイトへジャンプする
-    Private Sub picTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub picTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picTitle.Click
         Dim mUrl As String
         If ActivationChecker.IsActivated(ActivationChecker.GetActivationKey()) = True Then
             Exit Sub
@@ -34,7 +34,13 @@ Partial Public Class MainForm5
     End Sub
 
     'ボタンイベント
-    Private Sub picBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub picBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+            picBtn01.Click, picBtn02.Click, picBtn03.Click, picBtn04.Click, picBtn05.Click, picBtn06.Click, picBtn07.Click, _
+            picBtn08.Click, picBtn09.Click, picBtn11.Click, picBtn12.Click, picBtn13.Click, picBtn21.Click, picBtn22.Click, _
+            picBtn31.Click, picBtn32.Click, picBtn41.Click, picBtn42.Click, picBtn43.Click, picBtn51.Click, _
+            lblBtn01.Click, lblBtn02.Click, lblBtn03.Click, lblBtn04.Click, lblBtn05.Click, lblBtn06.Click, lblBtn07.Click, _
+            lblBtn08.Click, lblBtn09.Click, lblBtn11.Click, lblBtn12.Click, lblBtn13.Click, lblBtn21.Click, lblBtn22.Click, _
+            lblBtn31.Click, lblBtn32.Click, lblBtn41.Click, lblBtn42.Click, lblBtn43.Click
         Dim de As Object = sender
         If TypeOf de Is PictureBox AndAlso CType(de, PictureBox).BorderStyle = BorderStyle.None Then
             Exit Sub
@@ -86,7 +92,7 @@ Partial Public Class MainForm5
                 With New MainForm3 : Select Case .ShowDialog(Me) : End Select : .Dispose() : Call 窓音(False)
                 End With
             Case "GŰɭ̱г"
-                If AppSettings.IsLicensed Then
+                If ActivationChecker.IsLicensed(ActivationChecker.GetLicenseInfo()) Then
                     '登録画面
                     With New SelectionDialog : .ShowDialog(Me)
                         Select Case .DialogResult
@@ -96,7 +102,7 @@ Partial Public Class MainForm5
                         End Select : .Dispose()
                     End With
                 Else
-                    With New ExpiryNoticeForm : .ShowDialog(Me) : .Dispose()
+                    With New NoticeForm : .ShowDialog(Me) : .Dispose()
                     End With
                     Exit Sub
                 End If
@@ -115,7 +121,10 @@ Partial Public Class MainForm5
     End Sub
 
     'MouseDown イベント
-    Private Sub picBtn_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picBtn_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _
+            picBtn01.MouseDown, picBtn02.MouseDown, picBtn03.MouseDown, picBtn04.MouseDown, picBtn05.MouseDown, picBtn06.MouseDown, picBtn07.MouseDown, _
+            picBtn08.MouseDown, picBtn09.MouseDown, picBtn11.MouseDown, picBtn12.MouseDown, picBtn13.MouseDown, picBtn21.MouseDown, picBtn22.MouseDown, _
+            picBtn31.MouseDown, picBtn32.MouseDown, picBtn41.MouseDown, picBtn42.MouseDown, picBtn43.MouseDown, picBtn51.MouseDown
         Select Case e.Button
             Case MouseButtons.Left
                 Dim picBtn As PictureBox = CType(sender, PictureBox)
@@ -138,7 +147,10 @@ Partial Public Class MainForm5
     End Sub
 
     'Btnのイベントを呼び出し
-    Private Sub picBtn_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picBtn_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _
+            lblBtn01.MouseMove, lblBtn02.MouseMove, lblBtn03.MouseMove, lblBtn04.MouseMove, lblBtn05.MouseMove, lblBtn06.MouseMove, lblBtn07.MouseMove, _
+            lblBtn08.MouseMove, lblBtn09.MouseMove, lblBtn11.MouseMove, lblBtn12.MouseMove, lblBtn13.MouseMove, lblBtn21.MouseMove, lblBtn22.MouseMove, _
+            lblBtn31.MouseMove, lblBtn32.MouseMove, lblBtn41.MouseMove, lblBtn42.MouseMove, lblBtn43.MouseMove
         Dim oLabel As UserControl.myLabel = CType(sender, UserControl.myLabel)
         Dim sVal As String = oLabel.Name
         Dim sVal1 As String = String.Format("Btn{0:00}", CType(sVal.Substring(6, 2), Integer))
@@ -147,12 +159,18 @@ Partial Public Class MainForm5
         picBtn_MouseDown(oCtrl, e1)
     End Sub
 
-    Private Sub picBtn_MouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picBtn_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+            picBtn01.MouseLeave, picBtn02.MouseLeave, picBtn03.MouseLeave, picBtn04.MouseLeave, picBtn05.MouseLeave, picBtn06.MouseLeave, picBtn07.MouseLeave, _
+            picBtn08.MouseLeave, picBtn09.MouseLeave, picBtn11.MouseLeave, picBtn12.MouseLeave, picBtn13.MouseLeave, picBtn21.MouseLeave, picBtn22.MouseLeave, _
+            picBtn31.MouseLeave, picBtn32.MouseLeave, picBtn41.MouseLeave, picBtn42.MouseLeave, picBtn43.MouseLeave, picBtn51.MouseLeave
         Dim pic As PictureBox = CType(sender, PictureBox)
         pic.BorderStyle = BorderStyle.None
     End Sub
 
-    Private Sub lblBtn_MouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblBtn_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+            lblBtn01.MouseLeave, lblBtn02.MouseLeave, lblBtn03.MouseLeave, lblBtn04.MouseLeave, lblBtn05.MouseLeave, lblBtn06.MouseLeave, lblBtn07.MouseLeave, _
+            lblBtn08.MouseLeave, lblBtn09.MouseLeave, lblBtn11.MouseLeave, lblBtn12.MouseLeave, lblBtn13.MouseLeave, lblBtn21.MouseLeave, lblBtn22.MouseLeave, _
+            lblBtn31.MouseLeave, lblBtn32.MouseLeave, lblBtn41.MouseLeave, lblBtn42.MouseLeave, lblBtn43.MouseLeave
         Dim oLabel As UserControl.myLabel = CType(sender, UserControl.myLabel)
         Dim sVal As String = oLabel.Name
         Dim sVal1 As String = String.Format("Btn{0:00}", CType(sVal.Substring(6, 2), Integer))
@@ -160,7 +178,10 @@ Partial Public Class MainForm5
         picBtn_MouseLeave(oCtrl, e)
     End Sub
 
-    Private Sub picBtn_MouseHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picBtn_MouseHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _
+            picBtn01.MouseMove, picBtn02.MouseMove, picBtn03.MouseMove, picBtn04.MouseMove, picBtn05.MouseMove, picBtn06.MouseMove, picBtn07.MouseMove, _
+            picBtn08.MouseMove, picBtn09.MouseMove, picBtn11.MouseMove, picBtn12.MouseMove, picBtn13.MouseMove, picBtn21.MouseMove, picBtn22.MouseMove, _
+            picBtn31.MouseMove, picBtn32.MouseMove, picBtn41.MouseMove, picBtn42.MouseMove, picBtn43.MouseMove, picBtn51.MouseMove
         Dim pic As PictureBox = CType(sender, PictureBox)
         Dim sVal As String = pic.Name
         Dim sVal1 As String = String.Format("Btn{0:00}", CType(sVal.Substring(6, 2), Integer))
@@ -170,7 +191,10 @@ Partial Public Class MainForm5
     End Sub
 
     'ラベルの文字色をグループごとに変更
-    Private Sub lblBtn_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblBtn_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _
+            lblBtn01.MouseMove, lblBtn02.MouseMove, lblBtn03.MouseMove, lblBtn04.MouseMove, lblBtn05.MouseMove, lblBtn06.MouseMove, lblBtn07.MouseMove, _
+            lblBtn08.MouseMove, lblBtn09.MouseMove, lblBtn11.MouseMove, lblBtn12.MouseMove, lblBtn13.MouseMove, lblBtn21.MouseMove, lblBtn22.MouseMove, _
+            lblBtn31.MouseMove, lblBtn32.MouseMove, lblBtn41.MouseMove, lblBtn42.MouseMove, lblBtn43.MouseMove
         Dim oLabel As UserControl.myLabel = CType(sender, UserControl.myLabel)
         If ReportHelpers.IsRegistered(2016) Then
             Dim sVal As String = oLabel.Name.Substring(6, 1)
@@ -192,7 +216,10 @@ Partial Public Class MainForm5
         End If
     End Sub
 
-    Private Sub picBtn_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub picBtn_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+            picBtn01.MouseUp, picBtn02.MouseUp, picBtn03.MouseUp, picBtn04.MouseUp, picBtn05.MouseUp, picBtn06.MouseUp, picBtn07.MouseUp, _
+            picBtn08.MouseUp, picBtn09.MouseUp, picBtn11.MouseUp, picBtn12.MouseUp, picBtn13.MouseUp, picBtn21.MouseUp, picBtn22.MouseUp, _
+            picBtn31.MouseUp, picBtn32.MouseUp, picBtn41.MouseUp, picBtn42.MouseUp, picBtn43.MouseUp, picBtn51.MouseUp
         Dim pic As PictureBox = CType(sender, PictureBox)
         Dim sVal As String = pic.Name
         Dim sVal1 As String = String.Format("Btn{0:00}", CType(sVal.Substring(6, 2), Integer))
@@ -204,7 +231,10 @@ Partial Public Class MainForm5
         oCtrl.ForeColor = SystemColors.ControlText
     End Sub
 
-    Private Sub lblBtn_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblBtn_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+            lblBtn01.MouseUp, lblBtn02.MouseUp, lblBtn03.MouseUp, lblBtn04.MouseUp, lblBtn05.MouseUp, lblBtn06.MouseUp, lblBtn07.MouseUp, _
+            lblBtn08.MouseUp, lblBtn09.MouseUp, lblBtn11.MouseUp, lblBtn12.MouseUp, lblBtn13.MouseUp, lblBtn21.MouseUp, lblBtn22.MouseUp, _
+            lblBtn31.MouseUp, lblBtn32.MouseUp, lblBtn41.MouseUp, lblBtn42.MouseUp, lblBtn43.MouseUp
         Dim oLabel As UserControl.myLabel = CType(sender, UserControl.myLabel)
         Dim sVal As String = oLabel.Name
         Dim sVal1 As String = String.Format("Btn{0:00}", CType(sVal.Substring(6, 2), Integer))

@@ -8,6 +8,10 @@ Public Class MainForm6
     '-----------------------------------------------
     Private mRegisted As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Public ReadOnly Property Registed() As Boolean
         Get
             Return mRegisted
@@ -135,7 +139,7 @@ Public Class MainForm6
         Dim dt月次old As String
 
         strFolder = AppHelpers.GetOfficeInstallFolder(2016) + "]"
-        strFile = AppSettings.FILE_END_DATE_M
+        strFile = AppSettings.DatabaseFileName
         dt月次 = Directory.GetLastWriteTime(strFolder + strFile)
 
         dt月次old = AppHelpers.GetOfficeInstallFolder(2016) + ""

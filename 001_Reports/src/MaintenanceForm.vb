@@ -60,7 +60,7 @@ Partial Public Class MaintenanceForm
 
     End Sub
 
-    Private Sub BackButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BackButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackup.Click
         Dim backupFld As String = AppHelpers.GetOfficeInstallFolder(2016) + StringDecoder.Decode("]")
         Dim backupFnm As String = AppSettings.DatabaseFileName
         Dim targetFld As String = AppHelpers.GetOfficeInstallFolder(2016) + StringDecoder.Decode("")
@@ -71,7 +71,7 @@ Partial Public Class MaintenanceForm
         Me.Close()
     End Sub
 
-    Private Sub btnRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestore.Click
         Dim BackupDate As System.DateTime
         Dim Fld As String
         Dim Fnm As String
@@ -102,7 +102,7 @@ Partial Public Class MaintenanceForm
     End Sub
 
 
-    Private Sub btnDataClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDataClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDataClear.Click
         Call AppHelpers.ShowMessage(StringDecoder.Decode("<dialog>
     <msg>通常は使用しない機能です。
 使用してしまった場合は、バックアップコピーを復元してください。
@@ -145,7 +145,7 @@ Partial Public Class MaintenanceForm
         Me.Close()
     End Sub
 
-    Private Sub btnDataCompact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDataCompact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDataCompact.Click
         If (Database2.CompactDatabases()) Then
             Call AppHelpers.ShowMessage(StringDecoder.Decode(""), MessageBoxIcon.Information)
         Else
@@ -153,7 +153,7 @@ Partial Public Class MaintenanceForm
         End If
     End Sub
 
-    Private Sub btnDataCarryover_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDataCarryover_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDataCarryover.Click
         Me.m_DataCarryovered = False
 
         If (ActivationChecker.IsActivated(ActivationChecker.GetActivationCode()) = False) Then
@@ -183,7 +183,7 @@ Partial Public Class MaintenanceForm
         Me.Close()
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 #End Region
@@ -270,7 +270,7 @@ Partial Public Class MaintenanceForm
             Return Result
         End If
 
-        psi = New ProcessStartInfo(AppHelpers.GetOfficeExecutablePath(OldYear), AppSettings.CarryoverArguments)
+        psi = New ProcessStartInfo(AppHelpers.GetOfficeExecutablePath(OldYear), AppSettings.InitSwitch)
         p = System.Diagnostics.Process.Start(psi)
         p.WaitForExit()
 

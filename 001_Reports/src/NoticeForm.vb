@@ -1,5 +1,7 @@
 Public Class NoticeForm
 
+    Private Const sBasYear As String = ""
+
     Public Sub New()
         InitializeComponent()
         AppHelpers.ScaleFormForDpi(Me)
@@ -15,13 +17,13 @@ Public Class NoticeForm
         End Select
     End Sub
 
-    Private Sub lblLink1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lblLink1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblLink1.LinkClicked
         Me.Cursor = Cursors.WaitCursor
         Process.Start(lblLink1.Text)
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Cancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Cancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 

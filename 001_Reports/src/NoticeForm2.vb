@@ -19,19 +19,19 @@ Public Class NoticeForm2
 
     End Sub
 
-    Private Sub lblLink1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lblLink1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblLink1.LinkClicked
         Me.Cursor = Cursors.WaitCursor
         System.Diagnostics.Process.Start(lblLink1.Text)
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub lblLink2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lblLink2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblLink2.LinkClicked
         Me.Cursor = Cursors.WaitCursor
         System.Diagnostics.Process.Start(lblLink2.Text)
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 

@@ -86,7 +86,7 @@ Public Class PasswordForm
 	'返り値		   : 
 	'作成日/作成者 : 
 	'========================================================================================
-	Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
 
 		'パスワードをチェック
 		If PasswordCheck() Then
@@ -124,7 +124,7 @@ Public Class PasswordForm
 	'返り値		   : 
 	'作成日/作成者 : 
 	'========================================================================================
-	Private Sub btnCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub btnCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCancel.Click
 		ClearChangeFlag()
 		Me.Close()
 	End Sub

@@ -3,6 +3,11 @@ Public Class ProcessLauncherForm
     Private procFileName As String
     Private procArguments As String
 
+    Public Sub New()
+        InitializeComponent()
+        InitializeComponent2()
+    End Sub
+
     Public Shared Sub LaunchProcess(ByVal fileName As String, ByVal arguments As String)
 
         Dim frm As New ProcessLauncherForm
@@ -20,7 +25,7 @@ Public Class ProcessLauncherForm
         frm = Nothing
 
     End Sub
-    Private Sub Form_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 
         RemoveHandler Activated, AddressOf Me.Form_Activated
         Dim myProcess As System.Diagnostics.Process

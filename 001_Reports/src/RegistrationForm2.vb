@@ -14,6 +14,13 @@ Public Class RegistrationForm2
 
     Private mfRegisted As Boolean = False
 
+    Private Const ERR_MSG_TIME_OUT As String = ""
+    Private Const ERR_MSG_TRIAL_STATE As String = ""
+    Private Const COMPANY_NAME_STANDARD As String = ""
+    Private Const URL_HOME_PAGE_STANDARD As String = ""
+    Private Const DLE_SET_LE_USER_INFORMATION_SQL As String = ""
+    Private Const SQL_INI_SET_CODE_SHIFT_JIS As String = "Shift_JIS"
+
 #End Region
 
 #Region " プロパティ "

@@ -35,7 +35,7 @@ Public Class SelectionDialog2
 
 #Region "明細表ボタンクリック"
 
-    Private Sub btnSeihin_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSeihin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSeihin.Click
         If ActivationChecker.TryActivate(Me) Then
             Me.DialogResult = DialogResult.OK
         End If
@@ -45,7 +45,7 @@ Public Class SelectionDialog2
 
 #Region "集計表ボタンクリック"
 
-    Private Sub btnTaiken_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnTaiken_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTaiken.Click
         If AppHelpers.ShowYesNoMessageDefaultNo("帳票は作成されません", MessageBoxIcon.Question) = DialogResult.No Then
             Exit Sub
         End If
@@ -56,7 +56,7 @@ Public Class SelectionDialog2
 
 #Region "キャンセルボタンクリック"
 
-    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 

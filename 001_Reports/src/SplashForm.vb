@@ -5,6 +5,10 @@ Imports Microsoft.VisualBasic
 Imports Microsoft.Win32
 Public Class SplashForm
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
 #Region "  初期処理  "
 
     '---------------------------------------------------------------------------------------
@@ -12,7 +16,7 @@ Public Class SplashForm
     ' Date      : 01/16/2004
     ' Purpose   : 起動処理
     '---------------------------------------------------------------------------------------
-    Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = ReportHelpers.GetVersionLabel(2016, False)
         Me.lblTitle.Text = ReportHelpers.GetVersionLabel(2016, False)
 

@@ -102,7 +102,7 @@ Friend Module Startup
     End Function
 
     Public Function ShowLogin(Optional ByVal nendo As Integer = 2016) As Boolean
-        Dim password As String = AppHelpers.ToStringOrDefault(Database2.ExecuteScalar(nendo, AppSettings.SettingsTableName, StringDecoder.Lookup("ピㆽ㋬㏾㓈"), "", ""), "")
+        Dim password As String = AppHelpers.ToStringOrDefault(Database2.ExecuteScalar(nendo, AppSettings.MainDbFileName, StringDecoder.Lookup("ピㆽ㋬㏾㓈"), "", ""), "")
 
         If password.Length <> 0 Then
             If nendo <> 2016 Then

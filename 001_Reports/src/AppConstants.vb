@@ -25,6 +25,9 @@ Public NotInheritable Class AppConstants
 #End Region
 
 #Region "start (issue 8)"
+    ' バージョン情報画面のホームページ（隠されている）
+    Public Const WebPageDefault As String = ""
+    Public Const WebPageForRegistered As String = ""
 #End Region
 
 End Class

@@ -64,6 +64,25 @@ Public NotInheritable Class AppSettings
 #End Region
 
 #Region "start (issue 8)"
+    ' 起動引数・データファイル（隠されている）：繰越元の旧年度版は InitSwitch を受けて初期処理だけ行い、終了コード 1 を返す
+    Public Const InitSwitch As String = ""
+    Public Const DataFileExtension As String = ""
+    ' バックアップ・復元・繰越の対象は本体のデータベース
+    Public Const DatabaseFileName As String = MainDbFileName
+    Public Const BackupDatabaseFileName As String = ""
+    Public Const CarryoverResultFileName As String = ""
+
+    ' サポートメニュー・お知らせ・登録の URL とマニュアル（隠されている）
+    Public Const WhatsNewURL As String = ""
+    Public Const WhatsNewURL4TEST As String = ""
+    Public Const SupportInfoURL As String = ""
+    Public Const PDF_Path As String = ""
+    Public Const TabletPDF_Path As String = ""
+    Public Const MANUAL_OFFLINE1 As String = ""
+    Public Const MANUAL_OFFLINE4 As String = ""
+    Public Const URL_REGIST_MAIL As String = ""
+    Public Const URL_REGIST_MAIL_TRIAL As String = ""
+    Public Const REQUEST_OK As String = ""
 #End Region
 
 End Class

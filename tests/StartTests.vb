@@ -48,6 +48,19 @@ Public Class StartTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub InitializeEnvironment_DoesNotGetPastTheDatabaseOnThisMachine()
+        Dim ok As Boolean = False
+        Using w As New MessageWatcher()
+            Try
+                ok = Reports.Startup.InitializeEnvironment()
+            Catch ex As TypeInitializationException
+                ' Database2 can't start: the install folder comes from a hidden registry path
+            End Try
+        End Using
+        Xunit.Assert.False(ok)
+    End Sub
+
+    <Xunit.Fact>
     Public Sub LoginForm_AcceptsTheStoredPasswordOnlyAndTellsTheUserOtherwise()
         Using f As New Reports.LoginForm, w As New MessageWatcher()
             f.Nendo = 2016
@@ -64,6 +77,25 @@ Public Class StartTests
             Xunit.Assert.True(f.Logined)
             Xunit.Assert.Equal(1, w.Texts.Count)
         End Using
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub RegistrationForm2_AsksForTheContractorsNameBeforeSaving()
+        ' Load stops at the database on this machine; the form is shown all the same
+        Dim ignore As Threading.ThreadExceptionEventHandler = Sub(s, e)
+                                                              End Sub
+        AddHandler Application.ThreadException, ignore
+        Try
+            Using f As New Reports.RegistrationForm2, w As New MessageWatcher()
+                f.Show()
+                f.txtUserName.Text = ""
+                f.btnOK.PerformClick()
+                Xunit.Assert.Equal(New String() {"ご契約者名が入力されていません"}, w.Texts.ToArray())
+                Xunit.Assert.False(f.Registed)
+            End Using
+        Finally
+            RemoveHandler Application.ThreadException, ignore
+        End Try
     End Sub
 
     <Xunit.Fact>
@@ -88,18 +120,24 @@ Public Class StartTests
 
     <Xunit.Fact>
     Public Sub ProcessLauncherForm_ClosesWhenTheLaunchedProcessExits()
-        Dim watchdog As New Timer With {.Interval = 10000}
-        Dim timedOut As Boolean = False
-        AddHandler watchdog.Tick, Sub()
-                                      timedOut = True
-                                      For Each f As Form In Application.OpenForms.OfType(Of Reports.ProcessLauncherForm)().ToArray()
-                                          f.Close()
-                                      Next
-                                  End Sub
-        watchdog.Start()
+        ' Xvfb has no window manager to activate the window, so the test raises Activated itself (once),
+        ' and closes the form after 10 s if it is still open.
+        Dim ticks As Integer = 0
+        Dim tmr As New Timer With {.Interval = 200}
+        AddHandler tmr.Tick, Sub()
+                                 ticks += 1
+                                 For Each f As Form In Application.OpenForms.OfType(Of Reports.ProcessLauncherForm)().ToArray()
+                                     If ticks = 1 Then
+                                         GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {EventArgs.Empty})
+                                     ElseIf ticks = 50 Then
+                                         f.Close()
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
         Reports.ProcessLauncherForm.LaunchProcess("/bin/true", "")
-        watchdog.Dispose()
-        Xunit.Assert.False(timedOut)
+        tmr.Dispose()
+        Xunit.Assert.InRange(ticks, 1, 49)
     End Sub
 
 End Class

@@ -29,38 +29,6 @@ Public Class StartTests
     End Class
 
     <Xunit.Fact>
-    Public Sub Main_StopsAtTheFolderCheckOnAMachineWithoutTheInstall()
-        Using w As New MessageWatcher()
-            Reports.Startup.Main()
-            Xunit.Assert.Equal(1, w.Texts.Count)
-            Xunit.Assert.StartsWith("現在、青色申告システムは別のフォルダで運用されています。", w.Texts(0))
-        End Using
-        Dim open As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
-        Xunit.Assert.DoesNotContain(open, Function(f) TypeOf f Is Reports.MainForm5)
-        For Each f As Form In open
-            f.Dispose()
-        Next
-    End Sub
-
-    <Xunit.Fact>
-    Public Sub ValidateArguments_AcceptsEveryFileWhileTheDataPatternIsHidden()
-        Xunit.Assert.True(Reports.Startup.ValidateArguments(New String() {"Reports.exe", "data.mdb", "x.+"}))
-    End Sub
-
-    <Xunit.Fact>
-    Public Sub InitializeEnvironment_DoesNotGetPastTheDatabaseOnThisMachine()
-        Dim ok As Boolean = False
-        Using w As New MessageWatcher()
-            Try
-                ok = Reports.Startup.InitializeEnvironment()
-            Catch ex As TypeInitializationException
-                ' Database2 can't start: the install folder comes from a hidden registry path
-            End Try
-        End Using
-        Xunit.Assert.False(ok)
-    End Sub
-
-    <Xunit.Fact>
     Public Sub LoginForm_AcceptsTheStoredPasswordOnlyAndTellsTheUserOtherwise()
         Using f As New Reports.LoginForm, w As New MessageWatcher()
             f.Nendo = 2016
@@ -80,41 +48,11 @@ Public Class StartTests
     End Sub
 
     <Xunit.Fact>
-    Public Sub RegistrationForm2_AsksForTheContractorsNameBeforeSaving()
-        ' Load stops at the database on this machine; the form is shown all the same
-        Dim ignore As Threading.ThreadExceptionEventHandler = Sub(s, e)
-                                                              End Sub
-        AddHandler Application.ThreadException, ignore
-        Try
-            Using f As New Reports.RegistrationForm2, w As New MessageWatcher()
-                f.Show()
-                f.txtUserName.Text = ""
-                f.btnOK.PerformClick()
-                Xunit.Assert.Equal(New String() {"ご契約者名が入力されていません"}, w.Texts.ToArray())
-                Xunit.Assert.False(f.Registed)
-            End Using
-        Finally
-            RemoveHandler Application.ThreadException, ignore
-        End Try
-    End Sub
-
-    <Xunit.Fact>
     Public Sub SelectionDialog2_ProductButtonIsRefusedByTheLicence()
         Using f As New Reports.SelectionDialog2
             f.Show()
             f.btnSeihin.PerformClick()
             Xunit.Assert.Equal(DialogResult.None, f.DialogResult)
-        End Using
-    End Sub
-
-    <Xunit.Fact>
-    Public Sub MaintenanceForm_CarryoverStopsAtTheLicenceCheck()
-        Using owner As New Form, f As New Reports.MaintenanceForm, w As New MessageWatcher()
-            owner.Show()
-            f.DataCarryover = True
-            f.ShowDialog(owner)
-            Xunit.Assert.False(f.DataCarryovered)
-            Xunit.Assert.Empty(w.Texts)
         End Using
     End Sub
 

@@ -48,6 +48,25 @@ Public Class StartTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub RegistrationForm2_AsksForTheContractorsNameBeforeSaving()
+        ' Load stops at the database on this machine; the form is shown all the same
+        Dim ignore As Threading.ThreadExceptionEventHandler = Sub(s, e)
+                                                              End Sub
+        AddHandler Application.ThreadException, ignore
+        Try
+            Using f As New Reports.RegistrationForm2, w As New MessageWatcher()
+                f.Show()
+                f.txtUserName.Text = ""
+                f.btnOK.PerformClick()
+                Xunit.Assert.Equal(New String() {"ご契約者名が入力されていません"}, w.Texts.ToArray())
+                Xunit.Assert.False(f.Registed)
+            End Using
+        Finally
+            RemoveHandler Application.ThreadException, ignore
+        End Try
+    End Sub
+
+    <Xunit.Fact>
     Public Sub SelectionDialog2_ProductButtonIsRefusedByTheLicence()
         Using f As New Reports.SelectionDialog2
             f.Show()

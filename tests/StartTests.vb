@@ -1,11 +1,11 @@
 ' 起動・ログイン・保守・登録・ライセンス確認（issue 8）のテスト
 Public Class StartTests
 
-    ' 表示されたメッセージボックスの本文を記録し、answer で閉じる
-    Private NotInheritable Class MessageWatcher
+    ' 表示されたダイアログ（メッセージボックスはその本文、ほかの画面は型名）を記録し、answer で閉じる
+    Private NotInheritable Class DialogWatcher
         Implements IDisposable
 
-        Public ReadOnly Texts As New List(Of String)
+        Public ReadOnly Shown As New List(Of String)
         Private ReadOnly answer As DialogResult
         Private WithEvents tmr As New Timer With {.Interval = 50}
 
@@ -16,8 +16,9 @@ Public Class StartTests
 
         Private Sub tmr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr.Tick
             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
-                    Texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                If f.Modal AndAlso f.Visible Then
+                    Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Shown.Add(If(text Is Nothing, f.GetType().Name, CStr(text.GetValue(f))))
                     f.DialogResult = answer
                 End If
             Next
@@ -28,42 +29,47 @@ Public Class StartTests
         End Sub
     End Class
 
+    ' Load stops at the database on this machine; with the exception ignored the form is shown all the same
+    Private Shared Sub IgnoringThreadExceptions(ByVal body As Action)
+        Dim ignore As Threading.ThreadExceptionEventHandler = Sub(s, e)
+                                                              End Sub
+        AddHandler Application.ThreadException, ignore
+        Try
+            body()
+        Finally
+            RemoveHandler Application.ThreadException, ignore
+        End Try
+    End Sub
+
     <Xunit.Fact>
     Public Sub LoginForm_AcceptsTheStoredPasswordOnlyAndTellsTheUserOtherwise()
-        Using f As New Reports.LoginForm, w As New MessageWatcher()
+        Using f As New Reports.LoginForm, w As New DialogWatcher()
             f.Nendo = 2016
             f.Password = "abc"
             f.Show()
             f.txtPassword.Text = "abd"
             f.btnOK.PerformClick()
             Xunit.Assert.False(f.Logined)
-            Xunit.Assert.Equal(1, w.Texts.Count)
+            Xunit.Assert.Equal(1, w.Shown.Count)
             Xunit.Assert.True(f.Visible)
 
             f.txtPassword.Text = "abc"
             f.btnOK.PerformClick()
             Xunit.Assert.True(f.Logined)
-            Xunit.Assert.Equal(1, w.Texts.Count)
+            Xunit.Assert.Equal(1, w.Shown.Count)
         End Using
     End Sub
 
     <Xunit.Fact>
     Public Sub RegistrationForm2_AsksForTheContractorsNameBeforeSaving()
-        ' Load stops at the database on this machine; the form is shown all the same
-        Dim ignore As Threading.ThreadExceptionEventHandler = Sub(s, e)
-                                                              End Sub
-        AddHandler Application.ThreadException, ignore
-        Try
-            Using f As New Reports.RegistrationForm2, w As New MessageWatcher()
-                f.Show()
-                f.txtUserName.Text = ""
-                f.btnOK.PerformClick()
-                Xunit.Assert.Equal(New String() {"ご契約者名が入力されていません"}, w.Texts.ToArray())
-                Xunit.Assert.False(f.Registed)
-            End Using
-        Finally
-            RemoveHandler Application.ThreadException, ignore
-        End Try
+        IgnoringThreadExceptions(Sub()
+                                     Using f As New Reports.RegistrationForm2, w As New DialogWatcher()
+                                         f.Show()
+                                         f.btnOK.PerformClick()
+                                         Xunit.Assert.Equal(New String() {"ご契約者名が入力されていません"}, w.Shown.ToArray())
+                                         Xunit.Assert.False(f.Registed)
+                                     End Using
+                                 End Sub)
     End Sub
 
     <Xunit.Fact>

@@ -175,7 +175,12 @@ Namespace C1.Win.C1TrueDBGrid
             If _cm Is Nothing OrElse row < 0 Then Exit Sub
             If row >= _cm.Count Then
                 If Not BeginInsert() Then Exit Sub
-                _cm.AddNew()
+                _moving = True
+                Try
+                    _cm.AddNew()
+                Finally
+                    _moving = False
+                End Try
                 row = _cm.Count - 1
                 _row = row
             End If
@@ -239,7 +244,7 @@ Namespace C1.Win.C1TrueDBGrid
             End Set
         End Property
 
-        ''' <summary>Moves the current cell (and the binding's Position), then raises RowColChange.</summary>
+        ''' <summary>Moves the current cell (and the binding's Position and the view's current cell), then raises RowColChange.</summary>
         Friend Sub MoveTo(ByVal row As Integer, ByVal col As Integer)
             If row = _row AndAlso col = _col Then Exit Sub
             LeaveCell()
@@ -247,16 +252,24 @@ Namespace C1.Win.C1TrueDBGrid
             Dim lastCol As Integer = _col
             _row = row
             _col = col
-            If _cm IsNot Nothing AndAlso row >= 0 AndAlso row < _cm.Count AndAlso _cm.Position <> row Then
-                _cm.Position = row
-            End If
-            If row < View.Rows.Count AndAlso row >= 0 AndAlso col >= 0 AndAlso col < View.Columns.Count AndAlso View.Columns(col).Visible Then
-                If View.CurrentCell Is Nothing OrElse View.CurrentCell.RowIndex <> row OrElse View.CurrentCell.ColumnIndex <> col Then
-                    View.CurrentCell = View(col, row)
+            _moving = True
+            Try
+                If _cm IsNot Nothing AndAlso row >= 0 AndAlso row < _cm.Count AndAlso _cm.Position <> row Then
+                    _cm.Position = row
                 End If
-            End If
+                ' The add-new row stays the grid's own until a value is written to it.
+                If row >= 0 AndAlso row < ListCount AndAlso col >= 0 AndAlso col < View.Columns.Count AndAlso View.Columns(col).Visible Then
+                    If View.CurrentCell Is Nothing OrElse View.CurrentCell.RowIndex <> row OrElse View.CurrentCell.ColumnIndex <> col Then
+                        View.CurrentCell = View(col, row)
+                    End If
+                End If
+            Finally
+                _moving = False
+            End Try
             OnRowColChange(New RowColChangeEventArgs(lastRow, lastCol))
         End Sub
+
+        Private _moving As Boolean
 
         ''' <summary>Whether the current cell is open for editing, and its edited text.</summary>
         Friend Editing As Boolean
@@ -270,12 +283,15 @@ Namespace C1.Win.C1TrueDBGrid
         Friend Overridable Sub LeaveCell()
         End Sub
 
+        ' A position the hosted view moves to comes back through its CurrentCellChanged.
         Private Sub OnPositionChanged(ByVal sender As Object, ByVal e As EventArgs)
-            If _cm.Position >= 0 AndAlso _cm.Position <> _row Then MoveTo(_cm.Position, _col)
+            If _moving OrElse _cm.Position < 0 OrElse _cm.Position = _row Then Exit Sub
+            If View.CurrentCell IsNot Nothing AndAlso View.CurrentCell.RowIndex = _cm.Position Then Exit Sub
+            MoveTo(_cm.Position, _col)
         End Sub
 
         Private Sub View_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles View.CurrentCellChanged
-            If View.CurrentCell IsNot Nothing Then MoveTo(View.CurrentCell.RowIndex, View.CurrentCell.ColumnIndex)
+            If Not _moving AndAlso View.CurrentCell IsNot Nothing Then MoveTo(View.CurrentCell.RowIndex, View.CurrentCell.ColumnIndex)
         End Sub
 
         Protected Overridable Sub OnRowColChange(ByVal e As RowColChangeEventArgs)
@@ -324,7 +340,7 @@ Namespace C1.Win.C1TrueDBGrid
             Return ht.Type = DataGridViewHitTestType.Cell
         End Function
 
-        ''' <summary>A cell's text and colours come from NumberFormat, FormatText and FetchCellStyle.</summary>
+        ''' <summary>A cell's text, colours and alignment come from NumberFormat, FormatText, its style and FetchCellStyle.</summary>
         Private Sub View_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles View.CellFormatting
             If e.ColumnIndex < 0 OrElse e.ColumnIndex >= Columns.Count OrElse e.RowIndex < 0 Then Exit Sub
             Dim c As C1DataColumn = Columns(e.ColumnIndex)
@@ -332,18 +348,26 @@ Namespace C1.Win.C1TrueDBGrid
             RaiseEvent FormatText(Me, ft)
             e.Value = ft.Value
             e.FormattingApplied = True
+            Dim st As Style = CellStyle(e.RowIndex, e.ColumnIndex)
             If c.DisplayColumn.FetchStyle Then
-                Dim fs As New FetchCellStyleEventArgs(e.RowIndex, e.ColumnIndex, c.DisplayColumn, c.DisplayColumn.Style.Copy())
-                OnFetchCellStyle(fs)
-                e.CellStyle.BackColor = fs.CellStyle.BackColor
-                e.CellStyle.ForeColor = fs.CellStyle.ForeColor
-                e.CellStyle.Font = fs.CellStyle.Font
+                e.CellStyle.BackColor = st.BackColor
+                e.CellStyle.ForeColor = st.ForeColor
+                If st.Font IsNot Nothing Then e.CellStyle.Font = st.Font
+            End If
+            If st.HorizontalAlignment <> AlignHorzEnum.General Then
+                Dim h As Integer = If(st.HorizontalAlignment = AlignHorzEnum.Near, 1, If(st.HorizontalAlignment = AlignHorzEnum.Center, 2, 4))
+                Dim v As Integer = If(st.VerticalAlignment = AlignVertEnum.Top, 1, If(st.VerticalAlignment = AlignVertEnum.Center, 16, 256))
+                e.CellStyle.Alignment = CType(h * v, DataGridViewContentAlignment)
             End If
         End Sub
 
-        Protected Overridable Sub OnFetchCellStyle(ByVal e As FetchCellStyleEventArgs)
-            RaiseEvent FetchCellStyle(Me, e)
-        End Sub
+        ''' <summary>A cell's style: its display column's, changed by FetchCellStyle when the column asks for it.</summary>
+        Friend Function CellStyle(ByVal row As Integer, ByVal col As Integer) As Style
+            Dim dc As C1DisplayColumn = Columns(col).DisplayColumn
+            Dim fs As New FetchCellStyleEventArgs(row, col, dc, dc.Style.Copy())
+            If dc.FetchStyle Then RaiseEvent FetchCellStyle(Me, fs)
+            Return fs.CellStyle
+        End Function
 
         ''' <summary>
         ''' A sort by a column header raises Filter with the sort ("Field" or "Field DESC"), then

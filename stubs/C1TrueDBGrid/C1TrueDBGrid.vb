@@ -4,7 +4,8 @@
 ' starts it, and on its end BeforeColUpdate (which can refuse the new value), writes the value to
 ' the bound row, then raises AfterColUpdate and AfterColEdit. A text that does not convert to the
 ' field's type raises Error. Writing the row (UpdateData, moving to another row) raises AfterUpdate.
-' It can add a record through its add-new row (BeforeInsert) and delete the current one.
+' It can add a record through its add-new row (BeforeInsert) and delete the current one; Alt+Down
+' opens the current column's drop-down.
 Option Strict Off
 Option Explicit On
 
@@ -155,7 +156,7 @@ Namespace C1.Win.C1TrueDBGrid
             Set(ByVal value As Boolean)
                 If value Then
                     If Editing OrElse Not _allowUpdate OrElse Col < 0 OrElse Col >= Columns.Count Then Exit Property
-                    If Row < 0 OrElse Row >= ListCount + If(_allowAddNew, 1, 0) Then Exit Property
+                    If Row < 0 OrElse Row >= ListCount + If(_allowAddNew, 1, 0) OrElse CellLocked(Row, Col) Then Exit Property
                     EditText = Columns(Col).CellText(Row)
                     Editing = True
                 Else
@@ -185,7 +186,7 @@ Namespace C1.Win.C1TrueDBGrid
         ''' <summary>Writes an edited value into the current cell: BeforeColUpdate can refuse it, AfterColUpdate follows.</summary>
         Friend Sub UpdateCell(ByVal c As C1DataColumn, ByVal v As Object)
             Dim bu As New BeforeColUpdateEventArgs(Col, c.DisplayColumn, c.CellValue(Row))
-            OnBeforeColUpdate(bu)
+            RaiseEvent BeforeColUpdate(Me, bu)
             If bu.Cancel Then Exit Sub
             SetCellValue(Row, c, v)
             OnAfterColUpdate(New ColEventArgs(Col, c.DisplayColumn))
@@ -231,10 +232,6 @@ Namespace C1.Win.C1TrueDBGrid
             RaiseEvent BeforeColEdit(Me, e)
         End Sub
 
-        Protected Overridable Sub OnBeforeColUpdate(ByVal e As BeforeColUpdateEventArgs)
-            RaiseEvent BeforeColUpdate(Me, e)
-        End Sub
-
         Protected Overridable Sub OnAfterColUpdate(ByVal e As ColEventArgs)
             RaiseEvent AfterColUpdate(Me, e)
         End Sub
@@ -245,10 +242,6 @@ Namespace C1.Win.C1TrueDBGrid
 #End Region
 
 #Region " moving and deleting "
-        Public Sub MoveFirst()
-            Row = 0
-        End Sub
-
         Public Sub MoveLast()
             Row = ListCount - 1
         End Sub
@@ -292,7 +285,16 @@ Namespace C1.Win.C1TrueDBGrid
             End Try
         End Sub
 
+        ''' <summary>A cell is locked by its display column or by the style FetchCellStyle gives it.</summary>
+        Private Function CellLocked(ByVal row As Integer, ByVal col As Integer) As Boolean
+            Return Columns(col).DisplayColumn.Locked OrElse CellStyle(row, col).Locked
+        End Function
+
         Private Sub View_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles View.CellBeginEdit
+            If CellLocked(e.RowIndex, e.ColumnIndex) Then
+                e.Cancel = True
+                Exit Sub
+            End If
             Dim be As New BeforeColEditEventArgs(e.ColumnIndex, Columns(e.ColumnIndex).DisplayColumn, Nothing)
             OnBeforeColEdit(be)
             e.Cancel = be.Cancel OrElse (View.Rows(e.RowIndex).IsNewRow AndAlso Not BeginInsert())
@@ -304,7 +306,7 @@ Namespace C1.Win.C1TrueDBGrid
             Dim c As C1DataColumn = Columns(e.ColumnIndex)
             If CStr(e.FormattedValue) = c.CellText(e.RowIndex) Then Exit Sub
             Dim bu As New BeforeColUpdateEventArgs(e.ColumnIndex, c.DisplayColumn, c.CellValue(e.RowIndex))
-            OnBeforeColUpdate(bu)
+            RaiseEvent BeforeColUpdate(Me, bu)
             e.Cancel = bu.Cancel
             _viewEditChanged = Not bu.Cancel
         End Sub

@@ -1,0 +1,106 @@
+' 起動・ログイン・保守・登録・ライセンス確認（issue 8）のテスト
+Public Class StartTests
+
+    ' 表示されたダイアログ（メッセージボックスはその本文、ほかの画面は型名）を記録し、answer で閉じる
+    Private NotInheritable Class DialogWatcher
+        Implements IDisposable
+
+        Public ReadOnly Shown As New List(Of String)
+        Private ReadOnly answer As DialogResult
+        Private WithEvents tmr As New Timer With {.Interval = 50}
+
+        Public Sub New(Optional ByVal answer As DialogResult = DialogResult.OK)
+            Me.answer = answer
+            tmr.Start()
+        End Sub
+
+        Private Sub tmr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If f.Modal AndAlso f.Visible Then
+                    Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Shown.Add(If(text Is Nothing, f.GetType().Name, CStr(text.GetValue(f))))
+                    f.DialogResult = answer
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            tmr.Dispose()
+        End Sub
+    End Class
+
+    ' Load stops at the database on this machine; with the exception ignored the form is shown all the same
+    Private Shared Sub IgnoringThreadExceptions(ByVal body As Action)
+        Dim ignore As Threading.ThreadExceptionEventHandler = Sub(s, e)
+                                                              End Sub
+        AddHandler Application.ThreadException, ignore
+        Try
+            body()
+        Finally
+            RemoveHandler Application.ThreadException, ignore
+        End Try
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub LoginForm_AcceptsTheStoredPasswordOnlyAndTellsTheUserOtherwise()
+        Using f As New Reports.LoginForm, w As New DialogWatcher()
+            f.Nendo = 2016
+            f.Password = "abc"
+            f.Show()
+            f.txtPassword.Text = "abd"
+            f.btnOK.PerformClick()
+            Xunit.Assert.False(f.Logined)
+            Xunit.Assert.Equal(1, w.Shown.Count)
+            Xunit.Assert.True(f.Visible)
+
+            f.txtPassword.Text = "abc"
+            f.btnOK.PerformClick()
+            Xunit.Assert.True(f.Logined)
+            Xunit.Assert.Equal(1, w.Shown.Count)
+        End Using
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub RegistrationForm2_AsksForTheContractorsNameBeforeSaving()
+        IgnoringThreadExceptions(Sub()
+                                     Using f As New Reports.RegistrationForm2, w As New DialogWatcher()
+                                         f.Show()
+                                         f.btnOK.PerformClick()
+                                         Xunit.Assert.Equal(New String() {"ご契約者名が入力されていません"}, w.Shown.ToArray())
+                                         Xunit.Assert.False(f.Registed)
+                                     End Using
+                                 End Sub)
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub SelectionDialog2_ProductButtonIsRefusedByTheLicence()
+        Using f As New Reports.SelectionDialog2
+            f.Show()
+            f.btnSeihin.PerformClick()
+            Xunit.Assert.Equal(DialogResult.None, f.DialogResult)
+        End Using
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub ProcessLauncherForm_ClosesWhenTheLaunchedProcessExits()
+        ' Xvfb has no window manager to activate the window, so the test raises Activated itself (once),
+        ' and closes the form after 10 s if it is still open.
+        Dim ticks As Integer = 0
+        Dim tmr As New Timer With {.Interval = 200}
+        AddHandler tmr.Tick, Sub()
+                                 ticks += 1
+                                 For Each f As Form In Application.OpenForms.OfType(Of Reports.ProcessLauncherForm)().ToArray()
+                                     If ticks = 1 Then
+                                         GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {EventArgs.Empty})
+                                     ElseIf ticks = 50 Then
+                                         f.Close()
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Reports.ProcessLauncherForm.LaunchProcess("/bin/true", "")
+        tmr.Dispose()
+        Xunit.Assert.InRange(ticks, 1, 49)
+    End Sub
+
+End Class

@@ -88,7 +88,6 @@ Public NotInheritable Class AppSettings
     Public Shared ReadOnly YUTO_APPSHEET_NAME As String = ""
     Public Shared ReadOnly YUTO_APPSHEET_SHEETNAME2 As String = ""
     Public Shared ReadOnly YUTO_APPSHEET_SHEETNAME3 As String = ""
-    Public Shared ReadOnly TemplateFileName As String = ""
     Public Shared ReadOnly Sheet5Name As String = ""
     Public Shared ReadOnly Sheet6Name As String = ""
     Public Shared ReadOnly Sheet7Name As String = ""

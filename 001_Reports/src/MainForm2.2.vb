@@ -704,6 +704,7 @@ Partial Public Class MainForm2
             For c As Integer = 0 To rows(r).Length - 1
                 If rows(r)(c) IsNot Nothing Then
                     rows(r)(c).SetBounds(4 + c * 92, 4 + r * 24, 88, 20)
+                    If TypeOf rows(r)(c) Is Label Then DirectCast(rows(r)(c), Label).BorderStyle = BorderStyle.FixedSingle
                     page.Controls.Add(rows(r)(c))
                 End If
             Next

@@ -43,6 +43,98 @@ Public Class DataEntryTests
         Return TextTransformer.TransformAndIntern(name)
     End Function
 
+#Region " DataEntryForm "
+
+    ''' <summary>One entry list: row number, ID, account code, the name copied from the list, ratio.</summary>
+    Private Shared Function EntryTable() As DataTable
+        Dim table As New DataTable
+        table.Columns.Add("逡瑫", GetType(Integer))
+        table.Columns.Add("摝袅㊰㏾㓈", GetType(Integer))
+        table.Columns.Add("秔矪㊰㏾㓈", GetType(Integer))
+        table.Columns.Add("秕短嘏̳", GetType(String))
+        table.Columns.Add("亏桮偰圉", GetType(Decimal))
+        table.Rows.Add(1, 11, 40500, "b", 50D)
+        table.Rows.Add(2, 12, 30000, "a", DBNull.Value)
+        table.Rows.Add(3, 13, 41000, "c", DBNull.Value)
+        table.AcceptChanges()
+        Return table
+    End Function
+
+    <Fact>
+    Public Sub Entry_ClampsTheRatioAndDefaultsItForTheNamedCodes()
+        Using f As New DataEntryForm
+            Dim table As DataTable = EntryTable()
+            Dim list As New DataTable
+            list.Columns.Add("秔矪㊰㏾㓈", GetType(Integer))
+            list.Columns.Add("秒矬嘌", GetType(String))
+            list.Rows.Add(41000, "x")
+            f.drpList1.SetDataBinding(list, "")
+            f.GRD1.SetDataBinding(table, "")
+            f.GRD1.Columns("秔矪㊰㏾㓈").DropDown = f.drpList1
+
+            f.GRD1.Col = 4
+            For Each typed As String In {"150", "-5"}
+                f.GRD1.EditActive = True
+                f.GRD1.Columns(4).Value = typed
+                f.GRD1.EditActive = False
+                Assert.Equal(If(typed = "150", 100D, 0D), table.Rows(0)(4))
+            Next
+
+            ' An account code set into a row: within 40100-42200 the ratio defaults to 100, outside it is cleared.
+            For row As Integer = 0 To 2
+                f.GRD1.Row = row
+                f.GRD1.Col = 2
+                f.GRD1.RaiseAfterColUpdate()
+            Next
+            Assert.Equal({0D, DBNull.Value, 100D}, table.Rows.Cast(Of DataRow).Select(Function(r) r(4)).ToArray())
+            Assert.Equal("x", table.Rows(1)(3))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Entry_LocksTheRatioOutsideTheCodeRangeAndRenumbersOnSort()
+        Using f As New DataEntryForm
+            Dim table As DataTable = EntryTable()
+            f.GRD1.SetDataBinding(table, "")
+            f.GRD1.Splits(0).DisplayColumns(4).FetchStyle = True
+            Dim locked As New List(Of Boolean)
+            AddHandler f.GRD1.FetchCellStyle, Sub(s, e) locked.Add(e.CellStyle.Locked)
+            Dim view As DataGridView = f.GRD1.Controls.OfType(Of DataGridView).Single()
+            f.GRD1.Row = 1
+            For row As Integer = 0 To 2
+                Dim shown As Object = view.Rows(row).Cells(4).FormattedValue
+            Next
+            Assert.Equal({False, True, False}, locked.ToArray())
+
+            view.Sort(view.Columns(3), System.ComponentModel.ListSortDirection.Ascending)
+            Assert.Equal({2, 1, 3}, table.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+            Assert.Equal(DataRowState.Unchanged, table.Rows(0).RowState)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Entry_SaveStopsAtAnIncompleteRow()
+        Using f As New DataEntryForm
+            SetField(f, "_grids", New UserControl.myC1TrueDBGrid(,) {{f.GRD1, f.GRD2}, {f.GRD3, f.GRD4}, {f.GRD5, f.GRD6}, {f.GRD7, f.GRD8}})
+            Dim table As New DataTable
+            table.Columns.Add("年月範囲終点", GetType(Integer))
+            table.Columns.Add("薬品コードID", GetType(Integer))
+            table.Rows.Add(1, 1)
+            table.Rows.Add(2, DBNull.Value)
+            f.GRD4.SetDataBinding(table, "")
+
+            Assert.Null(Raise(f.btnOK, "OnClick"))
+            Assert.Equal(1, f.tabTab1.SelectedIndex)
+            Assert.Equal(1, f.tabTab3.SelectedIndex)
+            Assert.Equal({1, 1}, {f.GRD4.Row, f.GRD4.Col})
+
+            table.Rows(1)(1) = 5
+            Assert.IsType(Of TypeInitializationException)(Raise(f.btnOK, "OnClick"))
+        End Using
+    End Sub
+
+#End Region
+
 #Region " MainForm4 (carry-over) "
 
     ''' <summary>

@@ -1,8 +1,10 @@
 Imports System.Reflection
 
-' Data entry, carry-over and the account report (issue 5). The forms' loads stop where they open the
-' database (or, in AccountReportForm, at hidden column types), so each test gives the grids an
-' in-memory table and then works them as a person would: typing into cells and pressing buttons.
+' Data entry, carry-over and the account and monthly reports (issue 5). The forms' loads stop where they
+' open the database (AccountReportForm's and MonthlyReportForm's at hidden column types), and Mono disposes
+' a form whose load fails; so each test gives the grids in-memory tables (and, where a check walks the
+' form's grid lists, sets those lists as the load does before it stops), then works the grids and buttons
+' as a person would: typing or setting values into cells and pressing buttons.
 Public Class DataEntryTests
 
     ''' <summary>Raises a control's protected On... event method as Windows Forms would; gives back what it threw.</summary>
@@ -70,7 +72,7 @@ Public Class DataEntryTests
             list.Rows.Add(41000, "x")
             f.drpList1.SetDataBinding(list, "")
             f.GRD1.SetDataBinding(table, "")
-            f.GRD1.Columns("秔矪㊰㏾㓈").DropDown = f.drpList1
+            f.GRD1.Columns("秔矪㊰㏾㓈").DropDown = f.drpList1    ' as ConfigureGrid does after a load
 
             f.GRD1.Col = 4
             For Each typed As String In {"150", "-5"}

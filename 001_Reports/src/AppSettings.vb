@@ -77,20 +77,20 @@ Public NotInheritable Class AppSettings
 
 #Region "statement (issue 6)"
     ' DeductionForm の 5.5% 計算の端数処理(RoundNumber の区分。値は隠されている)
-    Public Shared TaxRoundingMode As Byte = 0
+    Public Const TaxRoundingMode As Byte = 0
     ' PrintForm が開く Excel のひな形ブックの名前(隠されている)
     Public Const StatementTemplateFileName As String = ""
 #End Region
 
 #Region "tax forms (issue 7)"
     ' 消費税計算表の Excel 出力：テンプレートとシートの名前（隠された値）
-    Public Shared ReadOnly YUTOUHYO_EXCEL_DEF As String = ""
-    Public Shared ReadOnly YUTO_APPSHEET_NAME As String = ""
-    Public Shared ReadOnly YUTO_APPSHEET_SHEETNAME2 As String = ""
-    Public Shared ReadOnly YUTO_APPSHEET_SHEETNAME3 As String = ""
-    Public Shared ReadOnly Sheet5Name As String = ""
-    Public Shared ReadOnly Sheet6Name As String = ""
-    Public Shared ReadOnly Sheet7Name As String = ""
+    Public Const YUTOUHYO_EXCEL_DEF As String = ""
+    Public Const YUTO_APPSHEET_NAME As String = ""
+    Public Const YUTO_APPSHEET_SHEETNAME2 As String = ""
+    Public Const YUTO_APPSHEET_SHEETNAME3 As String = ""
+    Public Const Sheet5Name As String = ""
+    Public Const Sheet6Name As String = ""
+    Public Const Sheet7Name As String = ""
 #End Region
 
 #Region "start (issue 8)"

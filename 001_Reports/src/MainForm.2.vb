@@ -362,7 +362,7 @@ Partial Public Class MainForm
     End Sub
 
     '行ごとに左から並べる
-    Private Shared Sub PlaceRows(ByVal page As Control, ByVal rows As Control()())
+    Friend Shared Sub PlaceRows(ByVal page As Control, ByVal rows As Control()())
         For r As Integer = 0 To rows.Length - 1
             For c As Integer = 0 To rows(r).Length - 1
                 If rows(r)(c) IsNot Nothing Then

@@ -117,7 +117,7 @@ Partial Public Class MainForm2
         Me.LabelSlot17 = New UserControl.myLabel() With {.Name = "LabelSlot17"}
         Me.LabelSlot50 = New UserControl.myLabel() With {.Name = "LabelSlot50"}
         Me.LabelSlot19 = New UserControl.myLabel() With {.Name = "LabelSlot19"}
-        PlaceRows(Me.Section1Page, New Control()() {
+        MainForm.PlaceRows(Me.Section1Page, New Control()() {
             New Control() {Me.Cell01K, Me.Cell01UA, Me.Cell01UB, Me.Cell01UC, Me.Cell01UD, Me.Input01LA, Me.Input01LB, Me.ListLabel01, Me.Cell01LD, Me.FirstLowerLabel01, Me.LabelSlot12, Me.GroupOneNumberOne},
             New Control() {Me.Cell021K, Me.Cell021UA, Me.Cell021UB, Me.Cell021UC, Me.Cell021UD, Me.Input021LA, Me.Input021LB, Me.ListLabel021, Me.Cell021LD, Me.FirstLowerLabel21, Me.LabelSlot13, Me.GroupOneNumberTwo},
             New Control() {Me.Cell022K, Me.Cell022UA, Me.Cell022UB, Me.Cell022UC, Me.Cell022UD, Me.Input022LA, Me.Input022LB, Me.ListLabel022, Me.Cell022LD, Me.FirstLowerLabel22, Me.LabelSlot15, Me.KeyLabel},
@@ -425,7 +425,7 @@ Partial Public Class MainForm2
         Me.SecondUpperLabel35 = New UserControl.myLabel() With {.Name = "SecondUpperLabel35"}
         Me.LabelSlot462 = New UserControl.myLabel() With {.Name = "LabelSlot462"}
         Me.SecondUpperLabel36 = New UserControl.myLabel() With {.Name = "SecondUpperLabel36"}
-        PlaceRows(Me.SectionTab2, New Control()() {
+        MainForm.PlaceRows(Me.SectionTab2, New Control()() {
             New Control() {Me.Row08Label, Me.Row08UpperLabelA, Me.F2Label08UB, Me.F2Label08UC, Me.F2Label08UD, Me.Row08LowerTextBoxA, Me.F2TextBox08L, Me.ListLabel208, Me.F2Label08LD, Me.LabelSlot502, Me.SecondLowerLabel08, Me.ValueLabelC},
             New Control() {Me.F2Label09K, Me.Row09UpperALabel, Me.Row09UpperBLabel, Me.Row09UpperCLabel, Me.Row09UpperDLabel, Me.Row09LowerATextBox, Me.Row09LowerBTextBox, Me.ListLabel209, Me.Row09LowerDLabel, Me.LabelSlot512, Me.SecondLowerLabel09, Me.ValueLabelA2},
             New Control() {Me.F2Label10K, Me.Row10UpperLabelA, Me.Row10UpperLabelB, Me.Row10UpperLabelC, Me.Row10UpperLabelD, Me.Row10LowerTextBoxA, Me.Row10LowerTextBoxB, Me.ListLabel210, Me.Row10LowerLabelD, Me.LabelSlot52, Me.SecondLowerLabel10, Me.GroupTwoNumberTen},
@@ -473,7 +473,7 @@ Partial Public Class MainForm2
         Me.Cell3_14A = New UserControl.myLabel() With {.Name = "Cell3_14A"}
         Me.Cell3_15A = New UserControl.myLabel() With {.Name = "Cell3_15A"}
         Me.Cell3_16A = New UserControl.myLabel() With {.Name = "Cell3_16A"}
-        PlaceRows(Me.SectionTab3, New Control()() {
+        MainForm.PlaceRows(Me.SectionTab3, New Control()() {
             New Control() {Me.Label3_01},
             New Control() {Me.Label3_02},
             New Control() {Me.Cell3_03A, Me.Cell3_03B, Me.Cell3_03C},
@@ -502,7 +502,7 @@ Partial Public Class MainForm2
         Me.Cell4_14A = New UserControl.myLabel() With {.Name = "Cell4_14A"}
         Me.Cell4_15A = New UserControl.myLabel() With {.Name = "Cell4_15A"}
         Me.Cell4_16A = New UserControl.myLabel() With {.Name = "Cell4_16A"}
-        PlaceRows(Me.SectionTab4, New Control()() {
+        MainForm.PlaceRows(Me.SectionTab4, New Control()() {
             New Control() {Me.StatusLabelB},
             New Control() {Me.StatusLabelC},
             New Control() {Me.Cell4_03A, Me.Cell4_03B, Me.Cell4_03C},
@@ -549,7 +549,7 @@ Partial Public Class MainForm2
         Me.Cell5_21B = New UserControl.myLabel() With {.Name = "Cell5_21B"}
         Me.Cell5_21C = New UserControl.myLabel() With {.Name = "Cell5_21C"}
         Me.Cell5_21D = New UserControl.myLabel() With {.Name = "Cell5_21D"}
-        PlaceRows(Me.SectionTab5, New Control()() {
+        MainForm.PlaceRows(Me.SectionTab5, New Control()() {
             New Control() {Me.Section5Label01B, Me.Section5Label01C, Me.Section5Label01D},
             New Control() {Nothing, Nothing, Me.GroupFiveTextBoxD},
             New Control() {Nothing, Nothing, Me.Section5Entry03D},
@@ -604,7 +604,7 @@ Partial Public Class MainForm2
         Me.Section6Label15C = New UserControl.myLabel() With {.Name = "Section6Label15C"}
         Me.Section6Label15D = New UserControl.myLabel() With {.Name = "Section6Label15D"}
         Me.Section6Label16D = New UserControl.myLabel() With {.Name = "Section6Label16D"}
-        PlaceRows(Me.SectionTab6, New Control()() {
+        MainForm.PlaceRows(Me.SectionTab6, New Control()() {
             New Control() {Me.Section6Label01B, Me.Section6Label01C, Me.Section6Label01D},
             New Control() {Me.Section6Label02B, Me.Section6Label02C, Me.Section6Label02D},
             New Control() {Me.Section6Label03B, Me.Section6Label03C, Me.Section6Label03D},
@@ -648,7 +648,7 @@ Partial Public Class MainForm2
         Me.Section7Label22 = New UserControl.myLabel() With {.Name = "Section7Label22"}
         Me.Section7Label23 = New UserControl.myLabel() With {.Name = "Section7Label23"}
         Me.Section7Label26 = New UserControl.myLabel() With {.Name = "Section7Label26"}
-        PlaceRows(Me.SectionTab7, New Control()() {
+        MainForm.PlaceRows(Me.SectionTab7, New Control()() {
             New Control() {Me.GroupSevenLabelOne, Me.ExtraLabel2Key40, Me.ExtraLabel2Start40},
             New Control() {Me.GroupSevenLabelTwo, Me.ExtraLabel2Key63, Me.ExtraLabel2Start63},
             New Control() {Me.GroupSevenLabelFour, Me.ExtraLabel3Start40},
@@ -696,19 +696,6 @@ Partial Public Class MainForm2
         Me.ClientSize = New Size(1140, 684)
         Me.KeyPreview = True
         Me.Name = "MainForm2"
-    End Sub
-
-    '行ごとに左から並べる
-    Private Shared Sub PlaceRows(ByVal page As Control, ByVal rows As Control()())
-        For r As Integer = 0 To rows.Length - 1
-            For c As Integer = 0 To rows(r).Length - 1
-                If rows(r)(c) IsNot Nothing Then
-                    rows(r)(c).SetBounds(4 + c * 92, 4 + r * 24, 88, 20)
-                    If TypeOf rows(r)(c) Is Label Then DirectCast(rows(r)(c), Label).BorderStyle = BorderStyle.FixedSingle
-                    page.Controls.Add(rows(r)(c))
-                End If
-            Next
-        Next
     End Sub
 
 #End Region

@@ -42,6 +42,38 @@ Public Class StartTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub Main_StopsAtTheFolderCheckOnAMachineWithoutTheInstall()
+        Using w As New DialogWatcher()
+            Reports.Startup.Main()
+            Xunit.Assert.Equal(1, w.Shown.Count)
+            Xunit.Assert.StartsWith("現在、青色申告システムは別のフォルダで運用されています。", w.Shown(0))
+        End Using
+        Dim open As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+        Xunit.Assert.DoesNotContain(open, Function(f) TypeOf f Is Reports.MainForm5)
+        For Each f As Form In open
+            f.Dispose()
+        Next
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub ValidateArguments_AcceptsEveryFileWhileTheDataPatternIsHidden()
+        Xunit.Assert.True(Reports.Startup.ValidateArguments(New String() {"Reports.exe", "data.mdb", "x.+"}))
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub InitializeEnvironment_DoesNotGetPastTheDatabaseOnThisMachine()
+        Dim ok As Boolean = False
+        Using w As New DialogWatcher()
+            Try
+                ok = Reports.Startup.InitializeEnvironment()
+            Catch ex As TypeInitializationException
+                ' Database2 can't start: the install folder comes from a hidden registry path
+            End Try
+        End Using
+        Xunit.Assert.False(ok)
+    End Sub
+
+    <Xunit.Fact>
     Public Sub LoginForm_AcceptsTheStoredPasswordOnlyAndTellsTheUserOtherwise()
         Using f As New Reports.LoginForm, w As New DialogWatcher()
             f.Nendo = 2016
@@ -79,6 +111,30 @@ Public Class StartTests
             f.btnSeihin.PerformClick()
             Xunit.Assert.Equal(DialogResult.None, f.DialogResult)
         End Using
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub MaintenanceForm_CarryoverStopsAtTheLicenceCheck()
+        Using owner As New Form, f As New Reports.MaintenanceForm, w As New DialogWatcher()
+            owner.Show()
+            f.DataCarryover = True
+            f.ShowDialog(owner)
+            Xunit.Assert.False(f.DataCarryovered)
+            Xunit.Assert.Empty(w.Shown)
+        End Using
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub MainForm3_ETaxShowsTheNoticeInsteadOfStartingWithoutALicence()
+        IgnoringThreadExceptions(Sub()
+                                     Using f As New Reports.MainForm3
+                                         f.Show()
+                                         Using w As New DialogWatcher()
+                                             f.btnETax.PerformClick()
+                                             Xunit.Assert.Equal(New String() {"NoticeForm"}, w.Shown.ToArray())
+                                         End Using
+                                     End Using
+                                 End Sub)
     End Sub
 
     <Xunit.Fact>

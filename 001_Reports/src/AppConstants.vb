@@ -1,7 +1,7 @@
 ' The application's constants that the code reads (NOTES decision 3): values hidden in the first commit are "".
 Public NotInheritable Class AppConstants
 
-#Region "foundation (issue 2)"
+#Region "foundation"
     ' グリッドの倍率（AppSettings と同じ値）
     Public Const G_SKL_ScaleW As Single = AppSettings.ColumnScale
     Public Const G_SKL_ScaleH As Single = AppSettings.RowScale
@@ -9,12 +9,12 @@ Public NotInheritable Class AppConstants
     Public Const gqk As Single = AppSettings.ColumnScale
 #End Region
 
-#Region "reports (issue 3)"
+#Region "reports"
     ' SalesReport が空行を補う 1 ページの行数（コードに値がないため、補う行が生じない 1）
     Public Const RowsPerPage As Integer = 1
 #End Region
 
-#Region "ledgers (issue 4)"
+#Region "ledgers"
     ' 伝票番号を採番する取引種類（隠されている）
     Public Const DefaultFieldKind As Integer = 0
     Public Const DefaultTaxCategory As Integer = 0
@@ -27,16 +27,7 @@ Public NotInheritable Class AppConstants
     Public Const G_JET_SOUMU As String = ""
 #End Region
 
-#Region "data entry (issue 5)"
-#End Region
-
-#Region "statement (issue 6)"
-#End Region
-
-#Region "tax forms (issue 7)"
-#End Region
-
-#Region "start (issue 8)"
+#Region "start"
     ' バージョン情報画面のホームページ（隠されている）
     Public Const WebPageDefault As String = ""
     Public Const WebPageForRegistered As String = ""

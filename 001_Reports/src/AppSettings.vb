@@ -1,7 +1,7 @@
 ' The application's settings that the code reads (NOTES decision 3): values hidden in the first commit are "".
 Public NotInheritable Class AppSettings
 
-#Region "foundation (issue 2)"
+#Region "foundation"
     ' 画面の解像度倍率（ScaleFormForDpi が初回に求める）
     Public Shared DpiScaleX As Single = 0.0!
     Public Shared DpiScaleY As Single = 0.0!
@@ -48,10 +48,7 @@ Public NotInheritable Class AppSettings
     Public Const gsb As Integer = 0
 #End Region
 
-#Region "reports (issue 3)"
-#End Region
-
-#Region "ledgers (issue 4)"
+#Region "ledgers"
     ' SQL文の改行
     Public Const SqlLineBreak As String = vbCrLf
     ' 振替伝票画面の表示月を記録するID（隠されている）
@@ -62,7 +59,7 @@ Public NotInheritable Class AppSettings
     Public Const LedgerTemplateFileName As String = ""
 #End Region
 
-#Region "data entry (issue 5)"
+#Region "data entry"
     ' Excel 出力のひな形ファイル名とシート名（隠されている）
     Public Const TemplateFileName As String = ""
     Public Const TemplateSheetName As String = ""
@@ -75,14 +72,14 @@ Public NotInheritable Class AppSettings
     Public Const FiscalYear As String = ""
 #End Region
 
-#Region "statement (issue 6)"
+#Region "statement"
     ' DeductionForm の 5.5% 計算の端数処理(RoundNumber の区分。値は隠されている)
     Public Const TaxRoundingMode As Byte = 0
     ' PrintForm が開く Excel のひな形ブックの名前(隠されている)
     Public Const StatementTemplateFileName As String = ""
 #End Region
 
-#Region "tax forms (issue 7)"
+#Region "tax forms"
     ' 消費税計算表の Excel 出力：テンプレートとシートの名前（隠された値）
     Public Const YUTOUHYO_EXCEL_DEF As String = ""
     Public Const YUTO_APPSHEET_NAME As String = ""
@@ -93,7 +90,7 @@ Public NotInheritable Class AppSettings
     Public Const Sheet7Name As String = ""
 #End Region
 
-#Region "start (issue 8)"
+#Region "start"
     ' 起動引数・データファイル（隠されている）：繰越元の旧年度版は InitSwitch を受けて初期処理だけ行い、終了コード 1 を返す
     Public Const InitSwitch As String = ""
     Public Const DataFileExtension As String = ""

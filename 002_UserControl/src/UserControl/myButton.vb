@@ -159,14 +159,7 @@ Public Class myButton
         Dim myBColor, myFColor As System.Drawing.Color
 
         Select Case mbtnType
-            Case GEnm_btnColorType.Normal, GEnm_btnColorType.ctDefault, GEnm_btnColorType.btnNomal, _
-                 GEnm_btnColorType.CB_UPDATE, GEnm_btnColorType.CO, GEnm_btnColorType.CA, _
-                 GEnm_btnColorType.Execute, GEnm_btnColorType.Insert, GEnm_btnColorType.Fond2, _
-                 GEnm_btnColorType.Setting, GEnm_btnColorType.EIGYO_BTNSTYLE_8COLOR, GEnm_btnColorType.NEW_UI, _
-                 GEnm_btnColorType.BackColor, GEnm_btnColorType.Cancel, GEnm_btnColorType.Color2, _
-                 GEnm_btnColorType.Color4, GEnm_btnColorType.ColorType1, GEnm_btnColorType.Delete, _
-                 GEnm_btnColorType.DoEvents基準, GEnm_btnColorType.EnterButton, GEnm_btnColorType.FromBmp, _
-                 GEnm_btnColorType.OC, GEnm_btnColorType.OK, GEnm_btnColorType.Trial, GEnm_btnColorType.tColor
+            Case GEnm_btnColorType.Normal
                 myFColor = Color.Empty
                 myBColor = Color.Empty
             Case GEnm_btnColorType.RedBorder, GEnm_btnColorType.red

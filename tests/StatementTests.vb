@@ -239,7 +239,7 @@ Public Class StatementTests
         Using f As New PrintOptionsForm()
             Assert.Throws(Of TypeInitializationException)(Sub() Click(f, "btnPrintC"))
         End Using
-        ' The export opens its template from the install folder before writing the five sheets.
+        ' The export opens its template from the install folder before saving it.
         Using f As New PrintForm()
             Assert.NotEqual("", CStr(Run(f, "ExportWorkbook", IO.Path.GetTempFileName())))
         End Using

@@ -1,11 +1,11 @@
-' 青色申告決算書の Excel 出力画面(MainForm3 の F6)。
-' 5 つの表(frmSub1～5)の値を、ひな形ブック(名前は隠されている)の 1～5 枚目のシートに書いて保存する。
+' 青色申告決算書の Excel 出力画面(MainForm3 の F6)。初回コミットに無いクラス。
+' ひな形ブック(名前は隠されている)を開いて、選んだファイル名で保存する。5 つの表(frmSub1～5)の値を
+' ひな形のどのセルに書くかは初回コミットに無いため、値は書かない。
 Public Class PrintForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents btnExport As UserControl.myButton
     Friend WithEvents btnCancel As UserControl.myButton
-    Friend WithEvents HDR_MSG As UserControl.myLabel
 
     Private _sheets(4) As Form
 
@@ -36,43 +36,20 @@ Public Class PrintForm
     End Property
 
     Public Sub New()
-        InitializeComponent()
-        AppHelpers.ScaleFormForDpi(Me)
-    End Sub
-
-    Private Sub InitializeComponent()
-        Me.HDR_MSG = New UserControl.myLabel()
         Me.btnExport = New UserControl.myButton()
         Me.btnCancel = New UserControl.myButton()
-        Me.HDR_MSG.SetBounds(8, 8, 300, 28)
-        Me.btnExport.SetBounds(8, 48, 136, 32)
-        Me.btnCancel.SetBounds(160, 48, 136, 32)
-        Me.Controls.AddRange(New Control() {Me.HDR_MSG, Me.btnExport, Me.btnCancel})
-        Me.ClientSize = New System.Drawing.Size(320, 96)
-        Me.KeyPreview = True
-    End Sub
-
-    Private Sub PrintForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = ReportHelpers.GetAppIcon(False)
+        Me.btnExport.SetBounds(8, 8, 136, 32)
+        Me.btnCancel.SetBounds(160, 8, 136, 32)
+        Me.Controls.AddRange(New Control() {Me.btnExport, Me.btnCancel})
+        Me.ClientSize = New System.Drawing.Size(304, 48)
         Me.CancelButton = btnCancel
-    End Sub
-
-    Private Sub PrintForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        Select Case e.KeyCode
-            Case Keys.F6
-                btnExport.ClickMe()
-            Case Keys.F12
-                btnCancel.ClickMe()
-        End Select
     End Sub
 
     Private Sub btnExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExport.Click
         Dim filePath As String = AppHelpers.ShowSaveFileDialog("", TextTransformer.TransformAndIntern("{Ůɲ"))
         If filePath = String.Empty Then Exit Sub
 
-        ReportHelpers.SetLabelStatus(HDR_MSG, "", True)
         Dim msg As String = ExportWorkbook(filePath)
-        ReportHelpers.SetLabelStatus(HDR_MSG, "", False)
         If msg.Length = 0 Then
             AppHelpers.ShowMessage("", MessageBoxIcon.Information)
             Me.Close()
@@ -86,7 +63,7 @@ Public Class PrintForm
     End Sub
 
     ''' <summary>
-    ''' 5 つの表をひな形の 1～5 枚目に書いて filePath に保存する
+    ''' ひな形を開いて filePath に保存する
     ''' </summary>
     ''' <returns>成功:空文字、失敗:エラーメッセージ</returns>
     Friend Function ExportWorkbook(ByVal filePath As String) As String
@@ -97,14 +74,8 @@ Public Class PrintForm
         Try
             xlApp = New Excel.Application
             xlApp.DisplayAlerts = False
-            xlApp.ScreenUpdating = False
-            xlApp.Visible = False
             xlBooks = xlApp.Workbooks
-            xlBook = xlBooks.Open(AppHelpers.GetOfficeInstallFolder(2016) & "\" & AppSettings.StatementTemplateFileName)
-            For i As Integer = 1 To 5
-                Dim row As Integer = 1
-                WriteControls(xlBook.Worksheets(i), _sheets(i - 1), row)
-            Next
+            xlBook = xlBooks.Open(AppHelpers.GetOfficeInstallFolder(2016) & TextTransformer.TransformAndIntern("]") & AppSettings.StatementTemplateFileName)
             xlBook.SaveAs(filePath, FileFormat:=Excel.XlFileFormat.xlExcel8, AccessMode:=Excel.XlSaveAsAccessMode.xlNoChange)
         Catch ex As Exception
             rtn = ex.Message
@@ -117,27 +88,5 @@ Public Class PrintForm
         End Try
         Return rtn
     End Function
-
-    ' 表の値を row 行目から書く: グリッドは行ごとに列の値を、数値の入力欄・ラベルは名前と値を 1 行ずつ
-    Private Sub WriteControls(ByVal sheet As Excel.Worksheet, ByVal parent As Control, ByRef row As Integer)
-        For Each ctl As Control In parent.Controls
-            Dim grid As UserControl.myC1TrueDBGrid = TryCast(ctl, UserControl.myC1TrueDBGrid)
-            If grid IsNot Nothing Then
-                For r As Integer = 0 To grid.RowCount - 1
-                    For c As Integer = 0 To grid.Columns.Count - 1
-                        sheet.Cells(row, c + 1).Value = grid(r, c)
-                    Next
-                    row += 1
-                Next
-                row += 1
-            ElseIf (TypeOf ctl Is UserControl.myLabel OrElse TypeOf ctl Is UserControl.myTextBox) AndAlso IsNumeric(ctl.Text) Then
-                sheet.Cells(row, 1).Value = ctl.Name
-                sheet.Cells(row, 2).Value = CDec(ctl.Text)
-                row += 1
-            Else
-                WriteControls(sheet, ctl, row)
-            End If
-        Next
-    End Sub
 
 End Class

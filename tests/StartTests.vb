@@ -61,16 +61,9 @@ Public Class StartTests
     End Sub
 
     <Xunit.Fact>
-    Public Sub InitializeEnvironment_DoesNotGetPastTheDatabaseOnThisMachine()
-        Dim ok As Boolean = False
-        Using w As New DialogWatcher()
-            Try
-                ok = Reports.Startup.InitializeEnvironment()
-            Catch ex As TypeInitializationException
-                ' Database2 can't start: the install folder comes from a hidden registry path
-            End Try
-        End Using
-        Xunit.Assert.False(ok)
+    Public Sub InitializeEnvironment_StopsAtTheDatabaseOnThisMachine()
+        ' Database2 can't start: the install folder comes from a hidden registry path
+        Xunit.Assert.Throws(Of TypeInitializationException)(Function() Reports.Startup.InitializeEnvironment())
     End Sub
 
     <Xunit.Fact>

@@ -677,24 +677,15 @@ Partial Public Class MainForm2
         Next
         Me.tabTab1 = New UserControl.myTabControl() With {.Name = "tabTab1"}
         Me.tabTab1.TabPages.AddRange(New TabPage() {Me.Section1Page, Me.SectionTab2, Me.SectionTab3, Me.SectionTab4, Me.SectionTab5, Me.SectionTab6, Me.SectionTab7})
-        Me.tabTab1.SetBounds(8, 40, 1124, 600)
         Me.lblTitle = New UserControl.myLabel() With {.Name = "lblTitle"}
-        Me.lblTitle.SetBounds(8, 8, 700, 24)
         Me.HDR_MSG = New UserControl.myLabel() With {.Name = "HDR_MSG"}
-        Me.HDR_MSG.SetBounds(716, 8, 416, 24)
         Me.lblLink1 = New LinkLabel() With {.Name = "lblLink1"}
-        Me.lblLink1.SetBounds(8, 652, 300, 24)
         Me.btnExport = New UserControl.myButton() With {.Name = "btnExport", .Text = "出力(F6)"}
         Me.btnPreview = New UserControl.myButton() With {.Name = "btnPreview", .Text = "プレビュー(F7)"}
         Me.btnPrint = New UserControl.myButton() With {.Name = "btnPrint", .Text = "印刷(F8)"}
         Me.btnOK = New UserControl.myButton() With {.Name = "btnOK", .Text = "実行(F10)"}
         Me.btnCancel = New UserControl.myButton() With {.Name = "btnCancel", .Text = "閉じる(F12)"}
-        Dim buttons As Control() = {Me.btnExport, Me.btnPreview, Me.btnPrint, Me.btnOK, Me.btnCancel}
-        For i As Integer = 0 To buttons.Length - 1 : buttons(i).SetBounds(400 + i * 148, 648, 140, 30) : Next
-        Me.Controls.AddRange(buttons)
-        Me.Controls.AddRange(New Control() {Me.lblTitle, Me.HDR_MSG, Me.tabTab1, Me.lblLink1})
-        Me.ClientSize = New Size(1140, 684)
-        Me.KeyPreview = True
+        MainForm.PlaceFrame(Me, Me.lblTitle, Me.HDR_MSG, Me.tabTab1, Me.lblLink1, New Control() {Me.btnExport, Me.btnPreview, Me.btnPrint, Me.btnOK, Me.btnCancel})
         Me.Name = "MainForm2"
     End Sub
 

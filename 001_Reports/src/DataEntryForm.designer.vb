@@ -54,7 +54,7 @@ Partial Public Class DataEntryForm
         '
         Dim buttons() As UserControl.myButton = {Me.btnExcel, Me.btnPrint, Me.btnLineDelete, Me.btnOK, Me.btnCancel}
         Dim buttonNames() As String = {"btnExcel", "btnPrint", "btnLineDelete", "btnOK", "btnCancel"}
-        Dim buttonTexts() As String = {"Excel", "印刷", "行削除", "OK", "キャンセル"}
+        Dim buttonTexts() As String = {"", "印刷", "", "OK", "キャンセル"}
         For i As Integer = 0 To buttons.Length - 1
             buttons(i).Name = buttonNames(i)
             buttons(i).Text = buttonTexts(i)

@@ -466,9 +466,6 @@ Partial Public Class MainForm4
     ''' </summary>
     Private Sub UpdateFooterTotal(ByVal grid As myC1TrueDBGrid)
 
-        ''データが読めなかったグリッドには合計がない
-        If grid.SourceTable Is Nothing Then Exit Sub
-
         Dim total As Decimal = AppHelpers.ToDecimalOrDefault(grid.SourceTable.Compute("SUM([" & TextTransformer.TransformAndIntern("望颕榉駙") & "])", ""), 0D)
         grid.Columns(TextTransformer.TransformAndIntern("望颕榉駙")).FooterText = Format(total, TextTransformer.TransformAndIntern("&ĨȠ̡б"))
 
@@ -480,8 +477,6 @@ Partial Public Class MainForm4
     Private Sub AdjustGridValues()
 
         For Each grid As myC1TrueDBGrid In _grids
-            If grid.SourceTable Is Nothing Then Continue For
-
             For Each row As DataRow In grid.SourceTable.Select("", "", DataViewRowState.CurrentRows)
                 Dim amount As Object = row(TextTransformer.TransformAndIntern("望颕榉駙"))
                 If IsDBNull(amount) Then Continue For

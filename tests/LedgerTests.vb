@@ -91,12 +91,11 @@ Public Class LedgerTests
         End Using
     End Sub
 
-    ' 連番, S年月日, 並び順, 入力用年月日, 科目コード, 入金, 出金, 残高, 伝票番号, 年月日, 摘要コード, 科目区分, 金額区分
     Private Shared ReadOnly Fields As String() = {"逡瑫", "W彷攊曤", "严ㅱ騇", "兣厞眬嵷挊惤", "秔矪㊰㏾㓈", "內郐", "凸郐", "殉鯙", "伙硫睨僶", "幷昊柤", "摝袅㊰㏾㓈", "秕短儸儇", "釕饎儸儇"}
     Private Shared ReadOnly FieldTypes As Type() = {GetType(Integer), GetType(Date), GetType(Integer), GetType(Date), GetType(Integer), GetType(Decimal), GetType(Decimal), GetType(Decimal), GetType(Integer), GetType(Date), GetType(Integer), GetType(Integer), GetType(Integer)}
 
     ''' <summary>
-    ''' A ledger over rows (連番, 並び順, 科目コード, 入金, 出金) of one day, carried-forward balance 1,000.
+    ''' A ledger over rows (the form's sequence, day order, account and the two amount columns) of one day, carried-forward balance 1,000.
     ''' Its grid's RowColChange handler reads a garbled column name (a hidden string) and is taken off.
     ''' </summary>
     Private Shared Function NewLedger(ByVal alignment As Integer, ParamArray rows As Object()()) As LedgerForm
@@ -163,7 +162,7 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
-    Public Sub Ledger_EnteringAnInAmountClearsTheOutAmountOfTheRow()
+    Public Sub Ledger_EnteringAnAmountOnOneSideClearsTheOtherSideOfTheRow()
         Using f As LedgerForm = NewLedger(1, {1, 1, 1, DBNull.Value, 300D})
             f.DataGrid.Col = f.DataGrid.Columns.IndexOf(f.DataGrid.Columns(T("內郐")))
             f.DataGrid.EditActive = True

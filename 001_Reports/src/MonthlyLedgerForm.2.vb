@@ -323,7 +323,6 @@ Partial Public Class MonthlyLedgerForm
     Private Function RebuildMonthData() As Boolean
         Dim startMonth As Integer
         Dim endMonth As Integer
-        Dim dbTrans As OleDbTransaction = Nothing
 
         Select Case CInt(MonthComboBox.SelectedValue)
             Case Is < 1, Is > 12
@@ -334,39 +333,22 @@ Partial Public Class MonthlyLedgerForm
                 endMonth = startMonth
         End Select
 
-        Try
-            Database2.OpenConnection()
-            dbTrans = Database2.SharedConnection.BeginTransaction
-            Database2.SharedCommand.Transaction = dbTrans
-
-            With Database2.SharedCommand.Parameters
-                .Add("", AppHelpers.ValueOrDbNull(DateSerial(2016, startMonth, 1)))
-                .Add("", AppHelpers.ValueOrDbNull(DateSerial(2016, endMonth + 1, 0)))
-            End With
-            Database2.SharedCommand.CommandText = ""
-            Database2.SharedCommand.ExecuteNonQuery()
-
-            dbTrans.Commit()
-            Return True
-        Catch ex As Exception
-            If IsNothing(dbTrans) = False Then dbTrans.Rollback()
-            AppHelpers.LogException(ex)
-        Finally
-            Database2.CloseConnection()
-        End Try
-        Return False
+        Return ExecuteClearCommand(DateSerial(2016, startMonth, 1), DateSerial(2016, endMonth + 1, 0))
     End Function
 
     ''' <summary>
-    ''' 作業テーブルを初期化する（SQLは隠されている）
+    ''' 隠されたSQL（作業テーブルの初期化・作り直し）を実行する。値はパラメーターとして渡す
     ''' </summary>
-    Private Function ExecuteClearCommand() As Boolean
+    Private Function ExecuteClearCommand(ByVal ParamArray values() As Object) As Boolean
         Dim dbTrans As OleDbTransaction = Nothing
         Try
             Database2.OpenConnection()
             dbTrans = Database2.SharedConnection.BeginTransaction
             Database2.SharedCommand.Transaction = dbTrans
 
+            For Each v As Object In values
+                Database2.SharedCommand.Parameters.Add("", AppHelpers.ValueOrDbNull(v))
+            Next
             Database2.SharedCommand.CommandText = ""
             Database2.SharedCommand.ExecuteNonQuery()
 

@@ -4,12 +4,12 @@ Partial Public Class MonthlyLedgerForm
 #Region " ローカル変数 "
     ' 入力チェックのメッセージ（隠されている）
     Private Const ERR_001 As String = ""
-    ' 明細テーブルの採番に使う集計式と抽出条件
+    ' 明細テーブルの採番に使う集計式と抽出条件（LedgerForm の同じ式）
     Private Const TOOL_000 As String = "Max(連番)"
     Private Const TOOL_010 As String = " and 連番<"
-    Private Shared ReadOnly TOOL_011 As String = TextTransformer.TransformAndIntern("W彷攊曤") & "=#"
     Private Const TOOL_012 As String = "Max(連番)"
-    ' 抽出条件の日付書式（隠されている）
+    ' 日付の抽出条件と日付書式（隠されている）
+    Private Const TOOL_011 As String = ""
     Private Const DATE_FORMAT_SQLSERVER As String = ""
 #End Region
 

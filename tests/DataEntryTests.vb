@@ -1,4 +1,3 @@
-Imports System.Reflection
 
 ' Data entry, carry-over and the account and monthly reports (issue 5). The forms' loads stop where they
 ' open the database (AccountReportForm's and MonthlyReportForm's at hidden column types), and Mono disposes

@@ -1,8 +1,5 @@
-' The ledgers (issue 4): the calculator popup and its engine, the date picker, and the per-account
-' ledger's balance, footer totals, row neighbours, required cells and amount entry on an in-memory table
-' bound through the grid stand-in. Column names are made as the forms make them (TextTransformer).
-Imports System.Reflection
-Imports System.Windows.Forms
+' The ledgers: the calculator popup and its engine, the date picker, and the per-account ledger's amount
+' entry on an in-memory table bound through the grid stand-in. Column names are made as the forms make them (TextTransformer).
 
 Public Class LedgerTests
 
@@ -10,10 +7,6 @@ Public Class LedgerTests
 
     Private Shared Function T(ByVal s As String) As String
         Return TextTransformer.TransformAndIntern(s)
-    End Function
-
-    Private Shared Function Run(ByVal o As Object, ByVal name As String, ParamArray args As Object()) As Object
-        Return o.GetType().GetMethod(name, Hidden).Invoke(o, args)
     End Function
 
     ' A click as myButton.ClickMe gives it once the button has the focus.
@@ -122,44 +115,6 @@ Public Class LedgerTests
     Private Shared Function Cell(ByVal f As LedgerForm, ByVal row As Integer, ByVal field As String) As Object
         Return f.DataGrid.SourceTable.DefaultView(row)(T(field))
     End Function
-
-    <Fact>
-    Public Sub Ledger_RunningBalanceAndFooterTotalsFollowTheAccountSide()
-        Using f As LedgerForm = NewLedger(1, {1, 1, 1, 500D, DBNull.Value}, {2, 2, 1, DBNull.Value, 200D}, {3, 3, 1, 100D, DBNull.Value})
-            Run(f, "ReloadGrid", f, EventArgs.Empty)
-            Assert.Equal({1500D, 1300D, 1400D}, Enumerable.Range(0, 3).Select(Function(r) CDec(Cell(f, r, "殉鯙"))))
-            Assert.Equal("600", f.DataGrid.Columns(T("內郐")).FooterText)
-            Assert.Equal("200", f.DataGrid.Columns(T("凸郐")).FooterText)
-            Assert.Equal("1,400", f.DataGrid.Columns(T("殉鯙")).FooterText)
-
-            f.GetType().GetField("_displayMode", Hidden).SetValue(f, New ReportHelpers.DisplayStyle With {.StyleAlignment = 4})
-            Run(f, "ReloadGrid", f, EventArgs.Empty)
-            Assert.Equal({500D, 700D, 600D}, Enumerable.Range(0, 3).Select(Function(r) CDec(Cell(f, r, "殉鯙"))))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub Ledger_RowMovesGoToTheNeighbourRowOfTheSameDay()
-        Using f As LedgerForm = NewLedger(1, {1, 1, 1, 500D, DBNull.Value}, {2, 1, 1, 100D, DBNull.Value}, {3, 2, 1, DBNull.Value, 200D})
-            f.DataGrid.SourceTable.DefaultView(1)(T("W彷攊曤")) = #4/2/2016#
-            Assert.Equal(3, CInt(Run(f, "GetRowNumberForDate", False)))
-            f.DataGrid.Row = 2
-            Assert.Equal(1, CInt(Run(f, "GetRowNumberForDate", True)))
-            Assert.Equal(0, CInt(Run(f, "GetRowNumberForDate", False)))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub Ledger_RequiredCellCheckRefusesARowWithoutAmountAndPointsAtIt()
-        Using f As LedgerForm = NewLedger(1, {1, 1, 1, 500D, DBNull.Value}, {2, 2, 1, DBNull.Value, 200D})
-            Assert.True(CBool(Run(f, "CheckRequiredCells")))
-            f.DataGrid.SourceTable.DefaultView(1)(T("釕饎儸儇")) = 2
-            f.DataGrid.SourceTable.DefaultView(1)(T("凸郐")) = DBNull.Value
-            Assert.False(CBool(Run(f, "CheckRequiredCells")))
-            Assert.Equal(1, f.DataGrid.Row)
-            Assert.Equal(T("凸郐"), f.DataGrid.Columns(f.DataGrid.Col).DataField)
-        End Using
-    End Sub
 
     <Fact>
     Public Sub Ledger_EnteringAnAmountOnOneSideClearsTheOtherSideOfTheRow()

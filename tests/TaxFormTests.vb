@@ -1,6 +1,5 @@
 ' The consumption-tax worksheets (MainForm: simplified method, MainForm2: general method), the dialog that opens
 ' them, their consistency checks and their reports.
-Imports System.Reflection
 
 Public Class TaxFormTests
 

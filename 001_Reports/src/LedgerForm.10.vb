@@ -15,23 +15,23 @@ Partial Public Class LedgerForm
 		
 		With DataGrid
 			For i = 0 To .RowCount - 1
-				If IsDBNull(.Item(i, TextTransformer.TransformAndIntern("兣厞眬嵷挊惤"))) = True Then
+				If IsDBNull(.Item(i, "交通機関")) = True Then
 					.Row = i
-					.Col = .Columns.IndexOf(.Columns(TextTransformer.TransformAndIntern("兣厞眬嵷挊惤")))
+					.Col = .Columns.IndexOf(.Columns("交通機関"))
 					Return False
 				End If
-				If IsDBNull(.Item(i, TextTransformer.TransformAndIntern("秔矪㊰㏾㓈"))) = True Then
+				If IsDBNull(.Item(i, "わりあて科目")) = True Then
 					.Row = i
-					.Col = .Columns.IndexOf(.Columns(TextTransformer.TransformAndIntern("秔矪㊰㏾㓈")))
+					.Col = .Columns.IndexOf(.Columns("わりあて科目"))
 					Return False
 				End If
-				If IsDBNull(.Item(i, TextTransformer.TransformAndIntern("內郐"))) = True And IsDBNull(.Item(i, TextTransformer.TransformAndIntern("凸郐"))) = True Then
+				If IsDBNull(.Item(i, "内容")) = True And IsDBNull(.Item(i, "金額")) = True Then
 					.Row = i
-					Select Case AppHelpers.ToIntegerOrDefault(.Item(i, TextTransformer.TransformAndIntern("釕饎儸儇")), 0)
+					Select Case AppHelpers.ToIntegerOrDefault(.Item(i, "処理区分"), 0)
 						Case 0, 1
-							.Col = .Columns.IndexOf(.Columns(TextTransformer.TransformAndIntern("內郐")))
+							.Col = .Columns.IndexOf(.Columns("内容"))
 						Case Else '2
-							.Col = .Columns.IndexOf(.Columns(TextTransformer.TransformAndIntern("凸郐")))
+							.Col = .Columns.IndexOf(.Columns("金額"))
 					End Select
 					Return False
 				End If
@@ -61,7 +61,7 @@ Partial Public Class LedgerForm
 			c = .Columns(iCol).DataField
 			
 			Select Case c
-				Case TextTransformer.TransformAndIntern("兣厞眬嵷挊惤"), TextTransformer.TransformAndIntern("內郐"), TextTransformer.TransformAndIntern("凸郐")
+				Case "交通機関", "内容", "金額"
 				Case Else
 					Exit Sub
 			End Select
@@ -86,8 +86,8 @@ Partial Public Class LedgerForm
 			DATA = .Columns(iCol).DataField
 			
 			Select Case DATA
-				Case TextTransformer.TransformAndIntern("兣厞眬嵷挊惤")
-					Dim dx As New DatePickerForm(AppHelpers.ToDateOrDefault(.Columns(TextTransformer.TransformAndIntern("兣厞眬嵷挊惤")).Value, Nothing))
+				Case "交通機関"
+					Dim dx As New DatePickerForm(AppHelpers.ToDateOrDefault(.Columns("交通機関").Value, Nothing))
 					AppHelpers.PositionFormNearRect(dx, R)
 					dx.ShowDialog()
 					Select Case dx.DialogResult
@@ -99,7 +99,7 @@ Partial Public Class LedgerForm
 					End Select
 					dx.Dispose()
 					
-				Case TextTransformer.TransformAndIntern("內郐"), TextTransformer.TransformAndIntern("凸郐")
+				Case "内容", "金額"
 					Dim dx As New CalculatorForm
 					AppHelpers.PositionFormNearRect(dx, R)
 					dx.ValueInit = AppHelpers.ToDecimalOrDefault(.Columns(iCol).Value, 0)
@@ -136,7 +136,7 @@ Partial Public Class LedgerForm
 			Exit Function
 		End If
 		
-		Dim wOrder As String = TextTransformer.TransformAndIntern("W彷攊曤") & "='" & c & "'"
+		Dim wOrder As String = "日付='" & c & "'"
 		
 		With _dataSet.Tables(0)
 			
@@ -157,10 +157,10 @@ Partial Public Class LedgerForm
 			
 			r = .DefaultView(iRow).Row()
 			
-			Dim TmpDate As String = CDate(r(TextTransformer.TransformAndIntern("W彷攊曤"))).ToString("")
+			Dim TmpDate As String = CDate(r("日付")).ToString("")
 			Dim TmpRen As Integer = AppHelpers.ToIntegerOrDefault(r("連番"), 0)
 			
-			Dim se As String = TextTransformer.TransformAndIntern("W彷攊曤") & "='" & TmpDate & "'"
+			Dim se As String = "日付='" & TmpDate & "'"
 			
 			If bFlg = False Then
 				se = se & " and 連番>" & TmpRen
@@ -182,7 +182,7 @@ Partial Public Class LedgerForm
 				.Rows.Remove(r)
 			Next 
 			
-			Dim DATA As New DataView(_dataSet.Tables(0), "", TextTransformer.TransformAndIntern("W彷攊曤") & ",連番", DataViewRowState.CurrentRows)
+			Dim DATA As New DataView(_dataSet.Tables(0), "", "日付,連番", DataViewRowState.CurrentRows)
 			For i As Integer = 0 To DATA.Count - 1
 				DATA(i)("連番") = i + 1
 			Next 

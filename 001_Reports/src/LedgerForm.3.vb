@@ -10,7 +10,7 @@ Partial Public Class LedgerForm
         Dim dt As DataTable = _dataSet.Tables(0)
         dr = dt.DefaultView(DataGrid.Row).Row
 
-        Dim currentSeq As Integer = AppHelpers.ToIntegerOrDefault(dr(TextTransformer.TransformAndIntern("逡瑫")), 0)
+        Dim currentSeq As Integer = AppHelpers.ToIntegerOrDefault(dr("行番号"), 0)
         Dim prevSeq As Integer = GetRowNumberForDate(False)
         If prevSeq = 0 Then
             DataGrid.Select()
@@ -18,27 +18,27 @@ Partial Public Class LedgerForm
         End If
 
         If currentSeq + 1 = prevSeq Then
-            Dim cdr As DataRow = dt.Select(TextTransformer.TransformAndIntern("逡瑫") & "=" & prevSeq)(0)
-            Dim v As Object = dr(TextTransformer.TransformAndIntern("逡瑫"))
-            dr(TextTransformer.TransformAndIntern("逡瑫")) = cdr(TextTransformer.TransformAndIntern("逡瑫"))
-            cdr(TextTransformer.TransformAndIntern("逡瑫")) = v
-            v = dr(TextTransformer.TransformAndIntern("严ㅱ騇"))
-            dr(TextTransformer.TransformAndIntern("严ㅱ騇")) = cdr(TextTransformer.TransformAndIntern("严ㅱ騇"))
-            cdr(TextTransformer.TransformAndIntern("严ㅱ騇")) = v
+            Dim cdr As DataRow = dt.Select("行番号=" & prevSeq)(0)
+            Dim v As Object = dr("行番号")
+            dr("行番号") = cdr("行番号")
+            cdr("行番号") = v
+            v = dr("管理項目ID")
+            dr("管理項目ID") = cdr("管理項目ID")
+            cdr("管理項目ID") = v
         Else
-            Dim filter As String = TextTransformer.TransformAndIntern("逡瑫") & ">=" & currentSeq & " AND " & TextTransformer.TransformAndIntern("逡瑫") & "<" & prevSeq
+            Dim filter As String = "行番号>=" & currentSeq & " AND 行番号<" & prevSeq
             Dim drs() As DataRow = dt.Select(filter)
             For i As Integer = 0 To drs.Length - 1
-                drs(i)(TextTransformer.TransformAndIntern("逡瑫")) = AppHelpers.ToIntegerOrDefault(drs(i)(TextTransformer.TransformAndIntern("逡瑫")), 0) - 1
+                drs(i)("行番号") = AppHelpers.ToIntegerOrDefault(drs(i)("行番号"), 0) - 1
             Next
 
-            dr(TextTransformer.TransformAndIntern("逡瑫")) = prevSeq - 1
+            dr("行番号") = prevSeq - 1
         End If
 
         _isDirty = True
 
         DataGrid.Select()
-        DataGrid.Row = AppHelpers.ToIntegerOrDefault(dr(TextTransformer.TransformAndIntern("逡瑫")), 0) - 1
+        DataGrid.Row = AppHelpers.ToIntegerOrDefault(dr("行番号"), 0) - 1
         DataGrid.RaiseRowColChange()
 
         Call ReloadGrid(sender, e)

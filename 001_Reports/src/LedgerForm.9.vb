@@ -94,10 +94,10 @@ Partial Public Class LedgerForm
 	Private Sub UpdateFooterTotals(ByRef objGrd As UserControl.myC1TrueDBGrid)
 		Dim sglU As Decimal = 0.0#
 
-        sglU = AppHelpers.ToDecimalOrDefault(objGrd.SourceTable.Compute("SUM(" & TextTransformer.TransformAndIntern("內郐") & ")", ""), 0D)
-        objGrd.Columns(TextTransformer.TransformAndIntern("內郐")).FooterText = Format(sglU, "#,##0")
-        sglU = AppHelpers.ToDecimalOrDefault(objGrd.SourceTable.Compute("SUM(" & TextTransformer.TransformAndIntern("凸郐") & ")", ""), 0D)
-        objGrd.Columns(TextTransformer.TransformAndIntern("凸郐")).FooterText = Format(sglU, "#,##0")
+        sglU = AppHelpers.ToDecimalOrDefault(objGrd.SourceTable.Compute("SUM(内金額)", ""), 0D)
+        objGrd.Columns("内金額").FooterText = Format(sglU, "#,##0")
+        sglU = AppHelpers.ToDecimalOrDefault(objGrd.SourceTable.Compute("SUM(凸金額)", ""), 0D)
+        objGrd.Columns("凸金額").FooterText = Format(sglU, "#,##0")
 
         sglU = AppHelpers.ToDecimalOrDefault(lblKurikosiZandaka.Text, 0D)
         Select Case _displayMode.StyleAlignment
@@ -106,8 +106,8 @@ Partial Public Class LedgerForm
                 Dim dvSource As DataView = objGrd.SourceTable.DefaultView
                 For i As Integer = 0 To dvSource.Count - 1
                     With dvSource(i).Row
-                        sglU += AppHelpers.ToDecimalOrDefault(.Item(TextTransformer.TransformAndIntern("內郐")), 0D)
-                        sglU -= AppHelpers.ToDecimalOrDefault(.Item(TextTransformer.TransformAndIntern("凸郐")), 0D)
+                        sglU += AppHelpers.ToDecimalOrDefault(.Item("内金額"), 0D)
+                        sglU -= AppHelpers.ToDecimalOrDefault(.Item("凸金額"), 0D)
                         .Item("残高") = sglU
                     End With
                 Next
@@ -116,8 +116,8 @@ Partial Public Class LedgerForm
                 Dim dvSource As DataView = objGrd.SourceTable.DefaultView
                 For i As Integer = 0 To dvSource.Count - 1
                     With dvSource(i).Row
-                        sglU -= AppHelpers.ToDecimalOrDefault(.Item(TextTransformer.TransformAndIntern("內郐")), 0D)
-                        sglU += AppHelpers.ToDecimalOrDefault(.Item(TextTransformer.TransformAndIntern("凸郐")), 0D)
+                        sglU -= AppHelpers.ToDecimalOrDefault(.Item("内金額"), 0D)
+                        sglU += AppHelpers.ToDecimalOrDefault(.Item("凸金額"), 0D)
                         .Item("残高") = sglU
                     End With
                 Next
@@ -135,8 +135,8 @@ STEP_11:
 		With objGrd.Columns
 			Select Case objGrd.Columns(e.Col).DataField
 				'曜日に色付
-				Case TextTransformer.TransformAndIntern("衭砾眫旞懤")
-					Select Case AppHelpers.ToDateOrDefault(.Item(TextTransformer.TransformAndIntern("衭砾眫旞懤")).CellValue(e.Row), Nothing).DayOfWeek
+				Case "日付曜日"
+					Select Case AppHelpers.ToDateOrDefault(.Item("日付曜日").CellValue(e.Row), Nothing).DayOfWeek
 						Case DayOfWeek.Sunday
 							e.CellStyle.BackColor = AppHelpers.FromRgb(255, 204, 204)
 						Case DayOfWeek.Saturday

@@ -8,7 +8,6 @@
 ' the DataField of each text control to Fields, runs subreports, honours NewPage, PageBreak and the
 ' page height, then raises ReportEnd. Each printed control text is recorded on the pages of Document.
 ' LoadLayout reads the layout resource of the given name from the report's assembly (see Layout.vb).
-Imports System.Data
 
 Namespace DataDynamics.ActiveReports
 

@@ -2,7 +2,6 @@
 ' TextBox, Shape, Line, Picture, SubReport, PageBreak, ControlCollection, Field, FieldCollection).
 ' Written from the callers in 001_Reports/src: each control holds what the reports read and write;
 ' the report engine (ActiveReport.vb) binds DataField values and records printed texts.
-Imports System.Drawing
 
 Namespace DataDynamics.ActiveReports
 

@@ -9,8 +9,6 @@
 '   </Layout>
 ' The controls of a section come in document order, so that Controls(i) gives the i-th one.
 ' A resource that the assembly does not hold makes LoadLayout fail.
-Imports System.IO
-Imports System.Xml
 
 Namespace DataDynamics.ActiveReports
 

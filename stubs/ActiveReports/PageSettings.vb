@@ -1,7 +1,6 @@
 ' Stand-in for the ActiveReports page settings (DataDynamics.ActiveReports: PageSettings, Margins,
 ' PageOrientation). Written from the callers (ReportViewerForm, AppHelpers.GetPrintableArea, the print
 ' dialogs): sizes and margins in inches.
-Imports System.Drawing.Printing
 
 Namespace DataDynamics.ActiveReports
 

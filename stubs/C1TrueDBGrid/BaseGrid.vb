@@ -7,7 +7,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.ComponentModel
 
 Namespace C1.Win.C1TrueDBGrid
 

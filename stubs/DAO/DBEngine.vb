@@ -1,8 +1,6 @@
 ' Stand-in for DAO's DBEngine (the Jet database engine, DAO.DBEngine / DAO.DBEngineClass).
 ' There is no Jet engine here to read a database file: OpenDatabase fails for a file that does
 ' not exist, as DAO does, and for any other file because nothing here can read it.
-Imports System.IO
-Imports System.Runtime.InteropServices
 
 Namespace DAO
 

@@ -1,7 +1,5 @@
 ' Stand-in for DAO's Database, TableDefs and TableDef: an open database's table definitions;
 ' a linked (attached) table keeps its link in Connect and re-links with RefreshLink.
-Imports System.IO
-Imports System.Runtime.InteropServices
 
 Namespace DAO
 

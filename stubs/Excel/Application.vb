@@ -2,7 +2,6 @@
 ' and ApplicationClass): a plain host that holds workbooks and their cell values in memory.
 ' There is no Excel here; the stand-in answers as Excel 2016 (version 16.0), the version the
 ' program looks for.
-Imports System.Runtime.InteropServices
 
 Namespace Microsoft.Office.Interop.Excel
 

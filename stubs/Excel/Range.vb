@@ -1,7 +1,5 @@
 ' Stand-in for Excel's Range (Microsoft.Office.Interop.Excel): a block of cells on a sheet,
 ' read and written through Value.
-Imports System.Runtime.InteropServices
-Imports System.Text.RegularExpressions
 
 Namespace Microsoft.Office.Interop.Excel
 

@@ -1,8 +1,6 @@
 ' Stand-in for Excel's Workbooks and Workbook (Microsoft.Office.Interop.Excel): the open books
 ' and their sheets. Open reads a file as tab-separated text, the form SaveAs writes; a missing
 ' file fails as in Excel.
-Imports System.IO
-Imports System.Runtime.InteropServices
 
 Namespace Microsoft.Office.Interop.Excel
 

@@ -1,7 +1,5 @@
 ' Stand-in for Excel's Worksheet (Microsoft.Office.Interop.Excel): a sheet that holds cell values
 ' by row and column.
-Imports System.IO
-Imports System.Text
 
 Namespace Microsoft.Office.Interop.Excel
 

@@ -2,9 +2,6 @@
 ' CompactDatabase writes the source database, compacted, to a new file; with no Jet engine here
 ' the copy is byte for byte. Like the real one it fails when a connection string names no data
 ' source, when the source is missing and when the destination already exists.
-Imports System.Data.Common
-Imports System.IO
-Imports System.Runtime.InteropServices
 
 Namespace JRO
 

@@ -1,7 +1,6 @@
 ' Stand-in for System.Data.OleDb.OleDbCommand. It holds its text, connection, transaction and
 ' parameters; executing needs an open connection, and as none can be opened here (no Jet engine)
 ' every Execute fails with InvalidOperationException, as the provider's does on a closed connection.
-Imports System.Data.Common
 
 Namespace Global.System.Data.OleDb
 

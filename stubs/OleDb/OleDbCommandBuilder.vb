@@ -1,7 +1,6 @@
 ' Stand-in for System.Data.OleDb.OleDbCommandBuilder: builds an adapter's INSERT, UPDATE and
 ' DELETE commands from its SELECT command (System.Data.Common.DbCommandBuilder does the work),
 ' with OLE DB's positional "?" parameters.
-Imports System.Data.Common
 
 Namespace Global.System.Data.OleDb
 

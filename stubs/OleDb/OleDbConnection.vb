@@ -2,7 +2,6 @@
 ' There is no Jet engine here: Open fails for every connection string, an empty one with
 ' "not initialized", any other because its provider is not registered. A connection therefore
 ' stays closed, and whatever needs it open fails as the provider does.
-Imports System.Data.Common
 
 Namespace Global.System.Data.OleDb
 

@@ -1,7 +1,6 @@
 ' Stand-in for System.Data.OleDb.OleDbDataAdapter: Fill and Update run through its commands
 ' (System.Data.Common.DbDataAdapter does the work); RowUpdating lets a command builder supply
 ' the commands Update needs.
-Imports System.Data.Common
 
 Namespace Global.System.Data.OleDb
 

@@ -1,5 +1,4 @@
 ' Stand-in for System.Data.OleDb.OleDbParameter: a named value with its direction and source column.
-Imports System.Data.Common
 
 Namespace Global.System.Data.OleDb
 

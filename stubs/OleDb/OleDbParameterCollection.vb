@@ -1,5 +1,4 @@
 ' Stand-in for System.Data.OleDb.OleDbParameterCollection: the command's parameters, in order.
-Imports System.Data.Common
 
 Namespace Global.System.Data.OleDb
 

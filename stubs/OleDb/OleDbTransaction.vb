@@ -1,6 +1,5 @@
 ' Stand-in for System.Data.OleDb.OleDbTransaction: begun on an open connection, usable until
 ' it is committed or rolled back.
-Imports System.Data.Common
 
 Namespace Global.System.Data.OleDb
 

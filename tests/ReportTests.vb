@@ -67,11 +67,13 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub DialogLauncher_OpensAndClosesTheWaitDialog()
+    Public Sub DialogLauncher_ShowsTheWaitDialogUntilStopped()
         Dim wait As New DialogLauncher()
         wait.Start()
+        Assert.True(System.Threading.SpinWait.SpinUntil(Function() Application.OpenForms.OfType(Of dp)().Any(), 5000))
         wait.Stop_()
         wait.Stop_()
+        Assert.Empty(Application.OpenForms.OfType(Of dp)())
     End Sub
 
 End Class

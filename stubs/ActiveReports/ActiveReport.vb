@@ -263,7 +263,7 @@ Namespace DataDynamics.ActiveReports
                     Continue For
                 End If
                 Dim text As String = c.PrintedText()
-                If text IsNot Nothing Then _page.Items.Add(New Global.DataDynamics.ActiveReports.Document.PageItem(s.Name, c.Name, text))
+                If text IsNot Nothing Then _page.Items.Add(New Global.DataDynamics.ActiveReports.Document.PageItem(c.Name, text))
             Next
         End Sub
 

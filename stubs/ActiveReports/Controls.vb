@@ -129,9 +129,6 @@ Namespace DataDynamics.ActiveReports
         Public Property Name As String = ""
         Public Property Value As Object
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal name As String)
             Me.Name = name
         End Sub

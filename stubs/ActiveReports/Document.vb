@@ -12,12 +12,10 @@ Namespace DataDynamics.ActiveReports.Document
 
     ' 印刷された 1 コントロール分の内容
     Public Class PageItem
-        Public Property Section As String
         Public Property Name As String
         Public Property Text As String
 
-        Public Sub New(ByVal section As String, ByVal name As String, ByVal text As String)
-            Me.Section = section
+        Public Sub New(ByVal name As String, ByVal text As String)
             Me.Name = name
             Me.Text = text
         End Sub

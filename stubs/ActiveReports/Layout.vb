@@ -3,8 +3,7 @@
 '   <Layout PrintWidth="6.5">
 '     <Section Type="PageHeader|ReportHeader|GroupHeader|Detail|GroupFooter|ReportFooter|PageFooter"
 '              Name="..." Height="0.25" [DataField="..."] [NewPage="Before|After"]>
-'       <TextBox|Label|Shape|Line|Picture|SubReport|PageBreak Name="..." [DataField="..."] [Text="..."]
-'                [SummaryType="PageTotal|..."] />
+'       <TextBox|Label|Shape|Line|Picture|SubReport|PageBreak Name="..." [DataField="..."] [Text="..."] />
 '     </Section>
 '   </Layout>
 ' The controls of a section come in document order, so that Controls(i) gives the i-th one.
@@ -81,9 +80,6 @@ Namespace DataDynamics.ActiveReports
             Dim t As TextControl = TryCast(c, TextControl)
             If t IsNot Nothing Then
                 t.Text = e.GetAttribute("Text")
-            End If
-            If TypeOf c Is TextBox AndAlso e.HasAttribute("SummaryType") Then
-                DirectCast(c, TextBox).SummaryType = CType([Enum].Parse(GetType(SummaryType), e.GetAttribute("SummaryType")), SummaryType)
             End If
             Return c
         End Function

@@ -96,6 +96,13 @@ Public Class ControlTests
         Assert.True(clicked)
     End Sub
 
+    <Fact>
+    Public Sub Button_NewUiFlagKeepsTheColourItIsAddedTo()
+        Dim bt As New TestButton()
+        bt.ColorType = UserControl.myButton.GEnm_btnColorType.BLUE Or UserControl.myButton.GEnm_btnColorType.NEW_UI
+        bt.EnterAndLeave(Sub() Assert.Equal(Color.FromArgb(0, 0, 255), bt.ForeColor))
+    End Sub
+
     Private Class TestComboBox
         Inherits UserControl.myComboBox
         Public Sub Release(ByVal k As Keys)

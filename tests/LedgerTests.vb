@@ -40,6 +40,15 @@ Public Class LedgerTests
     End Sub
 
     <Fact>
+    Public Sub Calculator_ADigitAfterAMemoryKeyStartsANewNumber()
+        Using f As New CalculatorForm
+            f.Show()
+            Press(f, Keys.F12, Keys.C, Keys.D9, Keys.A, Keys.D1, Keys.D1, Keys.A, Keys.R, Keys.Add, Keys.D5, Keys.Enter)
+            Assert.Equal(25D, f.ValueCalc)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Calculator_TaxKeyAddsTheTaxAndAgainShowsTheTaxAmount()
         Using f As New CalculatorForm
             f.Show()

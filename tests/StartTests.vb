@@ -98,6 +98,42 @@ Public Class StartTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub RegistrationForm2_SerialButtonShowsLicenseFormWhichRefusesTheSerial()
+        IgnoringThreadExceptions(Sub()
+                                     Using f As New Reports.RegistrationForm2
+                                         f.Show()
+                                         Dim shown As New List(Of String)
+                                         Dim licenceOpenAfterRefusal As Boolean
+                                         Dim tmr As New Timer With {.Interval = 50}
+                                         AddHandler tmr.Tick, Sub()
+                                                                  For Each m As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                                                      If Not m.Modal OrElse Not m.Visible Then Continue For
+                                                                      Dim lic As Reports.LicenseForm = TryCast(m, Reports.LicenseForm)
+                                                                      If lic Is Nothing Then
+                                                                          shown.Add(CStr(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m)))
+                                                                          m.DialogResult = DialogResult.OK
+                                                                      ElseIf shown.Count = 0 Then
+                                                                          shown.Add("LicenseForm")
+                                                                          lic.txtSerialNo.Text = "AB12-CD34"
+                                                                          lic.BeginInvoke(New MethodInvoker(AddressOf lic.btnOK.PerformClick))
+                                                                      ElseIf shown.Count = 2 Then
+                                                                          licenceOpenAfterRefusal = True
+                                                                          GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lic, {New KeyEventArgs(Keys.F12)})
+                                                                      End If
+                                                                  Next
+                                                              End Sub
+                                         tmr.Start()
+                                         f.btnSeihin.PerformClick()
+                                         tmr.Dispose()
+                                         Xunit.Assert.Equal(New String() {"LicenseForm", "入力されたPKは既に存在しています。内容を確認してください。"}, shown.ToArray())
+                                         Xunit.Assert.True(licenceOpenAfterRefusal)
+                                         Xunit.Assert.Empty(Application.OpenForms.OfType(Of Reports.LicenseForm)())
+                                         Xunit.Assert.True(f.btnSeihin.Enabled)
+                                     End Using
+                                 End Sub)
+    End Sub
+
+    <Xunit.Fact>
     Public Sub SelectionDialog2_ProductButtonIsRefusedByTheLicence()
         Using f As New Reports.SelectionDialog2
             f.Show()

@@ -11,6 +11,7 @@ Public Class Calculator
 	Private TaxMode_ As TaxType = TaxType.Untaxed
 	Private IsAdjusting_ As Boolean = False
 	Private DispLen_ As Integer
+	Private EntryDone_ As Boolean = False
 	Private Template_(1) As Decimal
 #Region "Operation User-Defined Type"
 	Private Enum Operation
@@ -165,6 +166,9 @@ Public Class Calculator
 		Me.TaxMode_ = TaxType.Untaxed
 		Me.IsAdjusting_ = False
 		Dim entry As String = AppHelpers.ToStringOrDefault(Me.Entry, "")
+		' メモリーキーの後の数字・小数点は新しい値の入力
+		If Me.EntryDone_ AndAlso (token.Length = 1 AndAlso Char.IsDigit(token(0)) OrElse token = TextTransformer.TransformAndIntern("Gŭɵ")) Then entry = ""
+		Me.EntryDone_ = False
 		Dim result As Decimal
 		' 数字：入力中の値に1桁追加
 		If token.Length = 1 AndAlso Char.IsDigit(token(0)) Then
@@ -212,12 +216,15 @@ Public Class Calculator
 				Calculator.Mem_ = 0
 			Case TextTransformer.TransformAndIntern("Oœ")            ' メモリー呼出
 				Me.Entry = Me.FormatWithComma(Calculator.Mem_)
+				Me.EntryDone_ = True
 			Case TextTransformer.TransformAndIntern("OŒ")            ' メモリーへ保存
 				Calculator.Mem_ = Me.Number(Me.Disp)
+				Me.EntryDone_ = True
 			Case TextTransformer.TransformAndIntern("Oŀ")            ' メモリーへ加算
 				result = Calculator.Mem_ + Me.Number(Me.Disp)
 				If Not Me.DispFit(result) Then Return False
 				Calculator.Mem_ = result
+				Me.EntryDone_ = True
 			Case Else
 				Return False
 		End Select

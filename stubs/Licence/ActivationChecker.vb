@@ -1,6 +1,7 @@
 ' Stand-in for the licence component (serial number, activation and trial store).
 ' It always refuses: every check, activation, serial or trial call answers False and
 ' every getter answers "". No key, setting, date or class gets past it.
+' The serial entry shows the program's LicenseForm, whose serial checks come back here and are refused.
 Public NotInheritable Class ActivationChecker
 
     Public Const PROTECT_SERIAL_NO_SAITAMA As String = ""
@@ -72,7 +73,9 @@ Public NotInheritable Class ActivationChecker
     End Function
 
     Public Shared Function EnterSerialNumber(ByVal owner As System.Windows.Forms.IWin32Window) As Boolean
-        Return Activate(owner)
+        Using f As New LicenseForm
+            Return f.ShowDialog(owner) = System.Windows.Forms.DialogResult.OK
+        End Using
     End Function
 
 End Class

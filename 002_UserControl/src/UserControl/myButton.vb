@@ -43,7 +43,7 @@ Public Class myButton
         Setting = 15        '설정
         EIGYO_BTNSTYLE_8COLOR = 16
         BLUE = 17           '파랑 글자
-        NEW_UI = 18
+        NEW_UI = 64         '색과 함께 지정하는 플래그 (색 선택에서는 무시)
         BackColor = 19
         Cancel = 20         '취소
         Color2 = 21
@@ -158,7 +158,7 @@ Public Class myButton
     Private Sub myButton_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
         Dim myBColor, myFColor As System.Drawing.Color
 
-        Select Case mbtnType
+        Select Case mbtnType And Not GEnm_btnColorType.NEW_UI
             Case GEnm_btnColorType.Normal
                 myFColor = Color.Empty
                 myBColor = Color.Empty
@@ -188,7 +188,7 @@ Public Class myButton
         End Select
 
 
-        Select Case Me.mbtnType
+        Select Case Me.mbtnType And Not GEnm_btnColorType.NEW_UI
             Case GEnm_btnColorType.NoControl
 
             Case Else
@@ -202,7 +202,7 @@ Public Class myButton
     ''' </summary>
     Private Sub myButton_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
 
-        Select Case mbtnType
+        Select Case mbtnType And Not GEnm_btnColorType.NEW_UI
             Case GEnm_btnColorType.NoControl
 
             Case Else

@@ -166,12 +166,13 @@ Public Class Calculator
 		Me.TaxMode_ = TaxType.Untaxed
 		Me.IsAdjusting_ = False
 		Dim entry As String = AppHelpers.ToStringOrDefault(Me.Entry, "")
+		Dim isDigit As Boolean = token.Length = 1 AndAlso Char.IsDigit(token(0))
 		' メモリーキーの後の数字・小数点は新しい値の入力
-		If Me.EntryDone_ AndAlso (token.Length = 1 AndAlso Char.IsDigit(token(0)) OrElse token = TextTransformer.TransformAndIntern("Gŭɵ")) Then entry = ""
+		If Me.EntryDone_ AndAlso (isDigit OrElse token = TextTransformer.TransformAndIntern("Gŭɵ")) Then entry = ""
 		Me.EntryDone_ = False
 		Dim result As Decimal
 		' 数字：入力中の値に1桁追加
-		If token.Length = 1 AndAlso Char.IsDigit(token(0)) Then
+		If isDigit Then
 			If entry.Replace("-", "").Replace(".", "").Length >= Me.DispLen_ Then Return False
 			If entry = "0" Then entry = ""
 			Me.Entry = entry & token

@@ -20,8 +20,6 @@ Partial Public Class MainForm
 
     'データ更新
     Private Function SaveEntries() As Boolean
-        Dim trans As OleDb.OleDbTransaction = Nothing
-        Dim result As Boolean = False
         Dim controls As New ArrayList()
         controls.Add(Section1Row01UpperLabelA)
         controls.Add(FifthLabel)
@@ -80,6 +78,13 @@ Partial Public Class MainForm
         controls.Add(Group7TextBox10)
         controls.Add(ExampleTextBox100)
         controls.Add(Group7TextBox21)
+        Return SaveControls(controls)
+    End Function
+
+    ' 各項目を、名前と値で TegataMeisai に保存する（MainForm2 の保存と共通）
+    Friend Shared Function SaveControls(ByVal controls As IEnumerable) As Boolean
+        Dim trans As OleDb.OleDbTransaction = Nothing
+        Dim result As Boolean = False
         Try
 
             Dim sql As String
@@ -217,43 +222,48 @@ Partial Public Class MainForm
                 Exit Sub
             End If
 
-            Dim Owner As DialogLauncher = New DialogLauncher()
-            Try
-
-                'プレビュー画面起動前処理
-                Owner.PrepareForPreview()
-
-                report.Run()
-
-                Dim frm As ReportViewerForm = New ReportViewerForm()
-                frm.ReportClassName = ""
-                frm.Report = report
-                frm.Text = "レセプト表示"
-
-                frm.rptViewer.Document = report.Document
-                frm.rptViewer.ReportViewer.Zoom = -1.0F
-
-                frm.Text += "(" + Now.ToString("")
-
-                'プレビュー画面起動後処理
-                Owner.FinishPreview()
-
-                If isPreview = True Then
-                    frm.Show()
-                Else
-                    If frm.PrintReport(Me) = False Then Exit Sub
-                End If
-
-            Catch ex As Exception
-                'プレビュー画面起動後処理
-                Owner.FinishPreview()
-                AppHelpers.ShowMessage(ex.Message, MessageBoxIcon.Error)
-            End Try
+            Call ShowReportInViewer(report, isPreview, Me)
         Else
             AppHelpers.ShowMessage("データが更新されていないため中止しました",
                     MessageBoxIcon.Error)
         End If
 
+    End Sub
+
+    ' 帳票を実行してプレビュー画面に表示、または印刷する（MainForm2 の印刷と共通）
+    Friend Shared Sub ShowReportInViewer(ByVal report As DataDynamics.ActiveReports.ActiveReport, ByVal isPreview As Boolean, ByVal parent As Form)
+        Dim Owner As DialogLauncher = New DialogLauncher()
+        Try
+
+            'プレビュー画面起動前処理
+            Owner.PrepareForPreview()
+
+            report.Run()
+
+            Dim frm As ReportViewerForm = New ReportViewerForm()
+            frm.ReportClassName = ""
+            frm.Report = report
+            frm.Text = "レセプト表示"
+
+            frm.rptViewer.Document = report.Document
+            frm.rptViewer.ReportViewer.Zoom = -1.0F
+
+            frm.Text += "(" + Now.ToString("")
+
+            'プレビュー画面起動後処理
+            Owner.FinishPreview()
+
+            If isPreview = True Then
+                frm.Show()
+            Else
+                If frm.PrintReport(parent) = False Then Exit Sub
+            End If
+
+        Catch ex As Exception
+            'プレビュー画面起動後処理
+            Owner.FinishPreview()
+            AppHelpers.ShowMessage(ex.Message, MessageBoxIcon.Error)
+        End Try
     End Sub
 
 End Class

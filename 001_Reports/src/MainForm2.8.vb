@@ -366,35 +366,7 @@ Partial Public Class MainForm2
 
         If IsNothing(report) Then Return
 
-        Dim owner As New DialogLauncher()
-        Try
-            'プレビュー画面起動前処理
-            owner.PrepareForPreview()
-
-            report.Run()
-
-            Dim frm As New ReportViewerForm()
-            frm.ReportClassName = ""
-            frm.Report = report
-            frm.Text = "レセプト表示"
-            frm.rptViewer.Document = report.Document
-            frm.rptViewer.ReportViewer.Zoom = -1.0F
-            frm.Text += "(" + Now.ToString("")
-
-            'プレビュー画面起動後処理
-            owner.FinishPreview()
-
-            If isPreview Then
-                frm.Show()
-            Else
-                frm.PrintReport(Me)
-            End If
-
-        Catch ex As Exception
-            'プレビュー画面起動後処理
-            owner.FinishPreview()
-            AppHelpers.ShowMessage(ex.Message, MessageBoxIcon.Error)
-        End Try
+        Call MainForm.ShowReportInViewer(report, isPreview, Me)
 
     End Sub
 

@@ -588,8 +588,6 @@ Partial Public Class MainForm2
     '
     '*****************************************************************************
     Private Function SaveControlValues() As Boolean
-        Dim trans As OleDbTransaction = Nothing
-        Dim result As Boolean = False
         Dim controls As Control() = {
             Cell01UA, Cell01UB, Cell01UC, Input01LA, Input01LB, ListLabel01,
             Cell021UA, Cell021UB, Cell021UC, Input021LA, Input021LB, ListLabel021,
@@ -623,81 +621,7 @@ Partial Public Class MainForm2
             Cell3_12C, Section3Row11A, Cell4_12B, Cell4_12C, Section4Row11A, GroupFiveTextBoxD,
             Section5Entry03D, Section5Entry06D, Section5Entry10B, Cell5_10C, Cell5_11B, Cell5_11C,
             GroupSevenTextBoxTen, GroupSevenTextBoxTwentyOne, ExtraTextBox}
-        Try
-            Dim sql As String
-            Dim prms As OleDbParameterCollection
-
-            Database2.OpenConnection()
-
-            trans = Database2.SharedConnection.BeginTransaction()
-            Database2.SharedCommand.Transaction = trans
-
-            prms = Database2.SharedCommand.Parameters
-
-            sql = ""
-            sql = sql & " DELETE * "
-            sql = sql & " FROM    TegataMeisai "
-            sql = sql & " WHERE    TegataKbn = 2 "
-
-            Database2.SharedCommand.CommandText = sql
-            Database2.SharedCommand.ExecuteNonQuery()
-
-            sql = ""
-            sql = sql & " INSERT INTO TegataMeisai ("
-            sql = sql & "     MotaraiKanyuKbn,"
-            sql = sql & "     SurPlusFusokuKbn,"
-            sql = sql & "     ItemCode"
-            sql = sql & " ) "
-            sql = sql & " VALUES ("
-            sql = sql & "  ?,"
-            sql = sql & "  ?,"
-            sql = sql & "  ? "
-            sql = sql & " ) "
-
-            Database2.SharedCommand.CommandText = sql
-            For Each ctl As Control In controls
-
-                prms.Clear()
-
-                prms.Add("@MotaraiKanyuKbn", AppHelpers.ValueOrDbNull(ctl.Name))
-
-                Select Case ctl.Name.Split("_"c)(0)
-                    Case "F1", "F3", "F4"
-                        prms.Add("@SurPlusFusokuKbn", 3)
-
-                    Case Else
-                        prms.Add("@SurPlusFusokuKbn", 2)
-
-                End Select
-
-                If TypeOf ctl Is UserControl.myTextBox Then
-                    prms.Add("@ItemCode", AppHelpers.ValueOrDbNull(CType(ctl, UserControl.myTextBox).Value))
-                Else
-                    prms.Add("@ItemCode", AppHelpers.ValueOrDbNull(CType(ctl, UserControl.myLabel).Value))
-                End If
-
-                Database2.SharedCommand.ExecuteNonQuery()
-            Next
-
-            trans.Commit()
-            result = True
-
-        Catch ex As Exception
-            If IsNothing(trans) = False Then
-                trans.Rollback()
-            End If
-
-            ' エラーの記録
-            AppHelpers.LogException(ex)
-
-        Finally
-
-            Database2.CloseConnection()
-
-        End Try
-
-        Return result
-
+        Return MainForm.SaveControls(controls)
     End Function
 
 #End Region

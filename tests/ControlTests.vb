@@ -1,6 +1,6 @@
 ' The control library (002_UserControl) as the forms use it: myTextBox's numeric and date modes and
 ' its focus matrix, myLabel's display formats, myButton's colours, myComboBox's auto-complete and
-' myC1TrueDBGrid's Delete key on the grid stand-in.
+' myC1TrueDBGrid's Delete key on the grid stand-in, and myTabControl's Enter key inside a nested container.
 Public Class ControlTests
 
     Private Class TestTextBox
@@ -123,6 +123,26 @@ Public Class ControlTests
             cb.Release(Keys.N)
             Assert.Equal(1, cb.SelectedIndex)
             Assert.Equal("ana", cb.SelectedText)
+        End Using
+    End Sub
+
+    Private Class TestTabControl
+        Inherits UserControl.myTabControl
+        Public Sub PressKey(ByVal k As Keys)
+            OnKeyDown(New KeyEventArgs(k))
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub TabControl_EnterMovesToTheNextControlInsideItsNestedContainer()
+        Using f As New Form()
+            Dim box As New System.Windows.Forms.UserControl(), tab As New TestTabControl(), inBox As New TextBox(), outside As New TextBox()
+            box.Controls.AddRange(New Control() {tab, inBox})
+            f.Controls.AddRange(New Control() {box, outside})
+            f.Show()
+            tab.Focus()
+            tab.PressKey(Keys.Enter)
+            Assert.True(inBox.Focused)
         End Using
     End Sub
 

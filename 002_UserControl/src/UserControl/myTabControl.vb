@@ -42,7 +42,7 @@ Partial Public Class myTabControl
                 Dim parentForm As Form = CType(parentControl, Form)
                 ' Up moves backward, Enter and Down forward, over tab-stop controls including
                 ' nested ones; focus stops at the first or last control instead of wrapping.
-                parentForm.SelectNextControl(parentForm.ActiveControl, e.KeyCode <> Keys.Up, True, True, False)
+                parentForm.SelectNextControl(Me, e.KeyCode <> Keys.Up, True, True, False)
                 e.Handled = True
             End If
         End If

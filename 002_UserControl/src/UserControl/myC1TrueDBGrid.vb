@@ -64,7 +64,7 @@ Public Class myC1TrueDBGrid
                         Loop
                         myForm = CType(myParent, System.Windows.Forms.Form)
 
-                        myForm.SelectNextControl(myForm.ActiveControl, Not (e.KeyCode = Keys.Up), True, True, False)
+                        myForm.SelectNextControl(Me, Not (e.KeyCode = Keys.Up), True, True, False)
                         myForm = Nothing
 
                         e.Handled = True

@@ -57,7 +57,7 @@ Partial Public Class myComboBox
                     While Not TypeOf LeftInput Is Form
                         LeftInput = LeftInput.Parent
                     End While
-                    TryCast(LeftInput, Form).SelectNextControl(CType(LeftInput, Form).ActiveControl, (e.KeyCode <> Keys.Up), True, True, False)
+                    TryCast(LeftInput, Form).SelectNextControl(Me, (e.KeyCode <> Keys.Up), True, True, False)
                     e.Handled = True
                 End If
         End Select

@@ -648,7 +648,7 @@ Public Class myTextBox
         If IsNothing(nextControl) Then
             '移動先が見つからない場合はタブオーダーに従って移動する
             Dim formParent As Form = Me.findParentForm()
-            formParent.SelectNextControl(formParent.ActiveControl, forward, True, True, True)
+            formParent.SelectNextControl(Me, forward, True, True, True)
         Else
             setFocusMatrixOption(nextControl)
         End If

@@ -77,7 +77,7 @@ Partial Public Class DataEntryForm
                 If mfm(lfn_GRD) = False Then
                     AppHelpers.ShowMessage(TextTransformer.TransformAndIntern("丩袏㉌"), MessageBoxIcon.Warning)
                     pfn_e.Cancel = True
-                    KeyboardHelper.gst(Keys.Escape)
+                    KeyboardHelper.SendKey(Keys.Escape)
                     Exit Select
 
                 End If
@@ -89,7 +89,7 @@ Partial Public Class DataEntryForm
                                                                MessageBoxIcon.Question)
                     If res = System.Windows.Forms.DialogResult.No Then
                         pfn_e.Cancel = True
-                        KeyboardHelper.gst(Keys.Escape)
+                        KeyboardHelper.SendKey(Keys.Escape)
                         Exit Select
 
                     End If
@@ -122,7 +122,7 @@ Partial Public Class DataEntryForm
 
                         pfn_e.Cancel = True
 
-                        KeyboardHelper.gst(Keys.Alt Or Keys.Down)
+                        KeyboardHelper.SendKey(Keys.Alt Or Keys.Down)
 
                         Exit Select
 
@@ -133,7 +133,7 @@ Partial Public Class DataEntryForm
                     AppHelpers.ShowMessage(TextTransformer.TransformAndIntern("凧簑尨㎈秱鏞䠺㝸㡊㦕㨒嫨焜匣迥膥" & ChrW(&H2063) & "棝擥⍲⑦䰁烳❡⡈⥺⩘⮑Ⰳ"), _
                                            MessageBoxIcon.Warning)
                     pfn_e.Cancel = True
-                    KeyboardHelper.gst(Keys.Escape)
+                    KeyboardHelper.SendKey(Keys.Escape)
                     Exit Select
 
                 End If
@@ -153,7 +153,7 @@ Partial Public Class DataEntryForm
                                            MessageBoxIcon.Warning)
 
                     pfn_e.Cancel = True
-                    KeyboardHelper.gst(Keys.Escape)
+                    KeyboardHelper.SendKey(Keys.Escape)
                     Exit Select
 
                 End If
@@ -166,7 +166,7 @@ Partial Public Class DataEntryForm
                     res = AppHelpers.ShowYesNoMessageDefaultNo(TextTransformer.TransformAndIntern(""), MessageBoxIcon.Question)
                     If res = System.Windows.Forms.DialogResult.No Then
                         pfn_e.Cancel = True
-                        KeyboardHelper.gst(Keys.Escape)
+                        KeyboardHelper.SendKey(Keys.Escape)
                         Exit Select
 
                     End If
@@ -233,7 +233,7 @@ Partial Public Class DataEntryForm
                 AppHelpers.ShowMessage(TextTransformer.TransformAndIntern("処簖尩㎋称鏑䠻㝻㡋㦒㨓嫫焝匼迤膦" & ChrW(&H2062) & "棚擤⍦䴁珳♡❈⡺⥘⪑⬃"), _
                                        MessageBoxIcon.Warning)
                 e.Cancel = True
-                KeyboardHelper.gst(Keys.Escape)
+                KeyboardHelper.SendKey(Keys.Escape)
             End If
         End If
 

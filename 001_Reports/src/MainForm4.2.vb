@@ -200,7 +200,7 @@ Partial Public Class MainForm4
                 If HasPendingRows(grid) = False Then
                     AppHelpers.ShowMessage("", MessageBoxIcon.Exclamation)
                     e.Cancel = True
-                    KeyboardHelper.gst(Keys.Escape)
+                    KeyboardHelper.SendKey(Keys.Escape)
                     Exit Sub
                 End If
 
@@ -210,14 +210,14 @@ Partial Public Class MainForm4
                 If IsDBNull(AppHelpers.ValueOrDbNull(grid.Columns(e.ColIndex).Value)) Then
                     AppHelpers.ShowMessage(TextTransformer.TransformAndIntern("仲伝㉻瘯鍱㕵䥮爸䘢㥠㩒㮍㰊彀顭㽯⁊ⅸ≞⎗␁ᔏᘋ") & key, MessageBoxIcon.Exclamation)
                     e.Cancel = True
-                    KeyboardHelper.gst(Keys.Escape)
+                    KeyboardHelper.SendKey(Keys.Escape)
                     Exit Sub
                 End If
 
                 Select Case AppHelpers.ShowYesNoMessageDefaultNo("伝票番号未入力の場合キャンセルになります" & "よろしいですか？" & key, MessageBoxIcon.Question)
                     Case DialogResult.No
                         e.Cancel = True
-                        KeyboardHelper.gst(Keys.Escape)
+                        KeyboardHelper.SendKey(Keys.Escape)
                         Exit Sub
                 End Select
 

@@ -34,19 +34,19 @@ Partial Public Class MonthlyLedgerForm
         With DirectCast(sender, C1.Win.C1TrueDBGrid.C1TrueDBGrid)
             If _enterCellNull Then
                 ' The move must go from the slip column to the expected next column. Otherwise
-                ' nothing is passed to gst.
+                ' nothing is passed to SendKey.
                 If .Columns(e.LastCol).DataField = "MEM_TORI_DEN_NO" Then
                     If .Columns(.Col).DataField = "MEM_DEN_BI" Then
-                        KeyboardHelper.gst(Keys.Alt Or Keys.Down)
+                        KeyboardHelper.SendKey(Keys.Alt Or Keys.Down)
                     End If
                 End If
             End If
-            ' Cleared after every move, so one keystroke triggers gst at most once.
+            ' Cleared after every move, so one keystroke triggers SendKey at most once.
             _enterCellNull = False
             If _isPrinting Then
                 If .Columns(e.LastCol).DataField = "MEM_UCH_DEN_NO" Then
                     If .Columns(.Col).DataField = "MEM_TORI_DEN_NO" Then
-                        KeyboardHelper.gst(Keys.Alt Or Keys.Down)
+                        KeyboardHelper.SendKey(Keys.Alt Or Keys.Down)
                     End If
                 End If
             End If

@@ -563,7 +563,7 @@ Friend Module ReportHelpers
 
         For i As Integer = 0 To myEscKeys.Length - 1
 
-            If KeyboardHelper.gsw(myEscKeys(i)) Then
+            If KeyboardHelper.IsKeyDown(myEscKeys(i)) Then
 
                 matchKey = myEscKeys(i)
                 Exit For
@@ -578,7 +578,7 @@ Friend Module ReportHelpers
 
         Dim padKeys As Keys = matchKey Or Control.ModifierKeys
 
-        KeyboardHelper.gst(padKeys)
+        KeyboardHelper.SendKey(padKeys)
 
     End Sub
 

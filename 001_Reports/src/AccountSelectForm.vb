@@ -577,7 +577,7 @@ Public Class AccountSelectForm
 
         GRD1.Refresh()
 
-        GRD1.ScaleRowCol(AppConstants.gqj, AppConstants.gqk)
+        GRD1.ScaleRowCol(AppSettings.RowScale, AppSettings.ColumnScale)
     End Sub
 #End Region
 

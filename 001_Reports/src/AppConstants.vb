@@ -5,8 +5,6 @@ Public NotInheritable Class AppConstants
     ' グリッドの倍率（AppSettings と同じ値）
     Public Const G_SKL_ScaleW As Single = AppSettings.ColumnScale
     Public Const G_SKL_ScaleH As Single = AppSettings.RowScale
-    Public Const gqj As Single = AppSettings.RowScale
-    Public Const gqk As Single = AppSettings.ColumnScale
 #End Region
 
 #Region "reports"

@@ -29,8 +29,6 @@ Public NotInheritable Class AppSettings
     Public Const gintMagnificationControl_Y As Single = RowScale
     Public Const gintScaleColumn As Single = ColumnScale
     Public Const gintScaleRow As Single = RowScale
-    Public Const gqj As Single = RowScale
-    Public Const gqk As Single = ColumnScale
     Public Const iAdjMonW As Single = ColumnScale
     Public Const iAdjMonH As Single = RowScale
 
@@ -40,7 +38,7 @@ Public NotInheritable Class AppSettings
     Public Const TempDbFileName As String = ""
 
     ' 設定ファイル名（隠されている）
-    Public Const grz As String = ""
+    Public Const ConfigFileName As String = ""
 
     ' 行数の上限（試用時）と対象の区分
     Public Const gqm As Integer = 0

@@ -398,7 +398,7 @@ Partial Public Class GridForm2
             Next
 
             .Refresh()
-            .ScaleRowCol(AppSettings.gqj, AppSettings.gqk)
+            .ScaleRowCol(AppSettings.RowScale, AppSettings.ColumnScale)
         End With
     End Sub
 

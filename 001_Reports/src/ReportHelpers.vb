@@ -584,7 +584,7 @@ Friend Module ReportHelpers
 
     Public Function ConfigFileExists() As Boolean
 
-        Dim str As String = System.Windows.Forms.Application.StartupPath + "]" + AppSettings.grz
+        Dim str As String = System.Windows.Forms.Application.StartupPath + "]" + AppSettings.ConfigFileName
 
         If System.IO.File.Exists(str) Then
 

@@ -1,5 +1,5 @@
 
-' Data entry, carry-over and the account and monthly reports (issue 5). The forms' loads stop where they
+' Data entry, carry-over and the account and monthly reports. The forms' loads stop where they
 ' open the database (AccountReportForm's and MonthlyReportForm's at hidden column types), and Mono disposes
 ' a form whose load fails; so each test gives the grids in-memory tables (and, where a check walks the
 ' form's grid lists, sets those lists as the load does before it stops), then works the grids and buttons

@@ -1,4 +1,4 @@
-' The reports, their layouts, ReportDocument2, the viewer form and the wait dialog (issue 3).
+' The reports, their layouts, ReportDocument2, the viewer form and the wait dialog.
 ' No database can be reached here (its connection string is hidden), so a report runs until its own code
 ' asks for data; a report whose layout name is hidden stops at LoadLayout.
 

@@ -1,4 +1,4 @@
-' The application's constants that the code reads (NOTES decision 3): values hidden in the first commit are "".
+' The application's constants that the code reads: values hidden in the first commit are "".
 Public NotInheritable Class AppConstants
 
 #Region "foundation"

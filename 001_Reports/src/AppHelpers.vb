@@ -10,7 +10,7 @@ Imports Microsoft.Win32
 
 Friend Module AppHelpers
 
-    ' レジストリ・ミューテックス名（値は隠されている：NOTES decision 3）
+    ' レジストリ・ミューテックス名（値は隠されている）
     Private Const cInsPath As String = ""
     Private Const cInsDivCap As String = ""
     Private Const cInsDirectory As String = ""

@@ -1,4 +1,4 @@
-' The application's settings that the code reads (NOTES decision 3): values hidden in the first commit are "".
+' The application's settings that the code reads: values hidden in the first commit are "".
 Public NotInheritable Class AppSettings
 
 #Region "foundation"

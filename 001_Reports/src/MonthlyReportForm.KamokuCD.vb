@@ -1,4 +1,4 @@
-' 科目別の帳簿（LedgerForm の印刷）から開くときの科目コード（ledgers, issue 4）
+' 科目別の帳簿（LedgerForm の印刷）から開くときの科目コード
 Partial Public Class MonthlyReportForm
     Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,5 @@
 ' ExpenseForm.LoadExpenseLabels が組み立てる SQL の断片(My.Resources)。
-' 初回コミットに .resx は無く、本文は伏せられているため各プロパティは空文字を返す(NOTES 決定 3)。
+' 初回コミットに .resx は無く、本文は伏せられているため各プロパティは空文字を返す。
 Namespace My.Resources
 
     <Global.Microsoft.VisualBasic.HideModuleName()>

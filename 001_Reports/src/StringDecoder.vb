@@ -1,5 +1,5 @@
 ''' <summary>
-''' 文字列の復号（NOTES decision 1）。隠された文字列は復号しない：各メンバーは引数をそのまま返す。
+''' 文字列の復号。隠された文字列は復号しない：各メンバーは引数をそのまま返す。
 ''' </summary>
 Public NotInheritable Class StringDecoder
 

@@ -1,4 +1,4 @@
-' 共通定数(GridForm のセル書式と集計列)。値は初回コミットで伏せられている(NOTES 決定 3)。
+' 共通定数(GridForm のセル書式と集計列)。値は初回コミットで伏せられている。
 Public NotInheritable Class cfCommon
     '入力不可セルの色名(Color.FromName)
     Public Const NzB As String = ""

@@ -2,6 +2,6 @@
 Public NotInheritable Class mb
     '見出しの前後と SQL の区切りに入れる空白
     Public Const SPC As String = " "
-    '数値列の表示書式(初回コミットで伏せられている: NOTES 決定 3)
+    '数値列の表示書式(初回コミットで伏せられている)
     Public Const NumberFormat As String = ""
 End Class

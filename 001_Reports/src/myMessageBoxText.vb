@@ -1,4 +1,4 @@
-' メッセージと表示書式。値は初回コミットで伏せられている(NOTES 決定 3)。
+' メッセージと表示書式。値は初回コミットで伏せられている。
 Public NotInheritable Class myMessageBoxText
     '日付入力エラーのメッセージ
     Public Const DBErr As String = ""

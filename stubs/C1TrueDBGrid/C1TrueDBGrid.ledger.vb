@@ -1,5 +1,5 @@
 ' Stands in for the ComponentOne TrueDBGrid control (C1.Win.C1TrueDBGrid), which can't be had here.
-' This file (ledgers, issue 4): ButtonClick, raised when a person clicks the button at the right end
+' This file: ButtonClick, raised when a person clicks the button at the right end
 ' of a cell whose column shows one (DisplayColumn.Button), and SelChange, raised when the selection
 ' changes.
 Option Strict Off

@@ -70,10 +70,10 @@ Public Class ReportTests
     Public Sub DialogLauncher_ShowsTheWaitDialogUntilStopped()
         Dim wait As New DialogLauncher()
         wait.Start()
-        Assert.True(System.Threading.SpinWait.SpinUntil(Function() Application.OpenForms.OfType(Of dp)().Any(), 5000))
+        Assert.True(System.Threading.SpinWait.SpinUntil(Function() Application.OpenForms.OfType(Of WaitDialog)().Any(), 5000))
         wait.Stop_()
         wait.Stop_()
-        Assert.Empty(Application.OpenForms.OfType(Of dp)())
+        Assert.Empty(Application.OpenForms.OfType(Of WaitDialog)())
     End Sub
 
 End Class

@@ -1,9 +1,9 @@
 Public Class DialogLauncher
 	Private thd As Threading.Thread
-	Private dialogForm As dp
+	Private dialogForm As WaitDialog
 	Delegate Sub DialogCallback()
 	Private Sub ShowDialog()
-		Me.dialogForm = New dp
+		Me.dialogForm = New WaitDialog
 		Me.dialogForm.ShowDialog()
 		Me.dialogForm.Dispose()
 	End Sub

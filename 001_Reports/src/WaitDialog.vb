@@ -1,5 +1,5 @@
 ' 処理中に表示する待機ダイアログ（DialogLauncher が別スレッドで表示する）
-Public Class dp
+Public Class WaitDialog
     Inherits System.Windows.Forms.Form
 
     Private progress As System.Windows.Forms.ProgressBar

@@ -53,11 +53,11 @@ Partial Public Class myComboBox
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Down, Keys.Up
                 If Me.DroppedDown = False Then
-                    Dim LeftInput As Control = Me.Parent
-                    While Not TypeOf LeftInput Is Form
-                        LeftInput = LeftInput.Parent
+                    Dim parentControl As Control = Me.Parent
+                    While Not TypeOf parentControl Is Form
+                        parentControl = parentControl.Parent
                     End While
-                    TryCast(LeftInput, Form).SelectNextControl(Me, (e.KeyCode <> Keys.Up), True, True, False)
+                    TryCast(parentControl, Form).SelectNextControl(Me, (e.KeyCode <> Keys.Up), True, True, False)
                     e.Handled = True
                 End If
         End Select

@@ -1,5 +1,5 @@
 ' The ledgers: the calculator popup and its engine, the date picker, and the per-account ledger's amount
-' entry on an in-memory table bound through the grid stand-in. Column names are made as the forms make them (TextTransformer).
+' entry and renumbering on an in-memory table bound through the grid stand-in. Column names are made as the forms make them (TextTransformer).
 
 Public Class LedgerTests
 
@@ -135,6 +135,18 @@ Public Class LedgerTests
             Assert.Equal(500D, CDec(Cell(f, 0, "內郐")))
             Assert.True(IsDBNull(Cell(f, 0, "凸郐")))
             Assert.True(CBool(f.GetType().GetField("_isDirty", Hidden).GetValue(f)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Ledger_DeletingARowRenumbersRowsThatShareANumber()
+        Using f As LedgerForm = NewLedger(1, {1, 1, 1, DBNull.Value, 100D}, {1, 2, 1, DBNull.Value, 200D}, {1, 3, 1, DBNull.Value, 300D})
+            f.Show()
+            Dim renumber As MethodInfo = f.GetType().GetMethod("RenumberRows", Hidden)
+            ' After renumbering, the footer totals stop at a column name that the table doesn't hold (a hidden string).
+            Dim thrown As TargetInvocationException = Assert.Throws(Of TargetInvocationException)(Function() renumber.Invoke(f, {f.DataGrid, EventArgs.Empty}))
+            Assert.IsType(Of EvaluateException)(thrown.InnerException)
+            Assert.Equal({1, 2, 3}, f.DataGrid.SourceTable.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(T("逡瑫")))).OrderBy(Function(n) n).ToArray())
         End Using
     End Sub
 

@@ -182,8 +182,8 @@ Partial Public Class LedgerForm
 				.Rows.Remove(r)
 			Next 
 			
-			Dim DATA As New DataView(_dataSet.Tables(0), "", "日付,連番", DataViewRowState.CurrentRows)
-			For i As Integer = 0 To DATA.Count - 1
+			Dim DATA As DataRow() = _dataSet.Tables(0).Select("", "日付,連番")
+			For i As Integer = 0 To DATA.Length - 1
 				DATA(i)("連番") = i + 1
 			Next 
 		End With

@@ -169,10 +169,10 @@ Partial Public Class LedgerForm
 
     Private Sub RenumberRows(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGrid.AfterDelete
         _isDirty = True
-        Dim dtjc As New DataView(DataGrid.SourceTable, "", TextTransformer.TransformAndIntern("逡瑫"), DataViewRowState.CurrentRows)
+        Dim dtjc As DataRow() = DataGrid.SourceTable.Select("", TextTransformer.TransformAndIntern("逡瑫"))
         Dim i As Integer
-        For i = 0 To dtjc.Count - 1
-            dtjc.Item(i).Item(TextTransformer.TransformAndIntern("逡瑫")) = i + 1
+        For i = 0 To dtjc.Length - 1
+            dtjc(i).Item(TextTransformer.TransformAndIntern("逡瑫")) = i + 1
         Next
 
         DataGrid.Select()

@@ -154,6 +154,15 @@ Public Class StartTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub MaintenanceForm_DataClearAsksFirstAndDoesNothingOnNo()
+        Using f As New Reports.MaintenanceForm, w As New DialogWatcher(DialogResult.No)
+            f.Show()
+            f.btnDataClear.PerformClick()
+            Xunit.Assert.Equal(1, w.Shown.Count)
+        End Using
+    End Sub
+
+    <Xunit.Fact>
     Public Sub MainForm3_ETaxShowsTheNoticeInsteadOfStartingWithoutALicence()
         IgnoringThreadExceptions(Sub()
                                      Using f As New Reports.MainForm3

@@ -103,12 +103,14 @@ Partial Public Class MaintenanceForm
 
 
     Private Sub btnDataClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDataClear.Click
-        Call AppHelpers.ShowMessage(StringDecoder.Decode("<dialog>
+        If (AppHelpers.ShowYesNoMessageDefaultNo(StringDecoder.Decode("<dialog>
     <msg>通常は使用しない機能です。
 使用してしまった場合は、バックアップコピーを復元してください。
 
 初期化を行いますか？</msg>
-</dialog>"), MessageBoxIcon.Information)
+</dialog>"), MessageBoxIcon.Information) = DialogResult.No) Then
+            Exit Sub
+        End If
 
         Dim tgtFld As String = AppHelpers.GetOfficeInstallFolder(2016) + StringDecoder.Decode("]")
         Dim tgtFnm As String = AppSettings.DatabaseFileName

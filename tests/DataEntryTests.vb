@@ -1,5 +1,5 @@
 
-' Data entry, carry-over and the account and monthly reports. The forms' loads stop where they
+' Data entry, carry-over, the account selection and the account and monthly reports. The forms' loads stop where they
 ' open the database (AccountReportForm's and MonthlyReportForm's at hidden column types), and Mono disposes
 ' a form whose load fails; so each test gives the grids in-memory tables (and, where a check walks the
 ' form's grid lists, sets those lists as the load does before it stops), then works the grids and buttons
@@ -257,6 +257,24 @@ Public Class DataEntryTests
             Assert.Null(Raise(f.btnPreview, "OnClick"))
             Assert.Equal(2, boxes.Shown.Count)
             Assert.Empty(Application.OpenForms.OfType(Of ReportViewerForm))
+        End Using
+    End Sub
+
+#End Region
+
+#Region " AccountSelectForm "
+
+    <Fact>
+    Public Sub AccountSelect_AcceptsAListWhoseEveryRowIsSelected()
+        Using f As New AccountSelectForm With {.SelectRows = 1}, boxes As New MessageBoxes(DialogResult.No)
+            Dim table As New DataTable
+            table.Columns.Add("釓饌", GetType(String))
+            table.Columns.Add("雃謌姽轣а", GetType(String))
+            table.Rows.Add("a", "◎")
+            table.Rows.Add("b", "◎")
+            f.GRD1.SetDataBinding(table, "")
+            Assert.True(CBool(f.GetType().GetMethod("InputCheck", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)))
+            Assert.Empty(boxes.Shown)
         End Using
     End Sub
 

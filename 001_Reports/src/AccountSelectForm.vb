@@ -632,7 +632,7 @@ Public Class AccountSelectForm
 
         With GRD1
 
-            For row = 0 To .RowCount
+            For row = 0 To .RowCount - 1
 
                 '選択対象列のいずれかが選択されていればOK
                 If SelectRows >= 1 Then

@@ -55,7 +55,8 @@ Public Class FoundationTests
     End Sub
 
     <Fact>
-    Public Sub ParseEraDate_RejectsTextWithoutAnEraAndImpossibleDays()
+    Public Sub ParseEraDate_ReadsMonthAndDayAndRejectsTextWithoutAnEraAndImpossibleDays()
+        Assert.Equal(#5/3/2016#, AppHelpers.ParseEraDate("H28.5.3", 2016, 4))
         Assert.Equal(Nothing, AppHelpers.ParseEraDate("28", 2016, 4))
         Assert.Equal(Nothing, AppHelpers.ParseEraDate("H4", 2016, 1))
     End Sub

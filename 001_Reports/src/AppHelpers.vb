@@ -1331,7 +1331,7 @@ Friend Module AppHelpers
         Dim pat As String = String.Empty
         pat = pat & "(?<Yf>[H|S|T|L])"
         pat = pat & "(?<Ym>\d{1,2})"
-        pat = pat & "(?<Md>\.\d{1,2}\.\d{1,2}){0,1}"
+        pat = pat & "(\.(?<Md>\d{1,2})\.(?<Dd>\d{1,2})){0,1}"
         pat = pat & "(.*?){0,}"
         If Regex.IsMatch(gengoDate, pat) = False Then
             Return Nothing
@@ -1339,8 +1339,8 @@ Friend Module AppHelpers
 
         Dim result As Match = Regex.Match(gengoDate, pat)
 
-        M = ToIntegerOrDefault(result.Groups("Ym").Value, oadddate)
-        D = ToIntegerOrDefault(result.Groups("Md").Value, 0)
+        M = ToIntegerOrDefault(result.Groups("Md").Value, oadddate)
+        D = ToIntegerOrDefault(result.Groups("Dd").Value, 0)
         result = Nothing
 
         gengoDate = baseYYYY & cDateDot & M & cDateDot & D

@@ -121,7 +121,7 @@ PATAN1:                     e.CellStyle.BackColor = AppHelpers.FromRgb(204, 255,
             CType(.Columns(TextTransformer.TransformAndIntern("")), C1.Win.C1TrueDBGrid.C1DataColumn).FooterText = Format(tmp, TextTransformer.TransformAndIntern("&ĨȠ̡б"))
         End With
         parentForm = CType(Me.Parent.Parent.Parent, MainForm3)
-        If parentForm.frmSub4.AccountGrid1.RowCount > 0 Then
+        If parentForm.frmSub4.AccountGrid1.RowCount > 2 Then
             DetailGrid(2, TextTransformer.TransformAndIntern("凲簊尵僓宓՜搒皞")) = AppHelpers.ToDecimalOrDefault(parentForm.frmSub4.AccountGrid1(2, TextTransformer.TransformAndIntern("叒应䶣欽")), 0)
         End If
         Dim i As Integer

@@ -333,7 +333,7 @@ Public Class ImportForm2
 
                 End If
 
-                Database2.SharedCommand.CommandText = "DELETE FROM M_SUBJECT_SCORE_TEMP"
+                Database2.SharedCommand.CommandText = "INSERT INTO M_SUBJECT_SCORE_TEMP VALUES (?, ?, ?, ?, ?, ?, ?)"
                 prmc.Clear()
 
                 For idx = LBound(val) To UBound(val)

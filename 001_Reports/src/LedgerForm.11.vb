@@ -246,7 +246,7 @@ Partial Public Class LedgerForm
         dbPram = OutKingakuData.Parameters
 
         Database2.ExecuteSql(OutKingakuData, TextTransformer.TransformAndIntern(""))
-        OutKingakuData.CommandText = "UPDATE InSertKingakuData"
+        OutKingakuData.CommandText = "EXECUTE InSertKingakuData"
 
         cnt = dsData.Tables(0).Rows.Count
 

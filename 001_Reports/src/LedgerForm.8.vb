@@ -91,6 +91,7 @@ Partial Public Class LedgerForm
             oPr = Database2.SharedCommand.Parameters
             oPr.Add(StringDecoder.Decode("PGKB"), AppHelpers.ValueOrDbNull(_displayMode.StyleAlignment))
             oPr.Add(StringDecoder.Decode("KAMOKU_CD1"), AppHelpers.ValueOrDbNull(Me.KamokuCD))
+            oPr.Add(StringDecoder.Decode("KAMOKU_CD2"), AppHelpers.ValueOrDbNull(Me.KamokuCD))
 
             oDa = New OleDbDataAdapter
             oDs = Database2.GetDataSet(Database2.SharedCommand, oDa, sql)

@@ -220,6 +220,7 @@ Public Class PasswordForm
 			Dim prms As OleDb.OleDbParameterCollection = Database2.SharedCommand.Parameters
 
 			'パラメータ設定
+			prms.Add("", AppHelpers.ValueOrDbNull(Me.Name))
 			prms.Add("", AppHelpers.ValueOrDbNull(Me.txtPassword.Text))
 
 			'レコード更新

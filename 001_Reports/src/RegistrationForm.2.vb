@@ -380,7 +380,7 @@ Partial Public Class RegistrationForm
         If IsDBNull(code) Then
             shikuku = TextTransformer.TransformAndIntern("2Ŀȱ")
         Else
-            shikuku = "C8TYR LIKE '" & AppHelpers.ToStringOrDefault(code, "")
+            shikuku = "C8TYR LIKE '" & AppHelpers.ToStringOrDefault(code, "") & TextTransformer.TransformAndIntern("&")
         End If
         Dim vw As New DataView(Me._addressTable, shikuku, TextTransformer.TransformAndIntern("帄刿眾摒㒩㗋"), DataViewRowState.CurrentRows)
         Dim dt As DataTable = AppHelpers.DataViewToTable(vw)

@@ -379,8 +379,8 @@ Friend Module ReportHelpers
             cm.CommandText = "UPDATE 環境設定 SET 有=? WHERE 世代=?"
 
             With cm.Parameters
-                .Add("", AppHelpers.ValueOrDbNull(世代))
                 .Add("", AppHelpers.ValueOrDbNull([Byte]))
+                .Add("", AppHelpers.ValueOrDbNull(世代))
             End With
 
             cm.ExecuteNonQuery()

@@ -265,9 +265,9 @@ Friend Module ReportHelpers
                 End With
 
                 dt = cm.ExecuteReader
-                If dt.Read Then
-                    addedAmount = AppHelpers.ToDecimalOrDefault(dt("倛撺鏓魌"), 0D)
-                End If
+                Do While dt.Read
+                    addedAmount += AppHelpers.ToDecimalOrDefault(dt("倛撺鏓魌"), 0D)
+                Loop
 
                 dt.Close()
 
@@ -283,9 +283,9 @@ Friend Module ReportHelpers
                 End With
 
                 dt = cm.ExecuteReader
-                If dt.Read Then
-                    deductedAmount = AppHelpers.ToDecimalOrDefault(dt("貼撺鏓魌"), 0D)
-                End If
+                Do While dt.Read
+                    deductedAmount += AppHelpers.ToDecimalOrDefault(dt("貼撺鏓魌"), 0D)
+                Loop
                 dt.Close()
 
             End If

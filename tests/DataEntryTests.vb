@@ -260,6 +260,21 @@ Public Class DataEntryTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MonthlyReport_SelectingAKindEnablesTheReleaseButtonOfThatKind()
+        Using f As New MonthlyReportForm
+            Dim table As New DataTable
+            table.Columns.Add("勘定科目区分", GetType(Integer))
+            table.Columns.Add("削除", GetType(Integer))
+            table.Rows.Add(1, 0)
+            f.ResultGrid.SetDataBinding(table, "")
+            Assert.Null(Raise(f.cmdSelSyunyu, "OnClick"))
+            Assert.Equal(1, CInt(table.Rows(0)("削除")))
+            Assert.True(f.cmdRelSyunyu.Enabled)
+            Assert.False(f.cmdRelSisan.Enabled)
+        End Using
+    End Sub
+
 #End Region
 
 #Region " AccountSelectForm "

@@ -331,16 +331,16 @@ Partial Public Class AccountReportForm
         Dim uncheckedCount As Integer, checkedCount As Integer
         For accountKind As Integer = 1 To 4
             Select Case accountKind
-                Case 1
+                Case 3
                     selectButton = cmdSelSisan
                     clearButton = cmdRelSisan
-                Case 2
+                Case 4
                     selectButton = cmdSelHusai
                     clearButton = cmdRelHusai
-                Case 3
+                Case 1
                     selectButton = cmdSelSyunyu
                     clearButton = cmdRelSyunyu
-                Case 4
+                Case 2
                     selectButton = cmdSelSisyutu
                     clearButton = cmdRelSisyutu
             End Select

@@ -524,16 +524,16 @@ Public Class MonthlyReportForm
 
         For kbn As Integer = 1 To 4
             Select Case kbn
-                Case 1  '資産
+                Case 3  '資産
                     selButton = cmdSelSisan
                     relButton = cmdRelSisan
-                Case 2  '負債
+                Case 4  '負債
                     selButton = cmdSelHusai
                     relButton = cmdRelHusai
-                Case 3  '収益
+                Case 1  '収益
                     selButton = cmdSelSyunyu
                     relButton = cmdRelSyunyu
-                Case 4  '費用
+                Case 2  '費用
                     selButton = cmdSelSisyutu
                     relButton = cmdRelSisyutu
             End Select

@@ -93,8 +93,8 @@ Public Class LedgerTests
         End Using
     End Sub
 
-    Private Shared ReadOnly Fields As String() = {"逡瑫", "W彷攊曤", "严ㅱ騇", "兣厞眬嵷挊惤", "秔矪㊰㏾㓈", "內郐", "凸郐", "殉鯙", "伙硫睨僶", "幷昊柤", "摝袅㊰㏾㓈", "秕短儸儇", "釕饎儸儇"}
-    Private Shared ReadOnly FieldTypes As Type() = {GetType(Integer), GetType(Date), GetType(Integer), GetType(Date), GetType(Integer), GetType(Decimal), GetType(Decimal), GetType(Decimal), GetType(Integer), GetType(Date), GetType(Integer), GetType(Integer), GetType(Integer)}
+    Private Shared ReadOnly Fields As String() = {"逡瑫", "W彷攊曤", "严ㅱ騇", "兣厞眬嵷挊惤", "秔矪㊰㏾㓈", "內郐", "凸郐", "殉鯙", "伙硫睨僶", "幷昊柤", "摝袅㊰㏾㓈", "秕短儸儇", "釕饎儸儇", "摜袂嘏̳", "摜袂儸儇", "秕短嘏̳", "佻琫就穩"}
+    Private Shared ReadOnly FieldTypes As Type() = {GetType(Integer), GetType(Date), GetType(Integer), GetType(Date), GetType(Integer), GetType(Decimal), GetType(Decimal), GetType(Decimal), GetType(Integer), GetType(Date), GetType(String), GetType(Integer), GetType(Integer), GetType(String), GetType(Integer), GetType(String), GetType(Integer)}
 
     ''' <summary>
     ''' A ledger over rows (the form's sequence, day order, account and the two amount columns) of one day, carried-forward balance 1,000.
@@ -135,6 +135,26 @@ Public Class LedgerTests
             Assert.Equal(500D, CDec(Cell(f, 0, "內郐")))
             Assert.True(IsDBNull(Cell(f, 0, "凸郐")))
             Assert.True(CBool(f.GetType().GetField("_isDirty", Hidden).GetValue(f)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Ledger_ATypedDescriptionTakesItsAccountFromTheLedgersOwnCompany()
+        Using f As LedgerForm = NewLedger(1, {1, 1, 1, DBNull.Value, 100D})
+            Dim list As New DataTable
+            list.Columns.Add("法人CD", GetType(Integer))
+            For Each c As String In {"摝袅㊰㏾㓈", "摛袃嘌", "摜袂儸儇", "秔矪㊰㏾㓈", "秒矬嘌", "秕短儸儇"}
+                list.Columns.Add(T(c))
+            Next
+            list.Rows.Add(2, "a", "other", 0, 2, "a", 0)
+            list.Rows.Add(1, "a", "own", 0, 1, "a", 0)
+            f.DescriptionDropdown.SetDataBinding(list, "")
+            f.DataGrid.Col = f.DataGrid.Columns.IndexOf(f.DataGrid.Columns(T("摝袅㊰㏾㓈")))
+            f.DataGrid.EditActive = True
+            f.DataGrid.Columns(T("摝袅㊰㏾㓈")).Text = "a"
+            Record.Exception(Sub() f.DataGrid.EditActive = False)
+            Assert.Equal("own", Cell(f, 0, "摜袂嘏̳"))
+            Assert.Equal(1, CInt(Cell(f, 0, "秔矪㊰㏾㓈")))
         End Using
     End Sub
 

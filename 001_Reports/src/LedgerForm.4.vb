@@ -36,7 +36,7 @@ Partial Public Class LedgerForm
                     DataGrid.Columns(TextTransformer.TransformAndIntern("摜袂嘏̳")).Value = DBNull.Value
                     DataGrid.Columns(TextTransformer.TransformAndIntern("摜袂儸儇")).Value = DBNull.Value
                 Else
-                    drs = DescriptionDropdown.SourceTable.Select(String.Format("科目名 ='{0}'", Replace(Convert.ToString(DataGrid.Columns(e.ColIndex).Value), "'", "''")))
+                    drs = DescriptionDropdown.SourceTable.Select(String.Format("科目名 ='{0}' And 法人CD ={1}", Replace(Convert.ToString(DataGrid.Columns(e.ColIndex).Value), "'", "''"), _displayMode.StyleAlignment))
 
                     'レコードがある場合
                     If drs.Length > 0 Then

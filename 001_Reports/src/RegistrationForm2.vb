@@ -539,6 +539,7 @@ Public Class RegistrationForm2
                                                 & "SET 貯蓄残高 = @貯蓄残高"
 
             With Database2.SharedCommand.Parameters
+                .Clear()
                 .Add("@貯蓄残高", AppHelpers.ValueOrDbNull(chkZandakaDisp.Checked))
             End With
 

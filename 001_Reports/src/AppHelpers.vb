@@ -1368,7 +1368,7 @@ Friend Module AppHelpers
         Dim pat As String = String.Empty
         pat = pat & "(?<Yf>[H|S|T|L])"
         pat = pat & "(?<Ym>\d{1,2})"
-        pat = pat & "(?<Dd>\.\d{1,2}){0,1}"
+        pat = pat & "(\.(?<Dd>\d{1,2})){0,1}"
         If Regex.IsMatch(gengoDate, pat) = False Then
             Return Nothing
         End If
@@ -1412,7 +1412,7 @@ Friend Module AppHelpers
         Dim pat As String = String.Empty
         pat = pat & "(?<Yf>[H|S|T|L])"
         pat = pat & "(?<Ym>\d{1,2})"
-        pat = pat & "(?<Dd>\.\d{1,2}){0,1}"
+        pat = pat & "(\.(?<Dd>\d{1,2})){0,1}(\.(?<Md>\d{1,2})){0,1}"
         If Regex.IsMatch(gengoDate, pat) = False Then
             Return Nothing
         End If

@@ -114,6 +114,7 @@ Partial Public Class LedgerForm
             Database2.CloseConnection()
         Catch ex As Exception
             AppHelpers.LogException(ex)
+            Exit Sub
         Finally
             Database2.CloseConnection()
         End Try

@@ -196,7 +196,7 @@ Public Class MainForm3
         Me.PrgBar.Show()
 
         'ワークテーブルの初期化
-        Call Form_Ini()
+        If Form_Ini() = False Then Me.Close() : Exit Sub
 
         '各表を配置
         Call Form_Create1()

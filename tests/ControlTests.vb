@@ -179,4 +179,18 @@ Public Class ControlTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Grid_CellImeModeIsTheGridsOwnUntilAColumnIsGivenOne()
+        Dim dt As New DataTable()
+        dt.Columns.Add("code", GetType(Integer))
+        dt.Columns.Add("name", GetType(String))
+        Using grid As New TestGrid()
+            grid.SetDataBinding(dt, "")
+            grid.ImeMode = ImeMode.Off
+            Assert.Equal(ImeMode.Off, grid.CellImeMode("name"))
+            grid.CellImeMode("name") = ImeMode.Hiragana
+            Assert.Equal(ImeMode.Hiragana, grid.CellImeMode(1))
+        End Using
+    End Sub
+
 End Class

@@ -161,6 +161,7 @@ Public Class myC1TrueDBGrid
 
     Public Property CellImeMode(ByVal colIndex As Integer) As System.Windows.Forms.ImeMode
         Get
+            If _ImeModes Is Nothing Then Return Me.ImeMode
             Return _ImeModes(colIndex)
         End Get
         Set(ByVal Value As System.Windows.Forms.ImeMode)

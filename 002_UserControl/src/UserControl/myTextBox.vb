@@ -344,7 +344,9 @@ Public Class myTextBox
                 Dim pen As New Pen(Me.BorderColor, 1.0F)
                 pen.Alignment = System.Drawing.Drawing2D.PenAlignment.Inset
                 Dim r As Rectangle = Me.ClientRectangle
-                Me.CreateGraphics.DrawRectangle(pen, r.X, r.Y, r.Width - 1, r.Height - 1)
+                Dim g As Graphics = Me.CreateGraphics
+                g.DrawRectangle(pen, r.X, r.Y, r.Width - 1, r.Height - 1)
+                g.Dispose()
                 pen.Dispose()
         End Select
     End Sub

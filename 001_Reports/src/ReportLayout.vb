@@ -56,7 +56,7 @@ Public Class ReportLayout
     Private Sub PageHeader_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader.Format
         Dim holiday As Integer = 1
         If holiday <> 0 Then
-            Me.TextBox6.Text = "令和" & 2016.ToString & "年"
+            Me.TextBox6.Text = AppHelpers.GetJapaneseEraName(2016) & AppHelpers.GetJapaneseEraYear(2016) & "年"
             Me.TextBox9.Text = ReportHelpers.LoadCompanyInfo().CompanyName.ToString()
         End If
     End Sub

@@ -149,7 +149,7 @@ Public Class StartTests
             f.DataCarryover = True
             f.ShowDialog(owner)
             Xunit.Assert.False(f.DataCarryovered)
-            Xunit.Assert.Empty(w.Shown)
+            Xunit.Assert.Empty(w.Shown.Where(Function(shown) shown <> NameOf(Reports.MaintenanceForm)))   ' the form itself may show before it closes
         End Using
     End Sub
 

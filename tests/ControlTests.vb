@@ -1,5 +1,5 @@
 ' The control library (002_UserControl) as the forms use it: myTextBox's numeric and date modes and
-' its focus matrix, myLabel's display formats, myButton's colours, myComboBox's auto-complete and
+' its focus matrix, myLabel's display formats and margins, myButton's colours, myComboBox's auto-complete and
 ' myC1TrueDBGrid's Delete key on the grid stand-in, and myTabControl's Enter key inside a nested container.
 Public Class ControlTests
 
@@ -71,6 +71,13 @@ Public Class ControlTests
         Assert.Equal("2023/03/01", lb.Text)
         lb.Value = ""
         Assert.Equal("", lb.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Label_MarginsPropertyConvertsToAndFromItsText()
+        Dim margins = System.ComponentModel.TypeDescriptor.GetProperties(GetType(UserControl.myLabel))("Margins")
+        Assert.Equal("1,2,3,4", margins.Converter.ConvertToInvariantString(New UserControl.myLabel.clsMargins(1, 2, 3, 4)))
+        Assert.Equal(8, CType(margins.Converter.ConvertFromInvariantString("5,6,7,8"), UserControl.myLabel.clsMargins).Bottom)
     End Sub
 
     Private Class TestButton

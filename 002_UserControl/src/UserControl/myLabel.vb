@@ -268,6 +268,7 @@ Partial Public Class myLabel : Inherits System.Windows.Forms.Label
 
     <Description("上下左右の余白をピクセル単位で指定します。")> _
     <Category("表示")> _
+    <TypeConverter(GetType(LabelMarginsConverter))> _
     Public Property Margins() As myLabel.clsMargins
         Get
             Return m_objMargins

@@ -185,7 +185,7 @@ Public Class StatementTests
     End Sub
 
     <Fact>
-    Public Sub RegistrationForm_ChecksTheUserAndPersonalNumbersByTheirCheckDigits()
+    Public Sub RegistrationForm_ChecksNumbersByTheirCheckDigitsAndRefusesUnreadableDates()
         Using f As New RegistrationForm()
             Assert.Equal("1234567123456744", Run(f, "BuildCode14", "12345671234567"))
             Assert.Equal("1234567890200005", Run(f, "BuildCode14", "12345678902000"))
@@ -201,6 +201,16 @@ Public Class StatementTests
             Answering(DialogResult.OK, Sub() ok = CBool(Run(f, "ValidateInput")))
             Assert.False(ok)
             Assert.Equal(1, tab.SelectedIndex)      ' numbers pass; the name is missing
+            CType(Member(f, "txtSubmitDate"), TextBox).Text = "x"
+            Answering(DialogResult.OK, Sub() ok = CBool(Run(f, "ValidateInput")))
+            Assert.False(ok)
+            Assert.Equal(0, tab.SelectedIndex)      ' an unreadable submit date is refused
+            CType(Member(f, "txtSubmitDate"), TextBox).Text = ""
+            CType(Member(f, "txtSimei"), TextBox).Text = "a"
+            CType(Member(f, "txtBirthday"), TextBox).Text = "x"
+            Answering(DialogResult.OK, Sub() ok = CBool(Run(f, "ValidateInput")))
+            Assert.False(ok)
+            Assert.Equal(2, tab.SelectedIndex)      ' blank phones pass; an unreadable birthday is refused
         End Using
     End Sub
 

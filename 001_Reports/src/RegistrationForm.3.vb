@@ -160,8 +160,7 @@ pos:
 
         '申請日が入力されているかのチェック
         If txtSubmitDate.Text.Length <> 0 Then
-            Dim dt As Date = txtSubmitDate.Text
-            If AppHelpers.GetJapaneseEra(dt) <> 4 Then
+            If IsDate(txtSubmitDate.Text) = False OrElse AppHelpers.GetJapaneseEra(CDate(txtSubmitDate.Text)) <> 4 Then
                 Me.tabTab1.SelectedIndex = 0
                 txtSubmitDate.Focus()
                 AppHelpers.ShowMessage("MSG008", MessageBoxIcon.Exclamation)
@@ -260,7 +259,7 @@ pos:
 
 
         '電話番号1長さチェック
-        If Not Regex.IsMatch(txtTel1.Text, "\d") Then
+        If (txtTel1.Text & txtTel2.Text & txtTel3.Text).Length <> 0 AndAlso Not Regex.IsMatch(txtTel1.Text, "\d") Then
             Me.tabTab1.SelectedIndex = 1
             txtTel1.Focus()
             AppHelpers.ShowMessage("MSG008", MessageBoxIcon.Exclamation)
@@ -268,7 +267,7 @@ pos:
         End If
 
         '電話番号2長さチェック
-        If Not Regex.IsMatch(txtTel2.Text, "\d") Then
+        If (txtTel1.Text & txtTel2.Text & txtTel3.Text).Length <> 0 AndAlso Not Regex.IsMatch(txtTel2.Text, "\d") Then
             Me.tabTab1.SelectedIndex = 1
             txtTel2.Focus()
             AppHelpers.ShowMessage("MSG008", MessageBoxIcon.Exclamation)
@@ -276,7 +275,7 @@ pos:
         End If
 
         '電話番号3長さチェック
-        If Not Regex.IsMatch(txtTel3.Text, "\d") Then
+        If (txtTel1.Text & txtTel2.Text & txtTel3.Text).Length <> 0 AndAlso Not Regex.IsMatch(txtTel3.Text, "\d") Then
             Me.tabTab1.SelectedIndex = 1
             txtTel3.Focus()
             AppHelpers.ShowMessage("MSG008", MessageBoxIcon.Exclamation)
@@ -301,7 +300,7 @@ pos:
         End If
         '生年月日文字数チェック
         If txtBirthday.Text.Length <> 0 Then
-            If AppHelpers.GetJapaneseEra(CDate(txtBirthday.Text)) = 0 Then
+            If IsDate(txtBirthday.Text) = False OrElse AppHelpers.GetJapaneseEra(CDate(txtBirthday.Text)) = 0 Then
                 Me.tabTab1.SelectedIndex = 2
                 txtBirthday.Focus()
                 AppHelpers.ShowMessage("MSG008", MessageBoxIcon.Exclamation)

@@ -120,8 +120,9 @@ Public Class DataEntryTests
             Dim table As New DataTable
             table.Columns.Add("年月範囲終点", GetType(Integer))
             table.Columns.Add("薬品コードID", GetType(Integer))
-            table.Rows.Add(1, 1)
-            table.Rows.Add(2, DBNull.Value)
+            table.Columns.Add("摝袅㊰㏾㓈", GetType(Integer))
+            table.Rows.Add(1, 1, 11)
+            table.Rows.Add(2, DBNull.Value, 12)
             f.GRD4.SetDataBinding(table, "")
 
             Assert.Null(Raise(f.btnOK, "OnClick"))
@@ -131,6 +132,17 @@ Public Class DataEntryTests
 
             table.Rows(1)(1) = 5
             Assert.IsType(Of TypeInitializationException)(Raise(f.btnOK, "OnClick"))
+
+            ' Print with a cell still in edit: the edit is written before the rows are checked.
+            SetField(f, "_isDirty", True)
+            f.GRD4.Row = 1
+            f.GRD4.Col = 1
+            f.GRD4.EditActive = True
+            f.GRD4.Columns(1).Value = ""
+            Using New MessageBoxes(DialogResult.Yes)
+                Assert.Null(Raise(f.btnPrint, "OnClick"))
+            End Using
+            Assert.Equal(DBNull.Value, table.Rows(1)(1))
         End Using
     End Sub
 

@@ -84,6 +84,15 @@ Partial Public Class DataEntryForm
                 Case DialogResult.No
                     Exit Sub
                 Case Else
+                    Dim i1 As Integer
+                    Dim i2 As Integer
+
+                    For i1 = LBound(_grids, 1) To UBound(_grids, 1)
+                        For i2 = LBound(_grids, 2) To UBound(_grids, 2)
+                            DirectCast(_grids(i1, i2), C1.Win.C1TrueDBGrid.C1TrueDBGrid).UpdateData()
+                        Next
+                    Next
+
                     If CheckAnyChanges() = False Then
                         Exit Sub
                     End If
@@ -126,6 +135,15 @@ Partial Public Class DataEntryForm
                 Case DialogResult.No
                     Exit Sub
                 Case Else
+                    Dim i1 As Integer
+                    Dim i2 As Integer
+
+                    For i1 = LBound(_grids, 1) To UBound(_grids, 1)
+                        For i2 = LBound(_grids, 2) To UBound(_grids, 2)
+                            DirectCast(_grids(i1, i2), C1.Win.C1TrueDBGrid.C1TrueDBGrid).UpdateData()
+                        Next
+                    Next
+
                     If CheckAnyChanges() = False Then
                         Exit Sub
                     End If

@@ -46,7 +46,7 @@ Friend Module ReportHelpers
         Catch ex As Exception
             AppHelpers.LogException(ex)
         Finally
-            dt.Close()
+            If dt IsNot Nothing Then dt.Close()
             cm.Dispose()
             CN.Close()
             CN.Dispose()
@@ -112,7 +112,7 @@ Friend Module ReportHelpers
         Catch ex As Exception
             AppHelpers.LogException(ex)
         Finally
-            dt.Close()
+            If dt IsNot Nothing Then dt.Close()
             cm.Dispose()
             CN.Close()
             CN.Dispose()
@@ -304,7 +304,7 @@ Friend Module ReportHelpers
         Catch ex As Exception
             AppHelpers.LogException(ex)
         Finally
-            dt.Close()
+            If dt IsNot Nothing Then dt.Close()
             cm.Dispose()
 
             CN.Close()
@@ -353,7 +353,7 @@ Friend Module ReportHelpers
         Catch ex As Exception
             AppHelpers.LogException(ex)
         Finally
-            dt.Close()
+            If dt IsNot Nothing Then dt.Close()
             cm.Dispose()
 
             CN.Close()

@@ -635,6 +635,7 @@ Public Class ImportForm2
                 trans.Rollback()
             End If
             Call AppHelpers.LogException(ex)
+            Return False
 
         Finally
 

@@ -175,6 +175,7 @@ Partial Public Class LedgerForm
             Call InsertLedgerRows(Database2.SharedCommand)
         Catch ex As Exception
             AppHelpers.LogException(ex)
+            Exit Sub
         Finally
             Database2.CloseConnection()
         End Try

@@ -265,8 +265,8 @@ Public Class PrintOptionsForm2
                     target_date = AppHelpers.ToDateOrDefault(dt.Rows(i).Item("取引日"), Nothing)
                 End If
                 Database2.SharedCommand.Parameters.Clear()
-                Database2.SharedCommand.Parameters.Add("@urikin1", CType(target_date, Object))
-                Database2.SharedCommand.Parameters.Add("@date", CType(cnt, Object))
+                Database2.SharedCommand.Parameters.Add("@urikin1", CType(cnt, Object))
+                Database2.SharedCommand.Parameters.Add("@date", CType(target_date, Object))
                 Database2.SharedCommand.Parameters.Add("@kano", CType(dt.Rows(i).Item("科目"), Object))
                 Database2.SharedCommand.ExecuteNonQuery()
                 cnt = cnt + 1
@@ -274,6 +274,7 @@ Public Class PrintOptionsForm2
 
         Catch ex As Exception
             Call AppHelpers.LogException(ex)
+            Throw
         Finally
             Call Database2.CloseConnection() '書込終了
         End Try

@@ -67,7 +67,7 @@ Public Class ReportSelectionForm
         End If
 
         Call ReportHelpers.SetLabelStatus(HDR_MSG, "凿原䰮㍥㑘", True)
-        Call ExportData()
+        If ExportData() = False Then ReportHelpers.SetLabelStatus(HDR_MSG, "", False) : Exit Sub
         Dim strErrMsg As String = ExportData(strFName)
         Call ReportHelpers.SetLabelStatus(HDR_MSG, "", False)
         If IsNothing(strErrMsg) Then
@@ -173,7 +173,7 @@ Public Class ReportSelectionForm
             dlgWait.Open()
 
             'データソース作成
-            Call ExportData()
+            If ExportData() = False Then dlgWait.Close() : Exit Sub
 
             'レポートオブジェクトをインスタンス化
             objReport = New ReportLayout2()

@@ -508,8 +508,8 @@ Public Class StatementReport
         Label222.Text = info.CompanyPhone
         Label223.Text = info.CompanyFax
         Label100.Text = info.CompanyName
-        Label98.Text = AppHelpers.GetJapaneseEraName(2016) & "年"
-        Label176.Text = AppHelpers.GetJapaneseEraName(2016) & "年"
+        Label98.Text = AppHelpers.GetJapaneseEraName(2016)
+        Label176.Text = AppHelpers.GetJapaneseEraName(2016)
         Dim showYear As Integer = 1
         If showYear <> 0 Then
             Label98.Text &= AppHelpers.GetJapaneseEraYear(2016)
@@ -519,8 +519,8 @@ Public Class StatementReport
             Label176.Text &= "。　　　."
         End If
 
-        Label98.Text &= "."
-        Label176.Text &= "."
+        Label98.Text &= "年" & "."
+        Label176.Text &= "年" & "."
         Dim w As MainForm2 = Me.sourceForm
         Label89.Text = w.GroupSevenLabelOne.Text
         Label197.Text = w.GroupSevenLabelTwo.Text

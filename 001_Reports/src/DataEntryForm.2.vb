@@ -35,6 +35,17 @@ Partial Public Class DataEntryForm
         End Select
     End Sub
 
+    ''' <summary>
+    ''' 各グリッドの編集中の値をデータへ書き込む
+    ''' </summary>
+    Private Sub UpdateGridData()
+        For i1 As Integer = LBound(_grids, 1) To UBound(_grids, 1)
+            For i2 As Integer = LBound(_grids, 2) To UBound(_grids, 2)
+                DirectCast(_grids(i1, i2), C1.Win.C1TrueDBGrid.C1TrueDBGrid).UpdateData()
+            Next
+        Next
+    End Sub
+
     Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If Me._isDirty = False Then
             Exit Sub
@@ -45,14 +56,7 @@ Partial Public Class DataEntryForm
             Case DialogResult.Cancel
                 e.Cancel = True
             Case Else
-                Dim i1 As Integer
-                Dim i2 As Integer
-
-                For i1 = LBound(_grids, 1) To UBound(_grids, 1)
-                    For i2 = LBound(_grids, 2) To UBound(_grids, 2)
-                        DirectCast(_grids(i1, i2), C1.Win.C1TrueDBGrid.C1TrueDBGrid).UpdateData()
-                    Next
-                Next
+                UpdateGridData()
 
                 If CheckAnyChanges() = False Then
                     e.Cancel = True
@@ -84,14 +88,7 @@ Partial Public Class DataEntryForm
                 Case DialogResult.No
                     Exit Sub
                 Case Else
-                    Dim i1 As Integer
-                    Dim i2 As Integer
-
-                    For i1 = LBound(_grids, 1) To UBound(_grids, 1)
-                        For i2 = LBound(_grids, 2) To UBound(_grids, 2)
-                            DirectCast(_grids(i1, i2), C1.Win.C1TrueDBGrid.C1TrueDBGrid).UpdateData()
-                        Next
-                    Next
+                    UpdateGridData()
 
                     If CheckAnyChanges() = False Then
                         Exit Sub
@@ -135,14 +132,7 @@ Partial Public Class DataEntryForm
                 Case DialogResult.No
                     Exit Sub
                 Case Else
-                    Dim i1 As Integer
-                    Dim i2 As Integer
-
-                    For i1 = LBound(_grids, 1) To UBound(_grids, 1)
-                        For i2 = LBound(_grids, 2) To UBound(_grids, 2)
-                            DirectCast(_grids(i1, i2), C1.Win.C1TrueDBGrid.C1TrueDBGrid).UpdateData()
-                        Next
-                    Next
+                    UpdateGridData()
 
                     If CheckAnyChanges() = False Then
                         Exit Sub
@@ -171,11 +161,7 @@ Partial Public Class DataEntryForm
         Dim i1 As Integer
         Dim i2 As Integer
 
-        For i1 = LBound(_grids, 1) To UBound(_grids, 1)
-            For i2 = LBound(_grids, 2) To UBound(_grids, 2)
-                DirectCast(_grids(i1, i2), C1.Win.C1TrueDBGrid.C1TrueDBGrid).UpdateData()
-            Next
-        Next
+        UpdateGridData()
 
         If CheckAnyChanges() = False Then
             Exit Sub
